@@ -1,0 +1,333 @@
+Option Strict Off
+Option Explicit On
+Partial Public Class FormTisk
+    Inherits System.Windows.Forms.Form
+#Region "Windows Form Designeru"
+
+#End Region
+	
+    ''' <summary>
+    ''' Writes one exercise sheet and a matching answer sheet covering all selected lessons. Each is
+    ''' also copied to a .html file.
+    ''' </summary>
+    Private Sub tiskTest()
+        Dim sel As String = ""
+        Dim nazev As String = SaveFileDialog.FileName
+        Dim pole As New Collection
+        SaveFileDialog.Filter = "Text files (*.rtf)|*.rtf|All files (*.*)|*.*"
+        If SaveFileDialog.ShowDialog() = DialogResult.OK Then
+            Me.Refresh()
+            nazev = SaveFileDialog.FileName
+            Dim i As Integer
+            For i = 0 To dt.Rows.Count - 1 Step +1
+                ' Only lessons ticked in "Výbrat" are collected, as their lesson numbers.
+                If dt.Rows(i).Item("Výbrat") = True Then
+                    pole.Add(dt.Rows(i).Item("Číslo lekce"))
+                End If
+            Next i
+            Try
+                If System.IO.File.Exists(nazev) = True Then
+                    ' Removed first so the CreateNew below does not throw on an existing file.
+                    System.IO.File.Delete(nazev)
+                End If
+                Dim fic As New System.IO.FileStream(nazev, IO.FileMode.CreateNew, IO.FileAccess.Write)
+                Dim sw As New System.IO.StreamWriter(fic, System.Text.Encoding.Unicode)
+
+                ' Drops the last four characters, which assumes a four-character extension such as
+                ' ".rtf". "C:\t\test.rtf" gives "C:\t\testReseni.rtf". A name shorter than four
+                ' characters throws, and the Catch shows the message.
+                Dim nazev2 = nazev.Substring(0, nazev.Length - 4) & "Reseni.rtf"
+                ' CreateNew throws if this answer file already exists, because only the exercise
+                ' file is deleted beforehand.
+                Dim fic2 As New System.IO.FileStream(nazev2, IO.FileMode.CreateNew, IO.FileAccess.Write)
+                Dim sw2 As New System.IO.StreamWriter(fic2, System.Text.Encoding.Unicode)
+
+                sw.WriteLine("<html>")
+                sw.WriteLine("<head>")
+                ' The charset matches the UTF-16 Encoding.Unicode used by the writers.
+                sw.WriteLine("<meta http-equiv=Content-Type content=text/html; charset=unicode>")
+                sw.WriteLine(" </head>")
+                sw.WriteLine(" <BODY>")
+                sw2.WriteLine("<html>")
+                sw2.WriteLine("<head>")
+                sw2.WriteLine("<meta http-equiv=Content-Type content=text/html; charset=unicode>")
+                sw2.WriteLine(" </head>")
+                sw2.WriteLine(" <BODY>")
+                'zahlavi
+                sw.WriteLine("<h4> Test </h4>")
+                sw.WriteLine("<table width=100% cellpadding=5 border=0>")
+                sw2.WriteLine("<h4> Test </h4>")
+                sw2.WriteLine("<table width=100% cellpadding=5 border=0>")
+
+                Dim j As Integer
+                ' RadioVse picks every word marked for testing; otherwise only words with spatne =
+                ' 1. Words with smazat other than '0' are always excluded.
+                If RadioVse.Checked = True Then
+                    sel = "SELECT  * from slovicka where smazat='0' and zkouset=true and ("
+                Else
+                    sel = "SELECT  * from slovicka where smazat='0' and spatne=1 and ("
+                End If
+                For j = 0 To pole.Count - 1 Step +1
+                    sel = sel & "cislekce=? or "
+                Next
+                ' Cuts the trailing "or " left by the loop. At least one lesson must be selected,
+                ' so the cut removes only that separator.
+                sel = sel.Substring(0, sel.Length - 3)
+                sel = sel & ")"
+                Dim adapterson As New System.Data.OleDb.OleDbCommand(sel, Connection)
+                For j = 0 To pole.Count - 1 Step +1
+                    ' The Collection is 1-based, hence j + 1. OleDb binds ? parameters by
+                    ' position, so they are added in the same order as the placeholders.
+                    adapterson.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
+                Next
+                ' Cleared before Fill so rows from a previous print do not accumulate.
+                DSSlovicka.Clear()
+                AdapterSlovicka.SelectCommand = adapterson
+                AdapterSlovicka.Fill(DSSlovicka)
+                ' Reordering happens only when RadioNahodne is set and, here, before the count is
+                ' taken.
+                If RadioNahodne = True Then
+                    zamichat(DSSlovicka)
+                End If
+
+                ' Caps the requested count at the number of fetched words. 30 requested with 12
+                ' rows becomes 12. A non-numeric TBPocet makes CInt throw into the Catch.
+                If CInt(TBPocet.Text) - 1 >= DSSlovicka.Tables("slovicka").Rows.Count Then
+                    TBPocet.Text = DSSlovicka.Tables("slovicka").Rows.Count
+                End If
+
+                Dim kk As Integer
+                ' The bound is read once from TBPocet. In two-column mode, the kk = kk + 1 inside
+                ' the body plus Next advance by two. With 5 words, kk runs 0, 2, 4, and the last
+                ' row holds one pair.
+                For kk = 0 To CInt(TBPocet.Text) - 1 Step +1
+
+                    ' RadioButtonAc shows the "ang" word and leaves "ces" blank; otherwise the
+                    ' reverse. The answer sheet always shows both.
+                    If RadioButtonAc.Checked = True Then
+                        ' testOpak = 1 gives one pair per table row at 50% widths. Any other value
+                        ' gives two pairs per row at 25% widths.
+                        If testOpak = 1 Then
+                            sw.WriteLine("<tr> <td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ang") & "</p></li>")
+                            sw.WriteLine("</dt>")
+                            sw.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>.................................................................</p>")
+                            sw.WriteLine("</dt></tr>")
+                            sw2.WriteLine("<tr> <td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ang") & "</p></li>")
+                            sw2.WriteLine("</dt>")
+                            sw2.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ces") & "</p></li>")
+                            sw2.WriteLine("</dt></tr>")
+                        Else
+                            sw.WriteLine("<tr> <td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ang") & "</p></li>")
+                            sw.WriteLine("</dt>")
+                            sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>................................</p>")
+                            sw.WriteLine("</dt>")
+                            sw2.WriteLine("<tr> <td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ang") & "</p></li>")
+                            sw2.WriteLine("</dt>")
+                            sw2.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ces") & "</p></li>")
+                            sw2.WriteLine("</dt>")
+                            ' Guards the second pair of a row when the word count is odd, so
+                            ' Rows(kk + 1) is never read past the last row.
+                            If kk < DSSlovicka.Tables("slovicka").Rows.Count - 1 Then
+                                sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk + 1).Item("ang") & "</p></li>")
+                                sw.WriteLine("</dt>")
+                                sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>................................</p>")
+                                sw.WriteLine("</dt>")
+                                sw2.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk + 1).Item("ang") & "</p></li>")
+                                sw2.WriteLine("</dt>")
+                                sw2.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk + 1).Item("ces") & "</p></li>")
+                                sw2.WriteLine("</dt>")
+                            End If
+                            kk = kk + 1
+                        End If
+                    Else
+                        If testOpak = 1 Then
+                            sw.WriteLine("<tr> <td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ces") & "</p></li>")
+                            sw.WriteLine("</dt>")
+                            sw.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>.................................................................</p>")
+                            sw.WriteLine("</dt></tr>")
+                            sw2.WriteLine("<tr> <td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ces") & "</p></li>")
+                            sw2.WriteLine("</dt>")
+                            sw2.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ang") & "</p></li>")
+                            sw2.WriteLine("</dt></tr>")
+                        Else
+                            sw.WriteLine("<tr> <td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ces") & "</p></li>")
+                            sw.WriteLine("</dt>")
+                            sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>................................</p>")
+                            sw.WriteLine("</dt>")
+                            sw2.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ces") & "</p></li>")
+                            sw2.WriteLine("</dt>")
+                            sw2.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ang") & "</p></li>")
+                            sw2.WriteLine("</dt>")
+                            If kk < DSSlovicka.Tables("slovicka").Rows.Count - 1 Then
+                                sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk + 1).Item("ces") & "</p></li>")
+                                sw.WriteLine("</dt>")
+                                sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>................................</p>")
+
+                                sw.WriteLine("</dt></tr>")
+                                sw2.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk + 1).Item("ces") & "</p></li>")
+                                sw2.WriteLine("</dt>")
+                                sw2.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk + 1).Item("ang") & "</p></li>")
+
+                                sw2.WriteLine("</dt></tr>")
+                            End If
+                            kk = kk + 1
+
+                        End If
+                    End If
+                Next
+                sw.WriteLine("</table>")
+                sw.WriteLine("</BODY> </HTML>")
+                ' Both writers are flushed and closed before File.Copy, which reads the finished
+                ' files.
+                sw.Flush()
+                sw.Close()
+                fic.Close()
+
+                sw2.WriteLine("</table>")
+                sw2.WriteLine("</BODY> </HTML>")
+                sw2.Flush()
+                sw2.Close()
+                fic2.Close()
+
+
+                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOf("\"))
+                Dim ko As String = nazev.LastIndexOf(".")
+                ' pripona keeps the leading backslash because the substring starts at that
+                ' backslash. For "C:\t\test.rtf", fic3 is "C:\t", ko is 9 and pripona is "\test",
+                ' so the copy goes to "C:\t\test.html" and overwrites any existing file.
+                Dim pripona As String = nazev.Substring(fic3.Length, ko - fic3.Length)
+                System.IO.File.Copy(nazev, fic3 & pripona & ".html", True)
+                Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOf("\"))
+                Dim tecka As String = nazev2.LastIndexOf(".")
+                Dim zacatekJm As String = nazev2.Substring(cesta.Length, tecka - cesta.Length)
+                System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
+
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
+        Else
+            ' On cancel nothing is written.
+            Exit Sub
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Writes the sheets lesson by lesson, each under its own heading and table. Every matching
+    ''' word of a lesson is printed and TBPocet is not used.
+    ''' </summary>
+    Private Sub tiskRozhodit()
+        Dim sel As String = ""
+        Dim nazev As String = SaveFileDialog.FileName
+        Dim pole As New Collection
+        SaveFileDialog.Filter = "Text files (*.rtf)|*.rtf|All files (*.*)|*.*"
+        If SaveFileDialog.ShowDialog() = DialogResult.OK Then
+            Me.Refresh()
+            nazev = SaveFileDialog.FileName
+            Dim i As Integer
+
+            For i = 0 To dt.Rows.Count - 1 Step +1
+                If dt.Rows(i).Item("Výbrat") = True Then
+                    pole.Add(dt.Rows(i).Item("Číslo lekce"))
+                End If
+            Next i
+            Try
+                If System.IO.File.Exists(nazev) = True Then
+                    System.IO.File.Delete(nazev)
+                End If
+                Dim fic As New System.IO.FileStream(nazev, IO.FileMode.CreateNew, IO.FileAccess.Write)
+                Dim sw As New System.IO.StreamWriter(fic, System.Text.Encoding.Unicode)
+
+                Dim nazev2 = nazev.Substring(0, nazev.Length - 4) & "Reseni.rtf"
+                Dim fic2 As New System.IO.FileStream(nazev2, IO.FileMode.CreateNew, IO.FileAccess.Write)
+                Dim sw2 As New System.IO.StreamWriter(fic2, System.Text.Encoding.Unicode)
+
+
+                sw.WriteLine("<html>")
+                sw.WriteLine("<head>")
+                sw.WriteLine("<meta http-equiv=Content-Type content=text/html; charset=unicode>")
+                sw.WriteLine(" </head>")
+                sw.WriteLine(" <BODY>")
+                sw2.WriteLine("<html>")
+                sw2.WriteLine("<head>")
+                sw2.WriteLine("<meta http-equiv=Content-Type content=text/html; charset=unicode>")
+                sw2.WriteLine(" </head>")
+                sw2.WriteLine(" <BODY>")
+                'zahlavi
+
+                Dim j As Integer
+                For j = 0 To pole.Count - 1 Step +1
+
+                    ' Looks up the lesson title in DSLekce. Item(0) throws if the lesson number
+                    ' has no row, and the Catch shows the message.
+                    Dim dv As New DataView(DSLekce.Tables("lekce"))
+                    ' The lesson number is compared as quoted text.
+                    dv.RowFilter = "cislekce ='" & pole(j + 1) & "'"
+                    Dim dr As DataRowView = dv.Item(0)
+                    sw.WriteLine("<h4>" & dr("nazevlekce") & "</h4>")
+                    sw.WriteLine("<table width=100% cellpadding=5 border=0>")
+                    sw2.WriteLine("<h4>" & dr("nazevlekce") & "</h4>")
+                    sw2.WriteLine("<table width=100% cellpadding=5 border=0>")
+
+                    If RadioVse.Checked = True Then
+                        ' order by id fixes the base order. It is changed afterwards only when
+                        ' RadioNahodne is set.
+                        sel = "SELECT  * from slovicka where smazat='0' and zkouset=true and cislekce=? order by id"
+                    Else
+                        sel = "SELECT  * from slovicka where smazat='0' and spatne=1 and cislekce=? order by id"
+                    End If
+                    Dim adapterSon As New System.Data.OleDb.OleDbCommand(sel, Connection)
+                    adapterSon.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
+                    ' Cleared per lesson so each table holds only that lesson's words.
+                    DSSlovicka.Clear()
+                    AdapterSlovicka.SelectCommand = adapterSon
+                    AdapterSlovicka.Fill(DSSlovicka)
+                    If RadioNahodne = True Then
+                        zamichat(DSSlovicka)
+                    End If
+                    Dim k As Integer
+                    For k = 0 To DSSlovicka.Tables("slovicka").Rows.Count - 1 Step +1
+                        'zápis do souboru
+                        sw.WriteLine("<tr><td width=50% valign=top>  <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 8pt;'>" & DSSlovicka.Tables("slovicka").Rows(k).Item("ces") & "</p>")
+                        sw.WriteLine("<p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & rozlozitVetu(DSSlovicka.Tables("slovicka").Rows(k).Item("ang")) & "</p></li>")
+
+                        sw.WriteLine("</dt>")
+                        sw.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>&nbsp</p>")
+                        sw.WriteLine("<p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>...................................................................</p>")
+                        sw.WriteLine("</dt>")
+                        sw2.WriteLine("<tr><td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(k).Item("ces") & "</p></li>")
+                        sw2.WriteLine("</dt>")
+                        sw2.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(k).Item("ang") & "</p></li>")
+                       
+                        sw2.WriteLine("</dt></tr>")
+                    Next
+                    sw.WriteLine("</table>")
+                    sw2.WriteLine("</table>")
+                Next
+                sw.WriteLine("</BODY> </HTML>")
+                sw.Flush()
+                ' Closing the writer also closes fic, so the Copy below can read the file.
+                sw.Close()
+
+                sw2.WriteLine("</BODY> </HTML>")
+                sw2.Flush()
+                sw2.Close()
+
+                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOf("\"))
+                Dim ko As String = nazev.LastIndexOf(".")
+                Dim pripona As String = nazev.Substring(fic3.Length, ko - fic3.Length)
+                System.IO.File.Copy(nazev, fic3 & pripona & ".html", True)
+                Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOf("\"))
+                Dim tecka As String = nazev2.LastIndexOf(".")
+                Dim zacatekJm As String = nazev2.Substring(cesta.Length, tecka - cesta.Length)
+                System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
+
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
+        Else
+            Exit Sub
+        End If
+    End Sub
+
+
+End Class
