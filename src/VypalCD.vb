@@ -173,9 +173,9 @@ Public Class VypalCD
         Select Case TypWav
             Case TypWav.CeskoAnglicky
                 vysledky = Me.CeskoAnglicky(table, adr)
-            Case TypWav.AnglickoCesky
+            Case TypWav.AnglickoCesko
                 vysledky = Me.AnglickoCesky(table, adr)
-            Case TypWav.CeskoAnglickoCesko
+            Case TypWav.CeskoAnglickyCesko
                 vysledky = Me.CeskoAnglickoCesko(table, adr)
             Case TypWav.test
                 vysledky = Me.test(table, adr)
