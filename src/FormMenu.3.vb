@@ -271,10 +271,12 @@ Partial Public Class FormMenu
         If Not (spustil) Then
 
             licenceRun()
+            resolution()
 
             spustil = True
 
         End If
+        nacistNastaveni(appPath)
 
         If (registrovano) Then
 

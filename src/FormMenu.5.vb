@@ -6,6 +6,145 @@ Partial Public Class FormMenu
     '
     'Nepoužívejte pro úpravy editor kódu (code editor). Používejte
     'nástroj Windows Form Designer.
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Me.ButtonObednat = New System.Windows.Forms.PictureBox
+        Me.ButtonEditace = New System.Windows.Forms.PictureBox
+        Me.ButtonStres = New System.Windows.Forms.PictureBox
+        Me.ButtonStresNeznal = New System.Windows.Forms.PictureBox
+        Me.ButtonTisk = New System.Windows.Forms.PictureBox
+        Me.ButtonCD = New System.Windows.Forms.PictureBox
+        Me.ButtonObnovit = New System.Windows.Forms.PictureBox
+        Me.ButtonZalohovat = New System.Windows.Forms.PictureBox
+        Me.Registrace = New System.Windows.Forms.PictureBox
+        Me.PictureBox1 = New System.Windows.Forms.PictureBox
+        Me.PictureBox2 = New System.Windows.Forms.PictureBox
+        Me.ButtonKonec = New System.Windows.Forms.PictureBox
+        Me.CheckNapoveda = New System.Windows.Forms.CheckBox
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.OpenFileDialog = New System.Windows.Forms.OpenFileDialog
+        Me.SaveFileDialog = New System.Windows.Forms.SaveFileDialog
+        Me.Connection = New System.Data.OleDb.OleDbConnection
+        Me.AdapterSlovicka = New System.Data.OleDb.OleDbDataAdapter
+        Me.OleDbInsertCommand1 = New System.Data.OleDb.OleDbCommand
+        Me.AdapterLekce = New System.Data.OleDb.OleDbDataAdapter
+        Me.OleDbInsertCommand2 = New System.Data.OleDb.OleDbCommand
+        Me.ImageListImport = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListEditace = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListZkouseni = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListNeznal = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListTisk = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListCD = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListZaloha = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListObnova = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListRegistrace = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListHelp = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListTutorial = New System.Windows.Forms.ImageList(Me.components)
+        Me.ImageListKonec = New System.Windows.Forms.ImageList(Me.components)
+        Me.SuspendLayout()
+        '
+        'ImageList*: prázdné obrázky, 0 normální, 1 najetí myší, 2 stisk
+        '
+        For Each seznam As System.Windows.Forms.ImageList In New System.Windows.Forms.ImageList() {Me.ImageListImport, Me.ImageListEditace, Me.ImageListZkouseni, Me.ImageListNeznal, Me.ImageListTisk, Me.ImageListCD, Me.ImageListZaloha, Me.ImageListObnova, Me.ImageListHelp, Me.ImageListTutorial, Me.ImageListKonec}
+            seznam.Images.Add(Global.rennelor.My.Resources.Resources.okno)
+            seznam.Images.Add(Global.rennelor.My.Resources.Resources.okno)
+            seznam.Images.Add(Global.rennelor.My.Resources.Resources.okno)
+        Next
+        Me.ImageListRegistrace.Images.Add(Global.rennelor.My.Resources.Resources.okno)
+        Me.ImageListRegistrace.Images.Add(Global.rennelor.My.Resources.Resources.okno)
+        '
+        'tlačítka menu
+        '
+        Me.ButtonObednat.Location = New System.Drawing.Point(240, 110)
+        Me.ButtonEditace.Location = New System.Drawing.Point(475, 110)
+        Me.ButtonStres.Location = New System.Drawing.Point(240, 210)
+        Me.ButtonStresNeznal.Location = New System.Drawing.Point(475, 210)
+        Me.ButtonTisk.Location = New System.Drawing.Point(240, 310)
+        Me.ButtonCD.Location = New System.Drawing.Point(475, 310)
+        Me.ButtonObnovit.Location = New System.Drawing.Point(240, 410)
+        Me.ButtonZalohovat.Location = New System.Drawing.Point(475, 410)
+        Me.Registrace.Location = New System.Drawing.Point(30, 560)
+        Me.PictureBox1.Location = New System.Drawing.Point(640, 560)
+        Me.PictureBox2.Location = New System.Drawing.Point(720, 560)
+        Me.ButtonKonec.Location = New System.Drawing.Point(800, 560)
+        Me.ButtonObednat.Image = Me.ImageListImport.Images(0)
+        Me.ButtonEditace.Image = Me.ImageListEditace.Images(0)
+        Me.ButtonStres.Image = Me.ImageListZkouseni.Images(0)
+        Me.ButtonStresNeznal.Image = Me.ImageListNeznal.Images(0)
+        Me.ButtonTisk.Image = Me.ImageListTisk.Images(0)
+        Me.ButtonCD.Image = Me.ImageListCD.Images(0)
+        Me.ButtonObnovit.Image = Me.ImageListZaloha.Images(0)
+        Me.ButtonZalohovat.Image = Me.ImageListObnova.Images(0)
+        Me.Registrace.Image = Me.ImageListRegistrace.Images(0)
+        Me.PictureBox1.Image = Me.ImageListHelp.Images(0)
+        Me.PictureBox2.Image = Me.ImageListTutorial.Images(0)
+        Me.ButtonKonec.Image = Me.ImageListKonec.Images(0)
+        For Each tlacitko As System.Windows.Forms.PictureBox In New System.Windows.Forms.PictureBox() {Me.ButtonObednat, Me.ButtonEditace, Me.ButtonStres, Me.ButtonStresNeznal, Me.ButtonTisk, Me.ButtonCD, Me.ButtonObnovit, Me.ButtonZalohovat, Me.Registrace, Me.PictureBox1, Me.PictureBox2, Me.ButtonKonec}
+            tlacitko.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+            Me.Controls.Add(tlacitko)
+        Next
+        Me.ButtonObednat.Size = New System.Drawing.Size(200, 80)
+        Me.ButtonEditace.Size = New System.Drawing.Size(200, 80)
+        Me.ButtonStres.Size = New System.Drawing.Size(200, 80)
+        Me.ButtonStresNeznal.Size = New System.Drawing.Size(200, 80)
+        Me.ButtonTisk.Size = New System.Drawing.Size(200, 80)
+        Me.ButtonCD.Size = New System.Drawing.Size(200, 80)
+        Me.ButtonObnovit.Size = New System.Drawing.Size(200, 80)
+        Me.ButtonZalohovat.Size = New System.Drawing.Size(200, 80)
+        Me.Registrace.Size = New System.Drawing.Size(120, 60)
+        Me.PictureBox1.Size = New System.Drawing.Size(60, 60)
+        Me.PictureBox2.Size = New System.Drawing.Size(60, 60)
+        Me.ButtonKonec.Size = New System.Drawing.Size(60, 60)
+        Me.ToolTip1.SetToolTip(Me.ButtonObednat, "Import slovní zásoby")
+        Me.ToolTip1.SetToolTip(Me.ButtonEditace, "Editace slovíček")
+        Me.ToolTip1.SetToolTip(Me.ButtonStres, "Zkoušení")
+        Me.ToolTip1.SetToolTip(Me.ButtonStresNeznal, "Zkoušení neznalých slovíček")
+        Me.ToolTip1.SetToolTip(Me.ButtonTisk, "Tisk")
+        Me.ToolTip1.SetToolTip(Me.ButtonCD, "Vypálení CD")
+        Me.ToolTip1.SetToolTip(Me.ButtonObnovit, "Záloha slovníku")
+        Me.ToolTip1.SetToolTip(Me.ButtonZalohovat, "Obnova slovníku ze zálohy")
+        Me.ToolTip1.SetToolTip(Me.Registrace, "Registrace")
+        Me.ToolTip1.SetToolTip(Me.PictureBox1, "Nápověda")
+        Me.ToolTip1.SetToolTip(Me.PictureBox2, "Tutoriál")
+        Me.ToolTip1.SetToolTip(Me.ButtonKonec, "Konec")
+        '
+        'CheckNapoveda
+        '
+        Me.CheckNapoveda.Location = New System.Drawing.Point(240, 500)
+        Me.CheckNapoveda.Name = "CheckNapoveda"
+        Me.CheckNapoveda.Size = New System.Drawing.Size(300, 24)
+        Me.CheckNapoveda.Text = "Zobrazovat nápovědu"
+        Me.Controls.Add(Me.CheckNapoveda)
+        '
+        'AdapterSlovicka
+        '
+        Me.OleDbInsertCommand1.CommandText = "INSERT INTO slovicka (cislekce, ang, ces, angkomentar, ceskomentar, poradi, spatne, kolikratspatne, frekvenceopakovani, smazat, zvukang, zvukces, nahranoang, nahranoces, zkouset) VALUES (?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?, ?)"
+        Me.OleDbInsertCommand1.Connection = Me.Connection
+        For Each sloupec As String In New String() {"cislekce", "ang", "ces", "angkomentar", "ceskomentar", "poradi", "spatne", "kolikratspatne", "frekvenceopakovani", "smazat", "zvukang", "zvukces", "nahranoang", "nahranoces", "zkouset"}
+            Me.OleDbInsertCommand1.Parameters.Add(New System.Data.OleDb.OleDbParameter(sloupec, System.Data.OleDb.OleDbType.VarWChar, 0, sloupec))
+        Next
+        Me.AdapterSlovicka.InsertCommand = Me.OleDbInsertCommand1
+        Me.AdapterSlovicka.TableMappings.Add("Table", "slovicka")
+        '
+        'AdapterLekce
+        '
+        Me.OleDbInsertCommand2.CommandText = "INSERT INTO lekce (cislekce, nazevlekce, datum) VALUES (?, ?, ?)"
+        Me.OleDbInsertCommand2.Connection = Me.Connection
+        Me.OleDbInsertCommand2.Parameters.Add(New System.Data.OleDb.OleDbParameter("cislekce", System.Data.OleDb.OleDbType.VarWChar, 0, "cislekce"))
+        Me.OleDbInsertCommand2.Parameters.Add(New System.Data.OleDb.OleDbParameter("nazevlekce", System.Data.OleDb.OleDbType.VarWChar, 0, "nazevlekce"))
+        Me.OleDbInsertCommand2.Parameters.Add(New System.Data.OleDb.OleDbParameter("datum", System.Data.OleDb.OleDbType.DBDate, 0, "datum"))
+        Me.AdapterLekce.InsertCommand = Me.OleDbInsertCommand2
+        Me.AdapterLekce.TableMappings.Add("Table", "lekce")
+        '
+        'FormMenu
+        '
+        Me.ClientSize = New System.Drawing.Size(915, 670)
+        Me.Name = "FormMenu"
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
+        Me.Text = "EuroWord Francouzština"
+        Me.ResumeLayout(False)
+
+    End Sub
 
 #End Region
 

@@ -92,6 +92,7 @@ Partial Public Class FormMenu
     ''' This stays False until set elsewhere in the class.
     ''' </summary>
     Private nacetl As Boolean = False
+    Private chystaneSlovo As Integer
     Private licence As licence.Licence
     ''' <summary>
     ''' The dialogs, connections and adapters declared from here are also WithEvents, so the same
