@@ -1,4 +1,4 @@
-Partial Class FormImportSetup
+Partial Class FormStavZpracovani
     Inherits System.Windows.Forms.Form
 
 	'Form overrides dispose to clean up the component list.
@@ -46,7 +46,7 @@ Partial Class FormImportSetup
 		Me.Label1.Text = "Prosím čekejte"
 		Me.Label1.TextAlign = System.Drawing.ContentAlignment.TopCenter
 		'
-		'FormImportSetup
+		'FormStavZpracovani
 		'
 		Me.AutoScaleBaseSize = New System.Drawing.Size(5, 13)
 		Me.BackColor = System.Drawing.Color.FromArgb(CType(CType(222, Byte), Integer), CType(CType(217, Byte), Integer), CType(CType(211, Byte), Integer))
@@ -54,8 +54,8 @@ Partial Class FormImportSetup
 		Me.ControlBox = False
 		Me.Controls.Add(Me.Label1)
 		Me.Controls.Add(Me.Label5)
-		Me.Name = "FormImportSetup"
-		Me.Text = "FormImportSetup"
+		Me.Name = "FormStavZpracovani"
+		Me.Text = "FormStavZpracovani"
 		Me.ResumeLayout(False)
 
 	End Sub
