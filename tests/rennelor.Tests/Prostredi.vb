@@ -2,6 +2,8 @@ Imports System.Reflection
 Imports Microsoft.Win32
 Imports Mono.Data.Sqlite
 
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Lays out a fresh program folder for a test, as the installer does, and starts the program as it starts
 ''' itself, so each test runs through the program's own code from the menu on.
