@@ -1,0 +1,258 @@
+Imports Microsoft.Win32
+Imports ChilkatZip2Lib
+
+''' <summary>
+''' The main menu: start and licence, registration, backup, restore, import, help, settings, the other forms.
+''' Each test starts from a fresh program folder as a first start of the program.
+''' </summary>
+Public Class FormMenuTests
+    Implements IDisposable
+
+    Private ReadOnly appPath As String
+    Private ReadOnly db As String
+
+    Public Sub New()
+        appPath = Prostredi.Priprav()
+        db = Path.Combine(appPath, "slovnik.mdb")
+        Dialogy.Zpravy.Clear()
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\Bramezo").DeleteValue("PCFWE", False)
+        spustil = False
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each okno As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            okno.Dispose()
+        Next
+    End Sub
+
+    ''' <summary>A zip of the folder's contents (entries relative to it), as the program's zip component writes.</summary>
+    Private Function Zip(ByVal slozka As String) As String
+        Dim cesta = slozka & ".zip"
+        Dim z As New ChilkatZip2Class
+        z.UnlockComponent("")
+        z.NewZip(cesta)
+        z.AppendFromDir = slozka
+        z.AppendFiles("*", 1)
+        z.WriteZipAndClose()
+        Return cesta
+    End Function
+
+    ''' <summary>A lesson package: its database (lekce, slovicka) and a folder of MP3s per lesson.</summary>
+    Private Function Balik(ParamArray lekce As String()) As String
+        Dim slozka = Directory.CreateDirectory(Path.Combine(appPath, "balik")).FullName
+        Prostredi.SQL(Path.Combine(slozka, "import.mdb"), "CREATE TABLE lekce (id INTEGER, cislekce TEXT, nazevlekce TEXT);" &
+            "CREATE TABLE slovicka (id INTEGER, cislekce TEXT, ang TEXT, ces TEXT, poradi TEXT, zvukang TEXT, zvukces TEXT)")
+        For Each cislo In lekce
+            Prostredi.SQL(Path.Combine(slozka, "import.mdb"), "INSERT INTO lekce VALUES (1, ?, ?)", cislo, "Lekce " & cislo)
+            Prostredi.SQL(Path.Combine(slozka, "import.mdb"), "INSERT INTO slovicka VALUES (1, ?, 'bonjour', 'dobrý den', '1', ?, ?)", cislo, cislo & "a.mp3", cislo & "c.mp3")
+            Directory.CreateDirectory(Path.Combine(slozka, cislo))
+            File.WriteAllText(Path.Combine(slozka, cislo, cislo & "a.mp3"), "ID3")
+        Next
+        Return Zip(slozka)
+    End Function
+
+    Private Sub CekejNaKonecOkna()
+        For i = 1 To 40
+            If Not Application.OpenForms.OfType(Of FormStavZpracovani).Any() Then Exit For
+            Threading.Thread.Sleep(50)
+            Application.DoEvents()
+        Next
+        Assert.Empty(Application.OpenForms.OfType(Of FormStavZpracovani))
+    End Sub
+
+    <Fact>
+    Public Sub StartNajdeProgramPocitaSpusteniAOdemkneFunkce()
+        Dim menu = Prostredi.SpustMenu()
+        Assert.Equal(appPath, ZkouseniPomalu.appPath)
+        Assert.Contains("Zbývá Vám počet spuštění 14. Prosím zaregistrujte si produkt", Dialogy.Zpravy)
+        Assert.True(menu.ButtonEditace.Enabled AndAlso menu.ButtonObednat.Enabled AndAlso menu.ButtonStresNeznal.Enabled)
+        Assert.True(menu.Visible)
+    End Sub
+
+    <Theory>
+    <InlineData("slovnik.mdb", "Program bude ukončen, doporučujeme uzavřít všechny aplikace následně restartovat počítač")>
+    <InlineData("licence.dll", "Program je poškozen. Prosím přeinstalujte ho.")>
+    <InlineData("TargetDir", "Chyba v registrech!")>
+    Public Sub StartBezCastiInstalaceSkonci(ByVal chybi As String, ByVal zprava As String)
+        If chybi = "TargetDir" Then
+            Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\RENNELOR")
+            ZkouseniPomalu.appPath = Nothing
+        Else
+            File.Delete(Path.Combine(appPath, chybi))
+        End If
+        Dim menu = Prostredi.SpustMenu()
+        Assert.Contains(zprava, Dialogy.Zpravy)
+        Assert.True(menu.IsDisposed)
+    End Sub
+
+    <Fact>
+    Public Sub PoPatnactiSpustenichZustanouFunkceZamcene()
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\Bramezo").SetValue("PCFWE", "15")
+        Dim menu = Prostredi.SpustMenu()
+        Assert.Contains("Produkt musí být zaregistrován, pro další jeho užívání.", Dialogy.Zpravy)
+        Assert.False(menu.ButtonEditace.Enabled OrElse menu.ButtonZalohovat.Enabled OrElse menu.ButtonTisk.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub RegistraceOtevreFormularALicencniServerOdmitne()
+        Dim menu = Prostredi.SpustMenu()
+        Prostredi.Klik(menu, "Registrace")
+        Dim registrace = Application.OpenForms.OfType(Of licence.FormUvodni).Single()
+        Dialogy.Odpovidej("OK")
+        registrace.Controls.OfType(Of Button).Single(Function(b) b.Text = "Registrovat").PerformClick()
+        Assert.Contains(Dialogy.Zpravy, Function(z) z.Contains("odmítnuta"))
+    End Sub
+
+    <Fact>
+    Public Sub ZalohaZabaliLekceASlovnik()
+        Dim menu = Prostredi.SpustMenu()
+        Dim zaloha = Path.Combine(appPath, "zaloha.zip")
+        Dialogy.Odpovidej(zaloha, "OK")
+        Prostredi.Klik(menu, "ButtonObnovit")
+        Assert.Equal("Záloha byla úspěšně provedena", Dialogy.Zpravy.Last())
+        Dim z As New ChilkatZip2Class
+        z.UnlockComponent("")
+        z.OpenZip(zaloha)
+        Assert.Equal(3, z.Unzip(Path.Combine(appPath, "rozbaleno")))
+        Assert.True(File.Exists(Path.Combine(appPath, "rozbaleno", "slovnik.mdb")))
+        Assert.True(File.Exists(Path.Combine(appPath, "rozbaleno", "000", "zacatek.wav")))
+        CekejNaKonecOkna()
+    End Sub
+
+    <Fact>
+    Public Sub ObnovaNahradiSlovnikALekce()
+        Dim zdroj = Path.Combine(appPath, "zaloha")
+        Directory.CreateDirectory(Path.Combine(zdroj, "007"))
+        File.WriteAllText(Path.Combine(zdroj, "007", "x.mp3"), "ID3")
+        File.Copy(db, Path.Combine(zdroj, "slovnik.mdb"))
+        Prostredi.SQL(Path.Combine(zdroj, "slovnik.mdb"), "INSERT INTO lekce (cislekce, nazevlekce) VALUES ('007', 'Obnovená')")
+        Dim menu = Prostredi.SpustMenu()
+        Dialogy.Odpovidej(Zip(zdroj), "OK")
+        Prostredi.Klik(menu, "ButtonZalohovat")
+        Assert.Equal("Slovník je úspěšně obnoven", Dialogy.Zpravy.Last())
+        Assert.Equal({"007" & vbTab & "Obnovená"}, Prostredi.Radky(db, "SELECT cislekce, nazevlekce FROM lekce"))
+        Assert.True(File.Exists(Path.Combine(appPath, "lekce", "007", "x.mp3")))
+        Assert.False(Directory.Exists(Path.Combine(appPath, "lekce", "000")))
+        CekejNaKonecOkna()
+    End Sub
+
+    <Fact>
+    Public Sub ObnovaZeZipuBezSlovnikuHlasiPoskozenySoubor()
+        Dim zdroj = Path.Combine(appPath, "zaloha")
+        Directory.CreateDirectory(Path.Combine(zdroj, "007"))
+        File.WriteAllText(Path.Combine(zdroj, "007", "x.mp3"), "ID3")
+        Dim menu = Prostredi.SpustMenu()
+        Dialogy.Odpovidej(Zip(zdroj), "OK")
+        Prostredi.Klik(menu, "ButtonZalohovat")
+        Assert.Equal("Soubor je poškozen, nebo není určen pro obnovu", Dialogy.Zpravy.Last())
+        Assert.True(File.Exists(Path.Combine(appPath, "lekce", "000", "zacatek.wav")))
+        Assert.False(Directory.Exists(Path.Combine(appPath, "lekce", "007")))
+    End Sub
+
+    <Fact>
+    Public Sub ImportPridaLekciSlovickaAZvuky()
+        Dim menu = Prostredi.SpustMenu()
+        Dialogy.Odpovidej(Balik("001"), "OK")
+        Prostredi.Klik(menu, "ButtonObednat")
+        Assert.Equal("Import dat proběhl v pořádku", Dialogy.Zpravy.Last())
+        Assert.Equal({"001" & vbTab & "Lekce 001"}, Prostredi.Radky(db, "SELECT cislekce, nazevlekce FROM lekce"))
+        Assert.Equal({"001" & vbTab & "bonjour" & vbTab & "001a.mp3" & vbTab & "Nahráno" & vbTab & "True" & vbTab & "0"},
+                     Prostredi.Radky(db, "SELECT cislekce, ang, zvukang, nahranoang, zkouset, smazat FROM slovicka"))
+        Assert.True(File.Exists(Path.Combine(appPath, "lekce", "001", "001a.mp3")))
+        CekejNaKonecOkna()
+        Assert.True(menu.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub InstalackaPreskociLekciKterouSlovnikUzMa()
+        Prostredi.SQL(db, "INSERT INTO lekce (cislekce, nazevlekce) VALUES ('001', 'Moje')")
+        Dim menu = Prostredi.SpustMenu()
+        Dialogy.Odpovidej("OK")
+        menu.instalackaKopirujeLekce(Balik("001", "002"))
+        Assert.Equal("Import dat proběhl v pořádku", Dialogy.Zpravy.Last())
+        Assert.Equal({"001" & vbTab & "Moje", "002" & vbTab & "Lekce 002"}, Prostredi.Radky(db, "SELECT cislekce, nazevlekce FROM lekce ORDER BY cislekce"))
+        Assert.Equal({"002"}, Prostredi.Radky(db, "SELECT cislekce FROM slovicka"))
+    End Sub
+
+    <Fact>
+    Public Sub PoskozenyBalikSeNeimportuje()
+        Dim slozka = Path.Combine(appPath, "balik")
+        Directory.CreateDirectory(Path.Combine(slozka, "001"))
+        File.WriteAllText(Path.Combine(slozka, "import.mdb"), "toto není databáze")
+        Dim menu = Prostredi.SpustMenu()
+        Dialogy.Odpovidej(Zip(slozka), "OK")
+        Prostredi.Klik(menu, "ButtonObednat")
+        Assert.Equal("Import nelze provést. Importovaný soubor je poškozen, nebo není určen pro import", Dialogy.Zpravy.Last())
+        Assert.Empty(Prostredi.Radky(db, "SELECT * FROM lekce"))
+        CekejNaKonecOkna()
+        Assert.True(menu.Enabled)
+    End Sub
+
+    <Fact>
+    Public Sub NapovedaOtevreTema10KliknutimIF1ATutorialSvujSoubor()
+        Dim log = Path.Combine(appPath, "winhlp32.log")
+        Environment.SetEnvironmentVariable("WINHLP32_LOG", log)
+        Dim menu = Prostredi.SpustMenu()
+        Prostredi.Klik(menu, "PictureBox1")
+        Prostredi.Udalost(menu, "PictureBox1", "HelpRequested")
+        For i = 1 To 40
+            If File.Exists(log) AndAlso File.ReadAllLines(log).Length = 2 Then Exit For
+            Threading.Thread.Sleep(50)
+        Next
+        Environment.SetEnvironmentVariable("WINHLP32_LOG", Nothing)
+        Assert.All(File.ReadAllLines(log), Sub(radek) Assert.Matches("topic 10, file .*euroword\.hlp$", radek))
+        Assert.Equal(2, File.ReadAllLines(log).Length)
+        ' Mono opens no document here (PLAN.md): the shipped file is found and refused, a missing one not found.
+        Dim chyba = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Prostredi.Klik(menu, "PictureBox2"))
+        Assert.Equal("Access denied", chyba.InnerException.Message)
+    End Sub
+
+    <Fact>
+    Public Sub NapovedaVMenuSeUloziAPriPristimStartuNacte()
+        Dim menu = Prostredi.SpustMenu()
+        menu.CheckNapoveda.Checked = True
+        Assert.Equal("True", File.ReadAllLines(Path.Combine(appPath, "napoveda.txt"), Text.Encoding.Unicode)(0))
+        menu.Dispose()
+        zobrazovatNapovedu = False
+        Dim dalsi = Prostredi.SpustMenu()
+        Assert.True(dalsi.CheckNapoveda.Checked)
+        Assert.True(zobrazovatNapovedu)
+    End Sub
+
+    <Fact>
+    Public Sub VelikostOknaSeNactePriStartuASledujeZmeny()
+        File.WriteAllLines(Path.Combine(appPath, "okno.txt"), {"1000", "700"}, Text.Encoding.Unicode)
+        Dim menu = Prostredi.SpustMenu()
+        Assert.Equal(1000, menu.Width)
+        Assert.Equal(700, Me_Height)
+        menu.Width = 1100
+        Assert.Equal(1100, Me_Width)
+    End Sub
+
+    <Theory>
+    <InlineData("ButtonTisk", GetType(FormTisk), False)>
+    <InlineData("ButtonStres", GetType(FormNastavZkouseniStres), False)>
+    <InlineData("ButtonStresNeznal", GetType(FormNastavZkouseniStres), True)>
+    <InlineData("ButtonEditace", GetType(FormEditace), False)>
+    <InlineData("ButtonCD", GetType(FormCD), False)>
+    Public Sub TlacitkoOtevreSvujFormularASkryjeMenu(ByVal tlacitko As String, ByVal formular As Type, ByVal neznal As Boolean)
+        Dim menu = Prostredi.SpustMenu()
+        zkousetNeznal = Not neznal
+        Prostredi.Klik(menu, tlacitko)
+        Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) f.GetType() Is formular AndAlso f.Visible)
+        Assert.False(menu.Visible)
+        If formular Is GetType(FormNastavZkouseniStres) Then Assert.Equal(neznal, zkousetNeznal)
+    End Sub
+
+    <Fact>
+    Public Sub ObrazkyTlacitekSeStridajiAKonecUkonciProgram()
+        Dim menu = Prostredi.SpustMenu()
+        For Each tlacitko In {"ButtonTisk", "ButtonCD", "ButtonEditace", "ButtonObednat", "ButtonObnovit", "ButtonZalohovat", "ButtonStresNeznal", "ButtonStres", "PictureBox1", "PictureBox2", "ButtonKonec", "Registrace"}
+            For Each druh In {"MouseEnter", "MouseDown", "MouseLeave"}
+                If tlacitko <> "Registrace" OrElse druh <> "MouseDown" Then Prostredi.Udalost(menu, tlacitko, druh)
+            Next
+        Next
+        Prostredi.Klik(menu, "ButtonKonec")
+        Assert.False(menu.Visible)
+    End Sub
+End Class
