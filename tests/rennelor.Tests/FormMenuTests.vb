@@ -51,6 +51,24 @@ Public Class FormMenuTests
         Return Zip(slozka)
     End Function
 
+    Private Function Je(ParamArray cesta As String()) As Boolean
+        Return File.Exists(Path.Combine({appPath}.Concat(cesta).ToArray()))
+    End Function
+
+    ''' <summary>Restores from a backup zip with lesson 007 and, if asked, a slovnik.mdb that has it.</summary>
+    Private Function Obnov(ByVal seSlovnikem As Boolean) As FormMenu
+        Dim zdroj = Directory.CreateDirectory(Path.Combine(appPath, "zaloha", "007")).Parent.FullName
+        File.WriteAllText(Path.Combine(zdroj, "007", "x.mp3"), "ID3")
+        If seSlovnikem Then
+            File.Copy(db, Path.Combine(zdroj, "slovnik.mdb"))
+            Prostredi.SQL(Path.Combine(zdroj, "slovnik.mdb"), "INSERT INTO lekce (cislekce, nazevlekce) VALUES ('007', 'Obnovená')")
+        End If
+        Dim menu = Prostredi.SpustMenu()
+        Dialogy.Odpovidej(Zip(zdroj), "OK")
+        Prostredi.Klik(menu, "ButtonZalohovat")
+        Return menu
+    End Function
+
     Private Sub CekejNaKonecOkna()
         For i = 1 To 40
             If Not Application.OpenForms.OfType(Of FormStavZpracovani).Any() Then Exit For
@@ -114,38 +132,25 @@ Public Class FormMenuTests
         z.UnlockComponent("")
         z.OpenZip(zaloha)
         Assert.Equal(3, z.Unzip(Path.Combine(appPath, "rozbaleno")))
-        Assert.True(File.Exists(Path.Combine(appPath, "rozbaleno", "slovnik.mdb")))
-        Assert.True(File.Exists(Path.Combine(appPath, "rozbaleno", "000", "zacatek.wav")))
+        Assert.True(Je("rozbaleno", "slovnik.mdb") AndAlso Je("rozbaleno", "000", "zacatek.wav"))
         CekejNaKonecOkna()
     End Sub
 
     <Fact>
     Public Sub ObnovaNahradiSlovnikALekce()
-        Dim zdroj = Path.Combine(appPath, "zaloha")
-        Directory.CreateDirectory(Path.Combine(zdroj, "007"))
-        File.WriteAllText(Path.Combine(zdroj, "007", "x.mp3"), "ID3")
-        File.Copy(db, Path.Combine(zdroj, "slovnik.mdb"))
-        Prostredi.SQL(Path.Combine(zdroj, "slovnik.mdb"), "INSERT INTO lekce (cislekce, nazevlekce) VALUES ('007', 'Obnovená')")
-        Dim menu = Prostredi.SpustMenu()
-        Dialogy.Odpovidej(Zip(zdroj), "OK")
-        Prostredi.Klik(menu, "ButtonZalohovat")
+        Obnov(True)
         Assert.Equal("Slovník je úspěšně obnoven", Dialogy.Zpravy.Last())
         Assert.Equal({"007" & vbTab & "Obnovená"}, Prostredi.Radky(db, "SELECT cislekce, nazevlekce FROM lekce"))
-        Assert.True(File.Exists(Path.Combine(appPath, "lekce", "007", "x.mp3")))
+        Assert.True(Je("lekce", "007", "x.mp3"))
         Assert.False(Directory.Exists(Path.Combine(appPath, "lekce", "000")))
         CekejNaKonecOkna()
     End Sub
 
     <Fact>
     Public Sub ObnovaZeZipuBezSlovnikuHlasiPoskozenySoubor()
-        Dim zdroj = Path.Combine(appPath, "zaloha")
-        Directory.CreateDirectory(Path.Combine(zdroj, "007"))
-        File.WriteAllText(Path.Combine(zdroj, "007", "x.mp3"), "ID3")
-        Dim menu = Prostredi.SpustMenu()
-        Dialogy.Odpovidej(Zip(zdroj), "OK")
-        Prostredi.Klik(menu, "ButtonZalohovat")
+        Obnov(False)
         Assert.Equal("Soubor je poškozen, nebo není určen pro obnovu", Dialogy.Zpravy.Last())
-        Assert.True(File.Exists(Path.Combine(appPath, "lekce", "000", "zacatek.wav")))
+        Assert.True(Je("lekce", "000", "zacatek.wav"))
         Assert.False(Directory.Exists(Path.Combine(appPath, "lekce", "007")))
     End Sub
 
@@ -158,7 +163,7 @@ Public Class FormMenuTests
         Assert.Equal({"001" & vbTab & "Lekce 001"}, Prostredi.Radky(db, "SELECT cislekce, nazevlekce FROM lekce"))
         Assert.Equal({"001" & vbTab & "bonjour" & vbTab & "001a.mp3" & vbTab & "Nahráno" & vbTab & "True" & vbTab & "0"},
                      Prostredi.Radky(db, "SELECT cislekce, ang, zvukang, nahranoang, zkouset, smazat FROM slovicka"))
-        Assert.True(File.Exists(Path.Combine(appPath, "lekce", "001", "001a.mp3")))
+        Assert.True(Je("lekce", "001", "001a.mp3"))
         CekejNaKonecOkna()
         Assert.True(menu.Enabled)
     End Sub
@@ -176,8 +181,7 @@ Public Class FormMenuTests
 
     <Fact>
     Public Sub PoskozenyBalikSeNeimportuje()
-        Dim slozka = Path.Combine(appPath, "balik")
-        Directory.CreateDirectory(Path.Combine(slozka, "001"))
+        Dim slozka = Directory.CreateDirectory(Path.Combine(appPath, "balik", "001")).Parent.FullName
         File.WriteAllText(Path.Combine(slozka, "import.mdb"), "toto není databáze")
         Dim menu = Prostredi.SpustMenu()
         Dialogy.Odpovidej(Zip(slozka), "OK")
@@ -249,7 +253,7 @@ Public Class FormMenuTests
         Dim menu = Prostredi.SpustMenu()
         For Each tlacitko In {"ButtonTisk", "ButtonCD", "ButtonEditace", "ButtonObednat", "ButtonObnovit", "ButtonZalohovat", "ButtonStresNeznal", "ButtonStres", "PictureBox1", "PictureBox2", "ButtonKonec", "Registrace"}
             For Each druh In {"MouseEnter", "MouseDown", "MouseLeave"}
-                If tlacitko <> "Registrace" OrElse druh <> "MouseDown" Then Prostredi.Udalost(menu, tlacitko, druh)
+                Prostredi.Udalost(menu, tlacitko, druh)
             Next
         Next
         Prostredi.Klik(menu, "ButtonKonec")
