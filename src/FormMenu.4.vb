@@ -71,6 +71,8 @@ Partial Public Class FormMenu
             Dim ok As Boolean = zip.UnlockComponent("YOUR_CHILKAT_UNLOCK_CODE")
             If Not ok Then
                 MsgBox(zip.LastErrorText)
+                path = ""
+                vlakno.Abort()
                 Exit Sub
             End If
 

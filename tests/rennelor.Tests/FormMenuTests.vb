@@ -193,6 +193,23 @@ Public Class FormMenuTests
     End Sub
 
     <Fact>
+    Public Sub ImportPoZkusebniDobeZipuNicNeudelaAMenuZustanePouzitelne()
+        Dim soubor = Balik("001")
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\ChilkatZip2").SetValue("FirstUnlock", "2000-01-01")
+        Try
+            Dim menu = Prostredi.SpustMenu()
+            Dialogy.Odpovidej(soubor, "OK")
+            Prostredi.Klik(menu, "ButtonObednat")
+            Assert.Contains("has expired", Dialogy.Zpravy.Last())
+            Assert.Empty(Prostredi.Radky(db, "SELECT * FROM lekce"))
+            CekejNaKonecOkna()
+            Assert.True(menu.Enabled)
+        Finally
+            Registry.LocalMachine.CreateSubKey("SOFTWARE\ChilkatZip2").DeleteValue("FirstUnlock")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub NapovedaOtevreTema10KliknutimIF1ATutorialSvujSoubor()
         Dim log = Path.Combine(appPath, "winhlp32.log")
         Environment.SetEnvironmentVariable("WINHLP32_LOG", log)
