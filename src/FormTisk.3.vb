@@ -141,6 +141,26 @@ Partial Public Class FormTisk
 
     End Sub
 
+    Private Sub toolTipTisk()
+        'Provede nastavení Tooltipů pro ovládací prvky formuláře
+        ToolTipti.AutoPopDelay = 5000
+        ToolTipti.InitialDelay = 1000
+        ToolTipti.ReshowDelay = 500
+        ToolTipti.ShowAlways = True
+        ToolTipti.SetToolTip(DataGrid, "Zaškrtněte ve sloupci Tisknout lekce, které chcete tisknout")
+        ToolTipti.SetToolTip(ButtonTisk, "Tisk do souboru (.rtf a .html)")
+        ToolTipti.SetToolTip(RadioTiskA, "Seznam slovíček s překladem")
+        ToolTipti.SetToolTip(ComboBoxPocet, "Počet sloupců seznamu (1 nebo 2)")
+        ToolTipti.SetToolTip(RadioTiskK, "Kartičky: cizí slovíčko a překlad, přeložit podél středu")
+        ToolTipti.SetToolTip(RadioButtonTest, "Test s řešením v souboru ...Reseni")
+        ToolTipti.SetToolTip(RBRozhodit, "Rozházená slova cizí věty s řešením v souboru ...Reseni")
+        ToolTipti.SetToolTip(CBZkPoc, "Počet sloupců testu (1 nebo 2)")
+        ToolTipti.SetToolTip(TBPocet, "Počet slovíček v testu")
+        ToolTipti.SetToolTip(ButtonHelp, "Nápověda")
+        ToolTipti.SetToolTip(ButtonKonec, "Konec")
+        ToolTipti.SetToolTip(ButtonMenu, "Návrat na hlavní menu")
+    End Sub
+
     Sub creatDT()
         dt = New DataTable("dt")
         Dim column As DataColumn
@@ -457,6 +477,174 @@ Partial Public Class FormTisk
         End If
     End Sub
 
+    'tlačítka Menu, Nápověda, Konec
+    Private Sub ButtonMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.Click
+        Dim menuForm As New FormMenu(ZkouseniPomalu.Me_Width, ZkouseniPomalu.Me_Height)
+        If Connection.State = ConnectionState.Open Then
+            Connection.Close()
+        End If
+
+        menuForm.Show()
+        ' Hiding instead of closing keeps FormClosed from ending the application.
+        Me.Hide()
+        Me.Finalize()
+    End Sub
+
+    Private Sub ButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHelp.Click
+        Dim varCisloHelp As Integer = 50
+        Dim varStrHelp As String = " -i  " & varCisloHelp & " " & ZkouseniPomalu.appPath & "\euroword.hlp"
+        Process.Start("winhlp32.exe", varStrHelp)
+    End Sub
+
+    Private Sub ButtonKonec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonKonec.Click
+        If Connection.State = ConnectionState.Open Then
+            Connection.Close()
+        End If
+
+        ToolTipti.Dispose()
+        Application.Exit()
+    End Sub
+
+    Private Sub FormTisk_Closed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Closed
+        If Connection.State = ConnectionState.Open Then
+            Connection.Close()
+        End If
+    End Sub
+
+    'obrázky tlačítek: 0 klid, 1 najetí myší, 2 stisk
+    Private Sub ButtonTisk_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonTisk.MouseEnter
+        ButtonTisk.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonTisk.Image = ImageListSpust.Images(1)
+    End Sub
+
+    Private Sub ButtonTisk_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonTisk.MouseDown
+        ButtonTisk.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonTisk.Image = ImageListSpust.Images(2)
+    End Sub
+
+    Private Sub ButtonTisk_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonTisk.MouseLeave
+        ButtonTisk.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonTisk.Image = ImageListSpust.Images(0)
+    End Sub
+
+    Private Sub ButtonMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
+        ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonMenu.Image = ImageListMenu.Images(1)
+    End Sub
+
+    Private Sub ButtonMenu_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
+        ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonMenu.Image = ImageListMenu.Images(2)
+    End Sub
+
+    Private Sub ButtonMenu_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
+        ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonMenu.Image = ImageListMenu.Images(0)
+    End Sub
+
+    Private Sub ButtonHelp_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHelp.MouseEnter
+        ButtonHelp.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonHelp.Image = ImageListHelp.Images(1)
+    End Sub
+
+    Private Sub ButtonHelp_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHelp.MouseDown
+        ButtonHelp.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonHelp.Image = ImageListHelp.Images(2)
+    End Sub
+
+    Private Sub ButtonHelp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHelp.MouseLeave
+        ButtonHelp.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonHelp.Image = ImageListHelp.Images(0)
+    End Sub
+
+    Private Sub ButtonKonec_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonKonec.MouseEnter
+        ButtonKonec.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonKonec.Image = ImageListKonec.Images(1)
+    End Sub
+
+    Private Sub ButtonKonec_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonKonec.MouseDown
+        ButtonKonec.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonKonec.Image = ImageListKonec.Images(2)
+    End Sub
+
+    Private Sub ButtonKonec_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonKonec.MouseLeave
+        ButtonKonec.SizeMode = PictureBoxSizeMode.StretchImage
+        ButtonKonec.Image = ImageListKonec.Images(0)
+    End Sub
+
+    ''' <summary>
+    ''' Switches the word list between one and two columns (pocetSloupcu 1 → 2 → 1) and shows image
+    ''' 0 or 2 for one or two columns; the hover images are 1 and 3.
+    ''' </summary>
+    Private Sub ComboBoxPocet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxPocet.Click
+        If pocetSloupcu = 1 Then
+            pocetSloupcu = 2
+        Else
+            pocetSloupcu = 1
+        End If
+        ComboBoxPocet.SizeMode = PictureBoxSizeMode.StretchImage
+        ComboBoxPocet.Image = ImageListRepeatS.Images((pocetSloupcu - 1) * 2)
+    End Sub
+
+    Private Sub ComboBoxPocet_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxPocet.MouseEnter
+        ComboBoxPocet.SizeMode = PictureBoxSizeMode.StretchImage
+        ComboBoxPocet.Image = ImageListRepeatS.Images((pocetSloupcu - 1) * 2 + 1)
+    End Sub
+
+    Private Sub ComboBoxPocet_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ComboBoxPocet.MouseLeave
+        ComboBoxPocet.SizeMode = PictureBoxSizeMode.StretchImage
+        ComboBoxPocet.Image = ImageListRepeatS.Images((pocetSloupcu - 1) * 2)
+    End Sub
+
+    ''' <summary>
+    ''' Same switch for the test layout (testOpak 1 → 2 → 1), with ImageListOpakovat.
+    ''' </summary>
+    Private Sub CBZkPoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBZkPoc.Click
+        If testOpak = 1 Then
+            testOpak = 2
+        Else
+            testOpak = 1
+        End If
+        CBZkPoc.SizeMode = PictureBoxSizeMode.StretchImage
+        CBZkPoc.Image = ImageListOpakovat.Images((testOpak - 1) * 2)
+    End Sub
+
+    Private Sub CBZkPoc_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBZkPoc.MouseEnter
+        CBZkPoc.SizeMode = PictureBoxSizeMode.StretchImage
+        CBZkPoc.Image = ImageListOpakovat.Images((testOpak - 1) * 2 + 1)
+    End Sub
+
+    Private Sub CBZkPoc_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBZkPoc.MouseLeave
+        CBZkPoc.SizeMode = PictureBoxSizeMode.StretchImage
+        CBZkPoc.Image = ImageListOpakovat.Images((testOpak - 1) * 2)
+    End Sub
+
+    'volby, které čte jen zvolený druh tisku
+    Private Sub RadioTiskA_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioTiskA.CheckedChanged
+        ComboBoxPocet.Enabled = RadioTiskA.Checked
+    End Sub
+
+    Private Sub RadioButtonTest_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonTest.CheckedChanged, RBRozhodit.CheckedChanged
+        GBTest.Enabled = RadioButtonTest.Checked
+        GroupBox2.Enabled = RadioButtonTest.Checked
+        GroupBoxKomen.Enabled = Not (RadioButtonTest.Checked Or RBRozhodit.Checked)
+    End Sub
+
+    'hotové listy k audio CD: appPath\cd_tisk\N.rtf se uloží do zvoleného souboru
+    Private Sub RTF_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RTF1.CheckedChanged, RTF2.CheckedChanged, RTF3.CheckedChanged, RTF4.CheckedChanged, RTF5.CheckedChanged, RTF6.CheckedChanged, RTF7.CheckedChanged, RTF8.CheckedChanged
+        Dim volba As RadioButton = sender
+        If volba.Checked Then
+            SaveFileDialog.Filter = "Text files (*.rtf)|*.rtf|All files (*.*)|*.*"
+            If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Try
+                    File.Copy(ZkouseniPomalu.appPath & "\cd_tisk\" & volba.Name.Substring(3) & ".rtf", SaveFileDialog.FileName, True)
+                Catch ex As Exception
+                    MsgBox(ex.Message)
+                End Try
+            End If
+        End If
+    End Sub
+
 #End Region
 
 #Region "Menu  - file"
@@ -633,9 +821,9 @@ Partial Public Class FormTisk
                 Dim hledat As String
                 Dim priponaP As String
 
-                ' adresar is the folder without its trailing backslash, and priponaP keeps that
-                ' backslash, so joining them rebuilds the path.
-                adresar = fName.Substring(0, fName.LastIndexOf("\"))
+                ' adresar is the folder without its last separator (\ or /), and priponaP keeps that
+                ' separator, so joining them rebuilds the path.
+                adresar = fName.Substring(0, fName.LastIndexOfAny("\/"))
                 hledat = fName.LastIndexOf(".")
                 ' Example: fName "C:\a\list.rtf" gives adresar "C:\a" and hledat 9, so priponaP is
                 ' Substring(4, 5) = "\list" and the copy goes to "C:\a\list.html".
@@ -644,6 +832,91 @@ Partial Public Class FormTisk
                 ' An existing .html file of the same name is overwritten, and the .rtf file is
                 ' kept as well.
                 File.Copy(fName, adresar & priponaP & ".html", True)
+
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
+
+        End If
+
+    End Sub
+
+    ''' <summary>
+    ''' Cards: one table row per word, the foreign word (with its comment if RadioAno) on the left
+    ''' and its translation on the right, to be cut out and folded along the middle.
+    ''' </summary>
+    Private Sub tiskKarticky()
+        Dim fName As String
+        Dim cislalekci As New Collection
+
+        SaveFileDialog.Filter = "Text files (*.rtf)|*.rtf|All files (*.*)|*.*"
+
+        If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+
+            Refresh()
+            fName = SaveFileDialog.FileName
+
+            'sestavení kolekce s vybranými lekcemi
+            For i As Integer = 0 To dt.Rows.Count - 1
+                If dt.Rows(i)("Výbrat") = True Then
+                    cislalekci.Add(dt.Rows(i)("Číslo lekce"))
+                End If
+            Next
+
+            Try
+                If File.Exists(fName) Then
+                    File.Delete(fName)
+                End If
+
+                Dim oInfoFile As StreamWriter = New StreamWriter(New FileStream(fName, FileMode.CreateNew, FileAccess.Write), System.Text.Encoding.Unicode)
+
+                oInfoFile.WriteLine("<html>")
+                oInfoFile.WriteLine("<head>")
+                oInfoFile.WriteLine("<meta http-equiv=Content-Type content=text/html; charset=unicode>")
+                oInfoFile.WriteLine(" </head>")
+                oInfoFile.WriteLine(" <BODY>")
+                For i As Integer = 1 To cislalekci.Count
+                    'nadpis lekce
+                    Dim dv As New DataView(DSLekce.Tables("lekce"))
+                    dv.RowFilter = "cislekce ='" & cislalekci(i) & "'"
+                    oInfoFile.WriteLine("<h4>" & dv(0).Item("nazevlekce") & "</h4>")
+                    oInfoFile.WriteLine("<table width=100% cellpadding=10 border=1>")
+
+                    Dim sel As String
+                    If RadioVse.Checked Then
+                        sel = "SELECT  * from slovicka where smazat='0' and zkouset=true and cislekce=? order by id"
+                    Else
+                        sel = "SELECT  * from slovicka where smazat='0' and spatne=1 and cislekce=? order by id"
+                    End If
+                    Dim cmd2 As New OleDb.OleDbCommand(sel, Connection)
+                    cmd2.Parameters.AddWithValue("cislekce", cislalekci(i))
+                    DSSlovicka.Clear()
+                    AdapterSlovicka.SelectCommand = cmd2
+                    AdapterSlovicka.Fill(DSSlovicka)
+
+                    If RadioNahodne Then
+                        zamichat(DSSlovicka)
+                    End If
+
+                    For Each radek As DataRow In DSSlovicka.Tables("slovicka").Rows
+                        oInfoFile.WriteLine("<tr> <td width=50% height=80 align=center> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 16pt;'>" & radek("ang") & "</p>")
+                        If RadioAno.Checked Then
+                            oInfoFile.WriteLine("<i>" & radek("angkomentar") & "</i>")
+                        End If
+                        oInfoFile.WriteLine("</td> <td width=50% align=center> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 16pt;'>" & radek("ces") & "</p>")
+                        If RadioAno.Checked Then
+                            oInfoFile.WriteLine("<i>" & radek("ceskomentar") & "</i>")
+                        End If
+                        oInfoFile.WriteLine("</td></tr>")
+                    Next
+
+                    oInfoFile.WriteLine("</table>")
+                Next i
+
+                oInfoFile.WriteLine("</BODY> </HTML>")
+                oInfoFile.Close()
+
+                File.Copy(fName, Path.ChangeExtension(fName, ".html"), True)
 
             Catch ex As Exception
                 MsgBox(ex.Message)

@@ -190,14 +190,14 @@ Partial Public Class FormTisk
                 fic2.Close()
 
 
-                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOf("\"))
+                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
                 Dim ko As String = nazev.LastIndexOf(".")
-                ' pripona keeps the leading backslash because the substring starts at that
-                ' backslash. For "C:\t\test.rtf", fic3 is "C:\t", ko is 9 and pripona is "\test",
+                ' pripona keeps the leading separator (\ or /) because the substring starts at that
+                ' separator. For "C:\t\test.rtf", fic3 is "C:\t", ko is 9 and pripona is "\test",
                 ' so the copy goes to "C:\t\test.html" and overwrites any existing file.
                 Dim pripona As String = nazev.Substring(fic3.Length, ko - fic3.Length)
                 System.IO.File.Copy(nazev, fic3 & pripona & ".html", True)
-                Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOf("\"))
+                Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOfAny("\/"))
                 Dim tecka As String = nazev2.LastIndexOf(".")
                 Dim zacatekJm As String = nazev2.Substring(cesta.Length, tecka - cesta.Length)
                 System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
@@ -312,11 +312,11 @@ Partial Public Class FormTisk
                 sw2.Flush()
                 sw2.Close()
 
-                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOf("\"))
+                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
                 Dim ko As String = nazev.LastIndexOf(".")
                 Dim pripona As String = nazev.Substring(fic3.Length, ko - fic3.Length)
                 System.IO.File.Copy(nazev, fic3 & pripona & ".html", True)
-                Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOf("\"))
+                Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOfAny("\/"))
                 Dim tecka As String = nazev2.LastIndexOf(".")
                 Dim zacatekJm As String = nazev2.Substring(cesta.Length, tecka - cesta.Length)
                 System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
@@ -328,6 +328,37 @@ Partial Public Class FormTisk
             Exit Sub
         End If
     End Sub
+
+    ''' <summary>
+    ''' Puts the rows of table "slovicka" into the random order that ZamichaniZaznamu gives.
+    ''' </summary>
+    Private Sub zamichat(ByVal ds As DataSet)
+        Dim tabulka As DataTable = ds.Tables("slovicka")
+        Dim puvodni As DataTable = tabulka.Copy()
+        Dim poradi As New Collection
+        ZkouseniPomalu.ZamichaniZaznamu(puvodni.Rows.Count, poradi)
+        tabulka.Clear()
+        For Each p As Integer In poradi
+            tabulka.ImportRow(puvodni.Rows(p - 1))
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Returns the sentence with its words in random order, separated by " / ".
+    ''' </summary>
+    Private Function rozlozitVetu(ByVal veta As String) As String
+        Dim slova() As String = veta.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim poradi As New Collection
+        ZkouseniPomalu.ZamichaniZaznamu(slova.Length, poradi)
+        Dim rozhozene As String = ""
+        For Each p As Integer In poradi
+            If rozhozene <> "" Then
+                rozhozene = rozhozene & " / "
+            End If
+            rozhozene = rozhozene & slova(p - 1)
+        Next
+        Return rozhozene
+    End Function
 
 
 End Class
