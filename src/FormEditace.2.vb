@@ -532,7 +532,7 @@ Partial Public Class FormEditace
         Try
             ' A lesson number below 500 marks a lesson that cannot be renamed. If the number
             ' cannot be read, the lesson is treated the same way.
-            If ComboBoxLekce.SelectedText.Substring(0, 3) < 500 Then
+            If CStr(ComboBoxLekce.SelectedItem).Substring(0, 3) < 500 Then
                 MsgBox("Lekce od RENNELOR nejdou přejmenovat", MsgBoxStyle.Information, "www.rennelor.cz")
                 Exit Sub
             End If
