@@ -217,7 +217,11 @@ Partial Public Class FormEditace
     ''' not rethrown, so the caller carries on with the rows still unsaved.
     ''' </summary>
     Private Sub Uloz()
-
+        ' A value the code writes into the grid (ButtonVse) stays proposed under Mono until its row
+        ' is left; ending the edits first lets it count as a change.
+        For Each radek As DataRow In DataSetSlovicka.Tables("slovicka").Rows
+            radek.EndEdit()
+        Next
         overeniEditace(DataSetSlovicka)
         Try
             AdapterSlovicka.Update(DataSetSlovicka)

@@ -251,11 +251,9 @@ Partial Public Class FormEditace
                 Me.AdapterLekce.SelectCommand = ComLekce
                 Me.AdapterLekce.Fill(Me.DataSetLekce)
 
-                ' Count is read once when the loop starts, so removing item 0 that many times
-                ' empties the list.
-                For i As Integer = 0 To ComboBoxLekce.Items.Count - 1
-                    ComboBoxLekce.Items.RemoveAt(0)
-                Next
+                ' Cleared at once, as the other reloads do: removing the selected item one by one
+                ' raises SelectedIndexChanged with no item selected under Mono.
+                ComboBoxLekce.Items.Clear()
 
                 NaplneniCombo()
                 GetCustomDataTableStyle()
