@@ -1,0 +1,206 @@
+Imports rennelor
+Imports Mono.Data.Sqlite
+
+''' <summary>
+''' The lesson editor (FormEditace with FormHledej and FormVytvoreniLekce), opened as the program opens it.
+''' Lessons: 001 (RENNELOR's, recorded), 500 (the user's: "chat" not recorded, "ami" recorded).
+''' </summary>
+Public Class FormEditaceTests
+    Private appPath As String
+
+    Private Function Sql(ByVal prikaz As String) As Object
+        Using spojeni As New SqliteConnection("Data Source=" & appPath & "/slovnik.mdb")
+            spojeni.Open()
+            Using p = spojeni.CreateCommand()
+                p.CommandText = prikaz
+                Return p.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    Private Function Editor(Optional ByVal lekce As Integer = 0) As FormEditace
+        appPath = Prostredi.Priprav()
+        Sql("INSERT INTO lekce (cislekce, nazevlekce, smazat, datum) VALUES ('001', 'Pozdravy', '0', '2007-01-15'), ('500', 'Moje', '0', '2008-03-01');" &
+            "INSERT INTO slovicka (ang, angkomentar, ces, ceskomentar, cislekce, nahranoang, nahranoces, poradi, smazat, zkouset, zvukang, zvukces) VALUES " &
+            "('bonjour', '', 'dobrý den', '', '001', 'Nahráno', 'Nahráno', '0011', '0', 1, '0011', '0011c')," &
+            "('chat', '', 'kočka', '', '500', 'Nenahráno', 'Nenahráno', '5001', '0', 0, '5001', '5001c')," &
+            "('ami', '', 'přítel', '', '500', 'Nahráno', 'Nahráno', '5002', '0', 0, '5002', '5002c')")
+        ' Until FormMenu is merged: what the menu sets before ButtonEditace opens the editor.
+        ZkouseniPomalu.conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "\slovnik.mdb"
+        ZkouseniPomalu.Me_Width = 915
+        ZkouseniPomalu.Me_Height = 670
+        Dim okno As New FormEditace
+        okno.Show()
+        Application.DoEvents()
+        okno.ComboBoxLekce.SelectedIndex = lekce
+        Return okno
+    End Function
+
+    <Fact>
+    Public Sub Otevreni_ukaze_lekce_slovicka_a_razeni()
+        Dim okno = Editor()
+        Assert.Equal({"Zobraz všechno", "001 - Pozdravy", "500 - Moje"}, okno.ComboBoxLekce.Items.Cast(Of String)())
+        Assert.Equal("3", okno.LabelPocet.Text)
+        Assert.False(okno.TextAng.Visible)
+        okno.ComboBoxLekce.SelectedIndex = 2
+        Assert.Equal("2", okno.LabelPocet.Text)
+        Assert.NotEqual("", okno.LabelDatum.Text)
+        Assert.True(okno.TextAng.Visible)
+        Assert.Equal("ami", okno.DataGrid.Item(0, 0))
+        okno.RadioRadCes.Checked = True
+        Assert.Equal("chat", okno.DataGrid.Item(0, 0))
+        Prostredi.Klik(okno, "CheckBoxVypnoutKomen")
+        Assert.False(okno.TextAngKom.Visible)
+        okno.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Nova_lekce_dostane_cislo_nad_500_a_je_vybrana()
+        Dim okno = Editor()
+        Dialogy.Odpovidej("Slovesa")
+        Prostredi.Klik(okno, "ButtonNovaLekce")
+        Assert.Equal("Slovesa", Sql("SELECT nazevlekce FROM lekce WHERE cislekce = '501' AND smazat = '0'"))
+        Assert.Equal("501 - Slovesa", okno.ComboBoxLekce.SelectedItem)
+        okno.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Pridej_zapise_slovicko_prazdne_a_dvojite_odmitne()
+        Dim okno = Editor(2)
+        okno.TextAng.Text = "chien"
+        okno.TextCes.Text = "pes"
+        Prostredi.Klik(okno, "ButtonPridej")
+        Assert.Equal("5003c|Nenahráno|1", Sql("SELECT zvukces || '|' || nahranoang || '|' || zkouset FROM slovicka WHERE ang = 'chien' AND cislekce = '500'"))
+        Assert.Equal("3", okno.LabelPocet.Text)
+        Dialogy.Zpravy.Clear()
+        Dialogy.Odpovidej("OK", "OK")
+        okno.TextAng.Text = "chat"
+        Prostredi.Klik(okno, "ButtonPridej")
+        okno.TextAng.Text = "chat"
+        okno.TextCes.Text = "kočka"
+        Prostredi.Klik(okno, "ButtonPridej")
+        Assert.Equal({"Musíte zadat slovíčko v cizím jazyce i jeho český překlad", "Slovíčko už v této lekci existuje nebo existovalo. Zadejte ho do jiné lekce nebo jinak např. s mezerou na konci."}, Dialogy.Zpravy)
+        Assert.Equal(3L, Sql("SELECT COUNT(*) FROM slovicka WHERE cislekce = '500'"))
+        okno.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Uprava_v_tabulce_a_oznaceni_vsech_se_ulozi()
+        Dim okno = Editor(2)
+        okno.DataGrid.CurrentCell = New DataGridCell(1, 1)
+        okno.DataGrid.Item(1, 1) = "kocour"
+        okno.DataGrid.CurrentCell = New DataGridCell(0, 1)
+        Prostredi.Klik(okno, "ButtonVse")
+        Assert.Equal("kocour", Sql("SELECT ces FROM slovicka WHERE ang = 'chat'"))
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM slovicka WHERE cislekce = '500' AND zkouset = 0"))
+        okno.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Prejmenovani_a_smazani_lekce()
+        Dim okno = Editor(2)
+        Dialogy.Odpovidej("Zvířata")
+        Prostredi.Klik(okno, "ButtonPrejmenuj")
+        Assert.Equal("Zvířata", Sql("SELECT nazevlekce FROM lekce WHERE cislekce = '500'"))
+        Assert.Equal("500 - Zvířata", okno.ComboBoxLekce.SelectedItem)
+        Dialogy.Odpovidej("Yes")
+        Prostredi.Klik(okno, "ButtonSmazLekci")
+        Assert.Equal("1", Sql("SELECT smazat FROM lekce WHERE cislekce = '500'"))
+        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM slovicka WHERE cislekce = '500' AND smazat = '0'"))
+        Assert.Equal(2, okno.ComboBoxLekce.Items.Count)
+        okno.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Lekce_RENNELOR_nejde_prejmenovat_ani_smazat()
+        Dim okno = Editor(1)
+        Dialogy.Zpravy.Clear()
+        Dialogy.Odpovidej("OK", "OK")
+        Prostredi.Klik(okno, "ButtonPrejmenuj")
+        Prostredi.Klik(okno, "ButtonSmazLekci")
+        Assert.Equal({"Lekce od RENNELOR nejdou přejmenovat", "Lekce od RENNELOR nemůžete smazat"}, Dialogy.Zpravy)
+        Assert.Equal("Pozdravy|0", Sql("SELECT nazevlekce || '|' || smazat FROM lekce WHERE cislekce = '001'"))
+        okno.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Smazani_slovicka_ozvucene_odmitne()
+        Dim okno = Editor(2)
+        okno.DataGrid.CurrentRowIndex = 0
+        Dialogy.Zpravy.Clear()
+        Dialogy.Odpovidej("OK")
+        Prostredi.Klik(okno, "ButtonSmazat")
+        Assert.Equal({"Nelze smazat, slovíčko je ozvučeno."}, Dialogy.Zpravy)
+        okno.DataGrid.CurrentRowIndex = 1
+        Prostredi.Klik(okno, "ButtonSmazat")
+        Assert.Equal("ami", Sql("SELECT group_concat(ang) FROM slovicka WHERE cislekce = '500'"))
+        okno.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Hledani_a_jdi_na_oznaci_slovicko()
+        Dim okno = Editor(2)
+        Dialogy.Odpovidej("a")
+        Prostredi.Klik(okno, "ButtonHledej")
+        Dim hledej = Application.OpenForms.OfType(Of FormHledej)().Single()
+        Assert.Equal(2, CType(hledej.Data.DataSource, DataView).Count)
+        hledej.Data.CurrentRowIndex = 1
+        Prostredi.Klik(hledej, "ButtonJdiNa")
+        ' The editor is activated again (a window manager does it; bare Xvfb has none).
+        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(okno, {EventArgs.Empty})
+        Assert.Equal(1, okno.DataGrid.CurrentRowIndex)
+        Assert.True(okno.ButtonHledej.Enabled)
+        okno.Dispose()
+    End Sub
+
+    Private Sub VOrganizaci(ByVal nazev As String, ByVal ang As String, ByVal ces As String)
+        Dim casovac As New Timer With {.Interval = 100}
+        AddHandler casovac.Tick, Sub()
+                                     Dim dialog = Application.OpenForms.OfType(Of FormVytvoreniLekce)().FirstOrDefault()
+                                     If dialog Is Nothing OrElse Not dialog.Visible Then Return
+                                     casovac.Stop()
+                                     If nazev IsNot Nothing Then dialog.TextNazev.Text = nazev
+                                     dialog.TextAng.Text = ang
+                                     dialog.TextCes.Text = ces
+                                     dialog.ButtonPridej.PerformClick()
+                                     dialog.ButtonZavrit.PerformClick()
+                                 End Sub
+        casovac.Start()
+    End Sub
+
+    <Fact>
+    Public Sub Organizace_slovicek_do_nove_i_posledni_lekce()
+        Dim okno = Editor()
+        Dialogy.Odpovidej("Yes")
+        VOrganizaci("Čísla", "un", "jeden")
+        Prostredi.Klik(okno, "ButtonNovLek")
+        Assert.Equal("Čísla", Sql("SELECT nazevlekce FROM lekce WHERE cislekce = '501'"))
+        Assert.Equal("501 - Čísla", okno.ComboBoxLekce.Items(3))
+        Dialogy.Odpovidej("No")
+        VOrganizaci(Nothing, "deux", "dva")
+        Prostredi.Klik(okno, "ButtonNovLek")
+        Assert.Equal("5011|5012", Sql("SELECT group_concat(poradi, '|') FROM slovicka WHERE cislekce = '501'"))
+        Assert.Equal("5", okno.LabelPocet.Text)
+        okno.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Napoveda_menu_konec_a_obrazky_tlacitek()
+        Dim okno = Editor(2)
+        For Each tlacitko In {"ButtonSmazat", "ButtonHledej", "ButtonNovaLekce", "ButtonPrejmenuj", "ButtonSmazLekci", "ButtonNovLek", "ButtonVse", "ButtonHelp", "ButtonMenu", "ButtonKonec", "ButtonPridej"}
+            For Each druh In {"MouseEnter", "MouseDown", "MouseLeave"}
+                Prostredi.Udalost(okno, tlacitko, druh)
+            Next
+        Next
+        Dim zaznam = Path.Combine(appPath, "winhlp32.log")
+        Environment.SetEnvironmentVariable("WINHLP32_LOG", zaznam)
+        Prostredi.Klik(okno, "ButtonHelp")
+        Threading.Thread.Sleep(500)
+        Assert.Contains("topic 40", File.ReadAllText(zaznam))
+        Prostredi.Klik(okno, "ButtonMenu")
+        Assert.False(okno.Visible)
+        Assert.True(Application.OpenForms.OfType(Of FormMenu)().Single().Visible)
+        Prostredi.Klik(okno, "ButtonKonec")
+        Assert.Empty(Application.OpenForms)
+    End Sub
+End Class
