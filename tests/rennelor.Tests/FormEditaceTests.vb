@@ -1,5 +1,4 @@
 Imports rennelor
-Imports Mono.Data.Sqlite
 
 ''' <summary>
 ''' The lesson editor (FormEditace with FormHledej and FormVytvoreniLekce), opened as the program opens it.
@@ -8,24 +7,19 @@ Imports Mono.Data.Sqlite
 Public Class FormEditaceTests
     Private appPath As String
 
-    Private Function Sql(ByVal prikaz As String) As Object
-        Using spojeni As New SqliteConnection("Data Source=" & appPath & "/slovnik.mdb")
-            spojeni.Open()
-            Using p = spojeni.CreateCommand()
-                p.CommandText = prikaz
-                Return p.ExecuteScalar()
-            End Using
-        End Using
+    Private Function Radky(ByVal dotaz As String) As List(Of String)
+        Return Prostredi.Radky(appPath & "/slovnik.mdb", dotaz)
     End Function
 
     Private Function Editor(Optional ByVal lekce As Integer = 0) As FormEditace
         appPath = Prostredi.Priprav()
-        Sql("INSERT INTO lekce (cislekce, nazevlekce, smazat, datum) VALUES ('001', 'Pozdravy', '0', '2007-01-15'), ('500', 'Moje', '0', '2008-03-01');" &
+        Prostredi.SQL(appPath & "/slovnik.mdb", "INSERT INTO lekce (cislekce, nazevlekce, smazat, datum) VALUES ('001', 'Pozdravy', '0', '2007-01-15'), ('500', 'Moje', '0', '2008-03-01');" &
             "INSERT INTO slovicka (ang, angkomentar, ces, ceskomentar, cislekce, nahranoang, nahranoces, poradi, smazat, zkouset, zvukang, zvukces) VALUES " &
             "('bonjour', '', 'dobrý den', '', '001', 'Nahráno', 'Nahráno', '0011', '0', 1, '0011', '0011c')," &
             "('chat', '', 'kočka', '', '500', 'Nenahráno', 'Nenahráno', '5001', '0', 0, '5001', '5001c')," &
             "('ami', '', 'přítel', '', '500', 'Nahráno', 'Nahráno', '5002', '0', 0, '5002', '5002c')")
         ' Until FormMenu is merged: what the menu sets before ButtonEditace opens the editor.
+        ZkouseniPomalu.appPath = appPath
         ZkouseniPomalu.conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "\slovnik.mdb"
         ZkouseniPomalu.Me_Width = 915
         ZkouseniPomalu.Me_Height = 670
@@ -59,7 +53,7 @@ Public Class FormEditaceTests
         Dim okno = Editor()
         Dialogy.Odpovidej("Slovesa")
         Prostredi.Klik(okno, "ButtonNovaLekce")
-        Assert.Equal("Slovesa", Sql("SELECT nazevlekce FROM lekce WHERE cislekce = '501' AND smazat = '0'"))
+        Assert.Equal({"Slovesa"}, Radky("SELECT nazevlekce FROM lekce WHERE cislekce = '501' AND smazat = '0'"))
         Assert.Equal("501 - Slovesa", okno.ComboBoxLekce.SelectedItem)
         okno.Dispose()
     End Sub
@@ -70,7 +64,7 @@ Public Class FormEditaceTests
         okno.TextAng.Text = "chien"
         okno.TextCes.Text = "pes"
         Prostredi.Klik(okno, "ButtonPridej")
-        Assert.Equal("5003c|Nenahráno|1", Sql("SELECT zvukces || '|' || nahranoang || '|' || zkouset FROM slovicka WHERE ang = 'chien' AND cislekce = '500'"))
+        Assert.Equal({"5003c|Nenahráno|1"}, Radky("SELECT zvukces || '|' || nahranoang || '|' || zkouset FROM slovicka WHERE ang = 'chien' AND cislekce = '500'"))
         Assert.Equal("3", okno.LabelPocet.Text)
         Dialogy.Zpravy.Clear()
         Dialogy.Odpovidej("OK", "OK")
@@ -80,7 +74,7 @@ Public Class FormEditaceTests
         okno.TextCes.Text = "kočka"
         Prostredi.Klik(okno, "ButtonPridej")
         Assert.Equal({"Musíte zadat slovíčko v cizím jazyce i jeho český překlad", "Slovíčko už v této lekci existuje nebo existovalo. Zadejte ho do jiné lekce nebo jinak např. s mezerou na konci."}, Dialogy.Zpravy)
-        Assert.Equal(3L, Sql("SELECT COUNT(*) FROM slovicka WHERE cislekce = '500'"))
+        Assert.Equal({"3"}, Radky("SELECT COUNT(*) FROM slovicka WHERE cislekce = '500'"))
         okno.Dispose()
     End Sub
 
@@ -91,8 +85,8 @@ Public Class FormEditaceTests
         okno.DataGrid.Item(1, 1) = "kocour"
         okno.DataGrid.CurrentCell = New DataGridCell(0, 1)
         Prostredi.Klik(okno, "ButtonVse")
-        Assert.Equal("kocour", Sql("SELECT ces FROM slovicka WHERE ang = 'chat'"))
-        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM slovicka WHERE cislekce = '500' AND zkouset = 0"))
+        Assert.Equal({"kocour"}, Radky("SELECT ces FROM slovicka WHERE ang = 'chat'"))
+        Assert.Equal({"0"}, Radky("SELECT COUNT(*) FROM slovicka WHERE cislekce = '500' AND zkouset = 0"))
         okno.Dispose()
     End Sub
 
@@ -101,12 +95,12 @@ Public Class FormEditaceTests
         Dim okno = Editor(2)
         Dialogy.Odpovidej("Zvířata")
         Prostredi.Klik(okno, "ButtonPrejmenuj")
-        Assert.Equal("Zvířata", Sql("SELECT nazevlekce FROM lekce WHERE cislekce = '500'"))
+        Assert.Equal({"Zvířata"}, Radky("SELECT nazevlekce FROM lekce WHERE cislekce = '500'"))
         Assert.Equal("500 - Zvířata", okno.ComboBoxLekce.SelectedItem)
         Dialogy.Odpovidej("Yes")
         Prostredi.Klik(okno, "ButtonSmazLekci")
-        Assert.Equal("1", Sql("SELECT smazat FROM lekce WHERE cislekce = '500'"))
-        Assert.Equal(0L, Sql("SELECT COUNT(*) FROM slovicka WHERE cislekce = '500' AND smazat = '0'"))
+        Assert.Equal({"1"}, Radky("SELECT smazat FROM lekce WHERE cislekce = '500'"))
+        Assert.Equal({"0"}, Radky("SELECT COUNT(*) FROM slovicka WHERE cislekce = '500' AND smazat = '0'"))
         Assert.Equal(2, okno.ComboBoxLekce.Items.Count)
         okno.Dispose()
     End Sub
@@ -119,7 +113,7 @@ Public Class FormEditaceTests
         Prostredi.Klik(okno, "ButtonPrejmenuj")
         Prostredi.Klik(okno, "ButtonSmazLekci")
         Assert.Equal({"Lekce od RENNELOR nejdou přejmenovat", "Lekce od RENNELOR nemůžete smazat"}, Dialogy.Zpravy)
-        Assert.Equal("Pozdravy|0", Sql("SELECT nazevlekce || '|' || smazat FROM lekce WHERE cislekce = '001'"))
+        Assert.Equal({"Pozdravy|0"}, Radky("SELECT nazevlekce || '|' || smazat FROM lekce WHERE cislekce = '001'"))
         okno.Dispose()
     End Sub
 
@@ -133,7 +127,7 @@ Public Class FormEditaceTests
         Assert.Equal({"Nelze smazat, slovíčko je ozvučeno."}, Dialogy.Zpravy)
         okno.DataGrid.CurrentRowIndex = 1
         Prostredi.Klik(okno, "ButtonSmazat")
-        Assert.Equal("ami", Sql("SELECT group_concat(ang) FROM slovicka WHERE cislekce = '500'"))
+        Assert.Equal({"ami"}, Radky("SELECT group_concat(ang) FROM slovicka WHERE cislekce = '500'"))
         okno.Dispose()
     End Sub
 
@@ -147,7 +141,7 @@ Public Class FormEditaceTests
         hledej.Data.CurrentRowIndex = 1
         Prostredi.Klik(hledej, "ButtonJdiNa")
         ' The editor is activated again (a window manager does it; bare Xvfb has none).
-        GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(okno, {EventArgs.Empty})
+        Prostredi.Udalost(okno, Nothing, "Activated")
         Assert.Equal(1, okno.DataGrid.CurrentRowIndex)
         Assert.True(okno.ButtonHledej.Enabled)
         okno.Dispose()
@@ -174,12 +168,12 @@ Public Class FormEditaceTests
         Dialogy.Odpovidej("Yes")
         VOrganizaci("Čísla", "un", "jeden")
         Prostredi.Klik(okno, "ButtonNovLek")
-        Assert.Equal("Čísla", Sql("SELECT nazevlekce FROM lekce WHERE cislekce = '501'"))
+        Assert.Equal({"Čísla"}, Radky("SELECT nazevlekce FROM lekce WHERE cislekce = '501'"))
         Assert.Equal("501 - Čísla", okno.ComboBoxLekce.Items(3))
         Dialogy.Odpovidej("No")
         VOrganizaci(Nothing, "deux", "dva")
         Prostredi.Klik(okno, "ButtonNovLek")
-        Assert.Equal("5011|5012", Sql("SELECT group_concat(poradi, '|') FROM slovicka WHERE cislekce = '501'"))
+        Assert.Equal({"5011|5012"}, Radky("SELECT group_concat(poradi, '|') FROM slovicka WHERE cislekce = '501'"))
         Assert.Equal("5", okno.LabelPocet.Text)
         okno.Dispose()
     End Sub
