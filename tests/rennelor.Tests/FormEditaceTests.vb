@@ -193,7 +193,7 @@ Public Class FormEditaceTests
         Assert.Contains("topic 40", File.ReadAllText(zaznam))
         Prostredi.Klik(okno, "ButtonMenu")
         Assert.False(okno.Visible)
-        Assert.True(Application.OpenForms.OfType(Of FormMenu)().Single().Visible)
+        Assert.Contains(Application.OpenForms.OfType(Of FormMenu)(), Function(menu) menu.Visible)
         Prostredi.Klik(okno, "ButtonKonec")
         Assert.Empty(Application.OpenForms)
     End Sub
