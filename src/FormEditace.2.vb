@@ -217,7 +217,11 @@ Partial Public Class FormEditace
     ''' not rethrown, so the caller carries on with the rows still unsaved.
     ''' </summary>
     Private Sub Uloz()
-
+        ' A value the code writes into the grid (ButtonVse) stays proposed under Mono until its row
+        ' is left; ending the edits first lets it count as a change.
+        For Each radek As DataRow In DataSetSlovicka.Tables("slovicka").Rows
+            radek.EndEdit()
+        Next
         overeniEditace(DataSetSlovicka)
         Try
             AdapterSlovicka.Update(DataSetSlovicka)
@@ -532,7 +536,7 @@ Partial Public Class FormEditace
         Try
             ' A lesson number below 500 marks a lesson that cannot be renamed. If the number
             ' cannot be read, the lesson is treated the same way.
-            If ComboBoxLekce.SelectedText.Substring(0, 3) < 500 Then
+            If CStr(ComboBoxLekce.SelectedItem).Substring(0, 3) < 500 Then
                 MsgBox("Lekce od RENNELOR nejdou přejmenovat", MsgBoxStyle.Information, "www.rennelor.cz")
                 Exit Sub
             End If
