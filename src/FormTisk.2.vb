@@ -202,6 +202,7 @@ Partial Public Class FormTisk
         Me.GBTest.Controls.Add(Me.RadioButtonAc)
         Me.GBTest.Controls.Add(Me.RadioButtonCA)
         Me.GBTest.Controls.Add(Me.CBZkPoc)
+        Me.GBTest.Enabled = False
         Me.GBTest.Location = New System.Drawing.Point(630, 282)
         Me.GBTest.Name = "GBTest"
         Me.GBTest.Size = New System.Drawing.Size(170, 76)
@@ -239,6 +240,7 @@ Partial Public Class FormTisk
         '
         Me.GroupBox2.Controls.Add(Me.Label1)
         Me.GroupBox2.Controls.Add(Me.TBPocet)
+        Me.GroupBox2.Enabled = False
         Me.GroupBox2.Location = New System.Drawing.Point(630, 366)
         Me.GroupBox2.Name = "GroupBox2"
         Me.GroupBox2.Size = New System.Drawing.Size(170, 50)
