@@ -420,6 +420,8 @@ Partial Public Class FormTisk
 
             RadioNahodne = True
 
+        Else
+            RadioNahodne = False
         End If
 
         Dim vybrano As Boolean

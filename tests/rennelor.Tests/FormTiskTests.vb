@@ -72,6 +72,7 @@ Public Class FormTiskTests
         okno.RadioVse.Checked = True
         Dim michane = Tiskni(okno, "Yes", "michane")
         Assert.Equal({"Zvířata", "bird", "cat", "dog", "kočka", "pes", "pták"}, michane.OrderBy(Function(s) s, StringComparer.Ordinal))
+        Assert.Equal({"Zvířata", "dog", "pes", "cat", "kočka", "bird", "pták"}, Tiskni(okno, "No", "seznam"))
         okno.Dispose()
     End Sub
 
