@@ -7,7 +7,14 @@ Imports rennelor
 ''' A print writes HTML into the chosen .rtf and copies it to .html; the tests read the words of the pages.
 ''' </summary>
 Public Class FormTiskTests
+    Implements IDisposable
     Private appPath As String
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).ToArray()
+            f.Dispose()
+        Next
+    End Sub
 
     Private Function Tisk() As FormTisk
         appPath = Prostredi.Priprav()
@@ -16,15 +23,12 @@ Public Class FormTiskTests
             "('dog', 'n.', 'pes', 'm.', '001', '0', 1, 1), ('cat', '', 'kočka', '', '001', '0', 1, 0), ('bird', '', 'pták', '', '001', '0', 1, 0)," &
             "('fish', '', 'ryba', '', '001', '0', 0, 0), ('I have a dog', '', 'Mám psa', '', '002', '0', 1, 0)," &
             "('The cat is black', '', 'Kočka je černá', '', '002', '0', 1, 0), ('sun', '', 'slunce', '', '003', '0', 0, 0)")
-        ' Until FormMenu is merged: what the menu sets before ButtonTisk opens the form.
-        ZkouseniPomalu.appPath = appPath
-        ZkouseniPomalu.conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "\slovnik.mdb"
-        ZkouseniPomalu.Me_Width = 915
-        ZkouseniPomalu.Me_Height = 670
-        Dim okno As New FormTisk
-        okno.Show()
-        Application.DoEvents()
-        Return okno
+        Return Otevri()
+    End Function
+
+    Private Function Otevri() As FormTisk
+        Prostredi.Klik(Prostredi.SpustMenu(), "ButtonTisk")
+        Return Application.OpenForms.OfType(Of FormTisk).Last()
     End Function
 
     ''' <summary>Prints with the answers given (shuffle Yes/No, file name) and returns the page's words.</summary>
@@ -54,7 +58,6 @@ Public Class FormTiskTests
         Assert.True(okno.RadioTiskA.Checked)
         Assert.False(okno.GBTest.Enabled)
         Assert.False(okno.GroupBoxAudioCD.Visible)
-        okno.Dispose()
     End Sub
 
     <Fact>
@@ -73,7 +76,6 @@ Public Class FormTiskTests
         Dim michane = Tiskni(okno, "Yes", "michane")
         Assert.Equal({"Zvířata", "bird", "cat", "dog", "kočka", "pes", "pták"}, michane.OrderBy(Function(s) s, StringComparer.Ordinal))
         Assert.Equal({"Zvířata", "dog", "pes", "cat", "kočka", "bird", "pták"}, Tiskni(okno, "No", "seznam"))
-        okno.Dispose()
     End Sub
 
     <Fact>
@@ -83,7 +85,6 @@ Public Class FormTiskTests
         okno.RadioTiskK.Checked = True
         Assert.Equal({"Zvířata", "dog", "n.", "pes", "m.", "cat", "kočka", "bird", "pták"}, Tiskni(okno, "No", "karticky"))
         Assert.Equal(3, Radku("karticky.rtf"))
-        okno.Dispose()
     End Sub
 
     <Fact>
@@ -103,7 +104,6 @@ Public Class FormTiskTests
         Assert.Equal("5", okno.TBPocet.Text)
         Assert.Equal(3, Radku("test2.rtf"))
         Assert.Equal({"Test", "pes", "dog", "kočka", "cat", "pták", "bird", "Mám psa", "I have a dog", "Kočka je černá", "The cat is black"}, Slova(Path.Combine(appPath, "test2Reseni.html")))
-        okno.Dispose()
     End Sub
 
     <Fact>
@@ -116,7 +116,6 @@ Public Class FormTiskTests
         Assert.Equal({"I", "a", "dog", "have"}, vety(2).Split({" / "}, StringSplitOptions.None).OrderBy(Function(s) s, StringComparer.Ordinal))
         Assert.Equal({"The", "black", "cat", "is"}, vety(4).Split({" / "}, StringSplitOptions.None).OrderBy(Function(s) s, StringComparer.Ordinal))
         Assert.Equal({"Věty", "Mám psa", "I have a dog", "Kočka je černá", "The cat is black"}, Slova(Path.Combine(appPath, "vetyReseni.html")))
-        okno.Dispose()
     End Sub
 
     <Fact>
@@ -137,7 +136,6 @@ Public Class FormTiskTests
         Dialogy.Odpovidej("No", Nothing)
         Prostredi.Klik(okno, "ButtonTisk")
         Assert.Empty(Directory.GetFiles(appPath, "*.htm*").Where(Function(f) Not f.EndsWith("Tutorial.htm")))
-        okno.Dispose()
     End Sub
 
     <Fact>
@@ -145,18 +143,13 @@ Public Class FormTiskTests
         appPath = Prostredi.Priprav()
         Directory.CreateDirectory(Path.Combine(appPath, "cd_tisk"))
         File.WriteAllText(Path.Combine(appPath, "cd_tisk", "5.rtf"), "{\rtf1 lekce 5}")
-        ZkouseniPomalu.appPath = appPath
-        ZkouseniPomalu.conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "\slovnik.mdb"
-        Dim okno As New FormTisk
-        okno.Show()
-        Application.DoEvents()
+        Dim okno = Otevri()
         Assert.True(okno.GroupBoxAudioCD.Visible And okno.RTF5.Visible And Not okno.RTF1.Visible)
         Assert.Equal(68, okno.GroupBoxAudioCD.Height)
         Dialogy.Odpovidej(Path.Combine(appPath, "cd5.rtf"))
         okno.RTF5.Checked = True
         Application.DoEvents()
         Assert.Equal("{\rtf1 lekce 5}", File.ReadAllText(Path.Combine(appPath, "cd5.rtf")))
-        okno.Dispose()
     End Sub
 
     <Fact>
