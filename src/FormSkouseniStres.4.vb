@@ -728,6 +728,158 @@ Partial Public Class FormSkouseniStres
 
     End Sub
 
+    Private Sub ButtonKonec_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonKonec.MouseDown
+
+        Me.ButtonKonec.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonKonec.Image = Me.ImageListKonec.Images(2)
+
+    End Sub
+
+    Private Sub ButtonKonec_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonKonec.MouseLeave
+
+        If Me.ImageListKonec.Images.Count <> 0 Then
+            Me.ButtonKonec.SizeMode = PictureBoxSizeMode.StretchImage
+            Me.ButtonKonec.Image = Me.ImageListKonec.Images(0)
+        End If
+
+    End Sub
+
+    Private Sub ButtonHelp_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHelp.MouseEnter
+
+        Me.ButtonHelp.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonHelp.Image = Me.ImageListHelp.Images(1)
+
+    End Sub
+
+    Private Sub ButtonHelp_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHelp.MouseDown
+
+        Me.ButtonHelp.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonHelp.Image = Me.ImageListHelp.Images(2)
+
+    End Sub
+
+    Private Sub ButtonHelp_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHelp.MouseLeave
+
+        Me.ButtonHelp.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonHelp.Image = Me.ImageListHelp.Images(0)
+
+    End Sub
+
+    Private Sub ButtonMenu_MouseEnter1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
+
+        Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(1)
+
+    End Sub
+
+    Private Sub ButtonMenu_MouseDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
+
+        Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(2)
+
+    End Sub
+
+    Private Sub ButtonMenu_MouseLeave1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
+
+        If Me.ImageListPredchoziMenu.Images.Count <> 0 Then
+            Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+            Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(0)
+        End If
+
+    End Sub
+
+    Private Sub ButtonVim_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonVim.MouseEnter
+
+        Me.ButtonVim.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonVim.Image = Me.ImageListVim.Images(1)
+
+    End Sub
+
+    Private Sub ButtonVim_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonVim.MouseDown
+
+        StopMP()
+        Me.ButtonVim.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonVim.Image = Me.ImageListVim.Images(2)
+
+    End Sub
+
+    Private Sub ButtonVim_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonVim.MouseLeave
+
+        Me.ButtonVim.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonVim.Image = Me.ImageListVim.Images(0)
+
+    End Sub
+
+    Private Sub ButtonNevim_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonNevim.MouseEnter
+
+        Me.ButtonNevim.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonNevim.Image = Me.ImageListNeznal.Images(1)
+
+    End Sub
+
+    Private Sub ButtonNevim_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonNevim.MouseDown
+
+        StopMP()
+        Me.ButtonNevim.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonNevim.Image = Me.ImageListNeznal.Images(2)
+
+    End Sub
+
+    Private Sub ButtonNevim_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonNevim.MouseLeave
+
+        Me.ButtonNevim.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonNevim.Image = Me.ImageListNeznal.Images(0)
+
+    End Sub
+
+    Private Sub ButtonPredchoziNeznal_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPredchoziNeznal.MouseEnter
+
+        Me.ButtonPredchoziNeznal.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonPredchoziNeznal.Image = Me.ImageListPredchozi.Images(1)
+
+    End Sub
+
+    Private Sub ButtonPredchoziNeznal_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonPredchoziNeznal.MouseDown
+
+        Me.ButtonPredchoziNeznal.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonPredchoziNeznal.Image = Me.ImageListPredchozi.Images(2)
+
+    End Sub
+
+    Private Sub ButtonPredchoziNeznal_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPredchoziNeznal.MouseLeave
+
+        Me.ButtonPredchoziNeznal.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonPredchoziNeznal.Image = Me.ImageListPredchozi.Images(0)
+
+    End Sub
+
+    Private Sub ButtonPauze_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonPauze.MouseEnter
+
+        ' Running rests on image 0 and paused on 3 (ButtonPauze_Click); hover shows 1 or 2.
+        Me.ButtonPauze.SizeMode = PictureBoxSizeMode.StretchImage
+        If Me.Timer.Enabled = True Then
+            Me.ButtonPauze.Image = Me.ImageListStop.Images(1)
+        Else
+            Me.ButtonPauze.Image = Me.ImageListStop.Images(2)
+        End If
+
+    End Sub
+
+    Private Sub ButtonHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHelp.Click
+        Dim t As Integer
+        If ZkouseniPomalu.zkousetNeznal Then
+            t = 130
+        Else
+            t = 90
+        End If
+        Dim param As String = " -i  " & t & " " & ZkouseniPomalu.appPath & "\euroword.hlp"
+        Process.Start("winhlp32.exe", param)
+    End Sub
+
+    Private Sub FormSkouseniStres_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed
+        If Connection.State = 1 Then Connection.Close()
+    End Sub
+
 #End Region
 
 End Class

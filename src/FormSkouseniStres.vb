@@ -39,7 +39,7 @@ Partial Public Class FormSkouseniStres
     ''' page cannot reach the library. The DLL is only loaded on the first call, so a missing file
     ''' raises DllNotFoundException then, not when the form opens.
     ''' </summary>
-    Private Declare Ansi Function Play Lib "mp3player.dll" Alias "PlayMP3" (ByRef src As String) As Integer
+    Private Declare Ansi Function Play Lib "mp3player.dll" Alias "PlayMP3" (ByVal src As String) As Integer
     ''' <summary>
     ''' This is bound to the same library as Play, so the same load rule applies.
     ''' </summary>
