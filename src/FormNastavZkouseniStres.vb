@@ -172,7 +172,7 @@ Public Class FormNastavZkouseniStres
         Me.TrackBarMeziSlovicky.Size = New System.Drawing.Size(200, 45)
         Me.LabelMeziSlovicky.Location = New System.Drawing.Point(224, 376)
         Me.LabelMeziSlovicky.Name = "LabelMeziSlovicky"
-        Me.LabelMeziSlovicky.Size = New System.Drawing.Size(200, 24)
+        Me.LabelMeziSlovicky.Size = New System.Drawing.Size(120, 24)
         Me.LabelMeziSlovicky.Text = "Mezi slovíčky 1,5 s"
         Me.TrackBarMeziDvojici.Location = New System.Drawing.Point(16, 424)
         Me.TrackBarMeziDvojici.Minimum = 1
@@ -182,7 +182,7 @@ Public Class FormNastavZkouseniStres
         Me.TrackBarMeziDvojici.Size = New System.Drawing.Size(200, 45)
         Me.LabelMeziDvojici.Location = New System.Drawing.Point(224, 424)
         Me.LabelMeziDvojici.Name = "LabelMeziDvojici"
-        Me.LabelMeziDvojici.Size = New System.Drawing.Size(200, 24)
+        Me.LabelMeziDvojici.Size = New System.Drawing.Size(120, 24)
         Me.LabelMeziDvojici.Text = "Mezi dvojicí 1 s"
         '
         'ButtonSpustit, ButtonMenu, ButtonKonec
