@@ -1,0 +1,219 @@
+Imports Mono.Data.Sqlite
+
+' Drill setup (FormNastavZkouseniStres) and the timed drill (FormSkouseniStres), as the program opens them.
+Public Class FormSkouseniStresTests
+    Implements IDisposable
+
+    Private appPath As String
+
+    Private Function Sql(ByVal prikaz As String) As String
+        Using spojeni As New SqliteConnection("Data Source=" & appPath & "/slovnik.mdb")
+            spojeni.Open()
+            Using c As New SqliteCommand(prikaz, spojeni)
+                Return CStr(If(c.ExecuteScalar(), ""))
+            End Using
+        End Using
+    End Function
+
+    ' spatne and kolikratspatne of one word
+    Private Function Slovo(ByVal id As Integer) As String
+        Return Sql("select spatne || ' ' || kolikratspatne from slovicka where id=" & id)
+    End Function
+
+    ' Lessons 001 mother, father (1/2), sister (1/1); 002 bread; 003 cat (1/1); 004 deleted.
+    Private Function Otevri(ByVal neznal As Boolean) As FormNastavZkouseniStres
+        appPath = Prostredi.Priprav()
+        Sql("insert into lekce (cislekce, nazevlekce, smazat) values ('001','Rodina','0'), ('002','Jídlo','0'), ('003','Zvířata','0'), ('004','Smazaná','1');" &
+            "insert into slovicka (ang, ces, cislekce, zvukang, zvukces, nahranoang, smazat, spatne, kolikratspatne) values " &
+            "('mother','matka','001','a1','c1','Nahráno','0',0,0), ('father','otec','001','a2','c2','Nahráno','0',1,2), ('sister','sestra','001','a3','c3','Nahráno','0',1,1)," &
+            "('bread','chléb','002','a4','c4','Nahráno','0',0,0), ('cat','kočka','003','a5','c5','Nahráno','0',1,1)")
+        ' What the menu's start and its ButtonStres / ButtonStresNeznal set before the setup form opens.
+        ZkouseniPomalu.appPath = appPath
+        ZkouseniPomalu.conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "\slovnik.mdb"
+        ZkouseniPomalu.zkousetNeznal = neznal
+        Dim f As New FormNastavZkouseniStres
+        f.Show()
+        Return f
+    End Function
+
+    ' Picks the lessons (list indexes) in order and starts; the drill's own timer is stopped so the test ticks it.
+    Private Function Spust(ByVal nastav As FormNastavZkouseniStres, ByVal ParamArray lekce As Integer()) As FormSkouseniStres
+        For Each i In lekce
+            nastav.ListLekce.SetItemChecked(i, True)
+        Next
+        nastav.CheckBoxPostupne.Checked = True
+        Prostredi.Klik(nastav, "ButtonSpustit")
+        Dim stres = Application.OpenForms.OfType(Of FormSkouseniStres).Last()
+        stres.Timer.Stop()
+        Return stres
+    End Function
+
+    Private Sub Cekej(ByVal podminka As Func(Of Boolean))
+        Dim konec = Now.AddSeconds(10)
+        Do Until podminka() OrElse Now > konec
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(o) TypeOf o Is FormSkouseniStres OrElse TypeOf o Is FormNastavZkouseniStres).ToArray()
+            f.Dispose()
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub KonecUloziPoziciAZavre()
+        Dim stres = Spust(Otevri(False), 0)
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Prostredi.Klik(stres, "ButtonKonec")
+        Assert.Equal("1", Sql("select count(*) from savestres where id=1"))
+        Assert.False(stres.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub NastaveniOtevreZkouseniSVybranymiLekcemi()
+        Dim nastav = Otevri(False)
+        Assert.Equal(3, nastav.ListLekce.Items.Count)
+        nastav.RadioCeskyCizi.Checked = True
+        nastav.TrackBarMeziSlovicky.Value = 4
+        Dim stres = Spust(nastav, 0, 2)
+        Assert.False(nastav.Visible)
+        Assert.Equal("0 / 4", stres.LabelPocet.Text)
+        Assert.Equal("2 s", stres.LabelMeziSlovicky.Text)
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Assert.Equal("matka", stres.LabelText.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NeznalZkousiJenSpatnaSlovicka()
+        Assert.Equal("0 / 2", Spust(Otevri(True), 0, 1).LabelPocet.Text)
+    End Sub
+
+    <Fact>
+    Public Sub BezLekceHlasiZpravuAZustane()
+        Dim nastav = Otevri(False)
+        Dim pred = Application.OpenForms.OfType(Of FormSkouseniStres).Count()
+        Dialogy.Zpravy.Clear()
+        Dialogy.Odpovidej("OK")
+        Prostredi.Klik(nastav, "ButtonSpustit")
+        Assert.Equal({"Nevybrali jste žádné slovíčka. Vyberte je znovu."}, Dialogy.Zpravy)
+        Assert.Equal(pred, Application.OpenForms.OfType(Of FormSkouseniStres).Count())
+        Assert.True(nastav.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub ZkouseniNaCasAzKonci()
+        Dim stres = Spust(Otevri(False), 1, 2)
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Assert.Equal("bread", stres.LabelText.Text)
+        Assert.Equal("1 / 2", stres.LabelPocet.Text)
+        Prostredi.Klik(stres, "ButtonVim")
+        Assert.Equal("chléb", stres.LabelCes.Text)
+        Assert.Equal("0 0", Slovo(4))
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Prostredi.Klik(stres, "ButtonPredchoziNeznal")
+        Assert.Equal("1 2", Slovo(4))
+        Dialogy.Zpravy.Clear()
+        Dialogy.Odpovidej("OK")
+        Prostredi.Klik(stres, "ButtonNevim")
+        Assert.Equal("1 2", Slovo(5))
+        Cekej(Function() Dialogy.Zpravy.Count > 0)
+        Assert.StartsWith("Zkoušení vybraných slovíček je u konce.", Dialogy.Zpravy.Single())
+        Assert.True(Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last().Visible)
+    End Sub
+
+    <Fact>
+    Public Sub PauzaSlideryASkryvaniTextu()
+        Dim nastav = Otevri(False)
+        nastav.CheckBoxOzvucene.Checked = True
+        Dim stres = Spust(nastav, 0)
+        Prostredi.Klik(stres, "ButtonPauze")
+        Assert.True(stres.Timer.Enabled)
+        Prostredi.Klik(stres, "ButtonPauze")
+        Assert.False(stres.Timer.Enabled)
+        stres.TrackBarMeziDvojici.Value = 7
+        Prostredi.Udalost(stres, "TrackBarMeziDvojici", "Scroll")
+        Assert.Equal(3.5, ZkouseniPomalu.meziDvojici)
+        Assert.Equal("3.5 s", stres.LabelMeziDvojici.Text.Replace(",", "."))
+        Prostredi.Klik(stres, "CheckBoxZkrytTextAng")
+        Assert.False(stres.LabelText.Visible)
+        Prostredi.Klik(stres, "CheckBoxZkrytKomAng")
+        Assert.True(stres.LabelKomen.Visible)
+    End Sub
+
+    <Fact>
+    Public Sub NeznalVimSnizujeAzOdznaci()
+        Dim stres = Spust(Otevri(True), 0)
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Prostredi.Klik(stres, "ButtonVim")
+        Assert.Equal("1 1", Slovo(2))
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Prostredi.Klik(stres, "ButtonVim")
+        Assert.Equal("0 0", Slovo(3))
+    End Sub
+
+    <Fact>
+    Public Sub NeodpovezeneSlovickoJeSpatne()
+        Dim stres = Spust(Otevri(False), 0)
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Prostredi.Udalost(stres, "TimerMeziSlovicky", "Tick")
+        Assert.Equal("1 2", Slovo(1))
+        Assert.Equal("matka", stres.LabelCes.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ZvukSlovickaSePrehraje()
+        Dim stres = Spust(Otevri(False), 0)
+        Directory.CreateDirectory(appPath & "/lekce/001")
+        File.WriteAllBytes(appPath & "/lekce/001/a1.mp3", New Byte(1599) {})
+        File.WriteAllBytes(appPath & "/lekce/001/c1.mp3", New Byte(3199) {})
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Assert.Equal(1500 + 100, stres.TimerMeziSlovicky.Interval)
+    End Sub
+
+    <Fact>
+    Public Sub UlozeniPoziceAPokracovani()
+        Dim stres = Spust(Otevri(True), 0, 2)
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Prostredi.Udalost(stres, "Timer", "Tick")
+        Assert.Equal("sister", stres.LabelText.Text)
+        Prostredi.Klik(stres, "ButtonMenu")
+        Assert.Equal("3", Sql("select group_concat(id) from savestresneznal"))
+        Assert.Equal("0", Sql("select count(*) from savestres"))
+        Dim nastav = Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last()
+        Assert.True(nastav.Visible)
+        nastav.CheckBoxPosledniPozice.Checked = True
+        Dim znovu = Spust(nastav)
+        Prostredi.Udalost(znovu, "Timer", "Tick")
+        Assert.Equal("sister", znovu.LabelText.Text)
+    End Sub
+
+    <Fact>
+    Public Sub NapovedaMenuAObrazky()
+        Dim nastav = Otevri(False)
+        Dim stres = Spust(nastav, 0)
+        For Each tlacitko In {"ButtonVim", "ButtonNevim", "ButtonPredchoziNeznal", "ButtonMenu", "ButtonHelp", "ButtonKonec", "ButtonHlavniMenu"}
+            For Each druh In {"MouseEnter", "MouseDown", "MouseLeave"}
+                Prostredi.Udalost(stres, tlacitko, druh)
+            Next
+            If tlacitko <> "ButtonHlavniMenu" Then Assert.Equal(PictureBoxSizeMode.StretchImage, CType(stres.Controls(tlacitko), PictureBox).SizeMode)
+        Next
+        Prostredi.Udalost(stres, "ButtonPauze", "MouseEnter")
+        Assert.Equal(PictureBoxSizeMode.StretchImage, stres.ButtonPauze.SizeMode)
+
+        Dim zaznam = Path.Combine(appPath, "winhlp32.log")
+        Environment.SetEnvironmentVariable("WINHLP32_LOG", zaznam)
+        Prostredi.Klik(stres, "ButtonHelp")
+        Cekej(Function() File.Exists(zaznam))
+        Assert.StartsWith("winhlp32: topic 90, file", File.ReadAllText(zaznam))
+
+        Dim menu = Application.OpenForms.OfType(Of FormMenu).Count()
+        Prostredi.Klik(stres, "ButtonHlavniMenu")
+        Assert.Equal("1", Sql("select count(*) from savestres where id=1"))
+        Assert.False(stres.Visible)
+        Prostredi.Klik(nastav, "ButtonMenu")
+        Assert.Equal(menu + 2, Application.OpenForms.OfType(Of FormMenu).Count())
+    End Sub
+
+End Class
