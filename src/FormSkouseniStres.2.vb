@@ -156,7 +156,6 @@ Partial Public Class FormSkouseniStres
         Me.Label3.Location = New System.Drawing.Point(24, 144)
         Me.Label3.Size = New System.Drawing.Size(80, 24)
         Me.Label3.Name = "Label3"
-        Me.Label3.Text = "Komentář:"
         Me.LabelKomen.Location = New System.Drawing.Point(104, 144)
         Me.LabelKomen.Size = New System.Drawing.Size(520, 24)
         Me.LabelKomen.Name = "LabelKomen"
@@ -167,7 +166,6 @@ Partial Public Class FormSkouseniStres
         Me.Label7.Location = New System.Drawing.Point(24, 248)
         Me.Label7.Size = New System.Drawing.Size(80, 24)
         Me.Label7.Name = "Label7"
-        Me.Label7.Text = "Komentář:"
         Me.LabelCesKom.Location = New System.Drawing.Point(104, 248)
         Me.LabelCesKom.Size = New System.Drawing.Size(520, 24)
         Me.LabelCesKom.Name = "LabelCesKom"

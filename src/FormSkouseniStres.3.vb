@@ -192,7 +192,7 @@ Partial Public Class FormSkouseniStres
             LabelPocet.Text = "0 / " & CStr(pocetZaznamu)
         Else
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
-            Me.Finalize()
+            Me.Enabled = False
             ButtonMenu.Enabled = True
         End If
     End Sub

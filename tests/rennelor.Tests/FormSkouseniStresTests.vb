@@ -91,6 +91,15 @@ Public Class FormSkouseniStresTests
     End Sub
 
     <Fact>
+    Public Sub NeznalBezSpatnychSlovHlasiZpravu()
+        Dialogy.Zpravy.Clear()
+        Dialogy.Odpovidej("OK")
+        Dim stres = Spust(Otevri(True), 1)
+        Assert.Equal({"Nevybrali jste žádné slovíčka. Vyberte je znovu."}, Dialogy.Zpravy)
+        Assert.False(stres.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub BezLekceHlasiZpravuAZustane()
         Dim nastav = Otevri(False)
         Dim pred = Application.OpenForms.OfType(Of FormSkouseniStres).Count()
