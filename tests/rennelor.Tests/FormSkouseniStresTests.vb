@@ -1,18 +1,11 @@
-Imports Mono.Data.Sqlite
-
 ' Drill setup (FormNastavZkouseniStres) and the timed drill (FormSkouseniStres), as the program opens them.
 Public Class FormSkouseniStresTests
     Implements IDisposable
 
     Private appPath As String
 
-    Private Function Sql(ByVal prikaz As String) As String
-        Using spojeni As New SqliteConnection("Data Source=" & appPath & "/slovnik.mdb")
-            spojeni.Open()
-            Using c As New SqliteCommand(prikaz, spojeni)
-                Return CStr(If(c.ExecuteScalar(), ""))
-            End Using
-        End Using
+    Private Function Sql(ByVal dotaz As String) As String
+        Return String.Join(",", Prostredi.Radky(appPath & "/slovnik.mdb", dotaz))
     End Function
 
     ' spatne and kolikratspatne of one word
@@ -23,11 +16,11 @@ Public Class FormSkouseniStresTests
     ' Lessons 001 mother, father (1/2), sister (1/1); 002 bread; 003 cat (1/1); 004 deleted.
     Private Function Otevri(ByVal neznal As Boolean) As FormNastavZkouseniStres
         appPath = Prostredi.Priprav()
-        Sql("insert into lekce (cislekce, nazevlekce, smazat) values ('001','Rodina','0'), ('002','Jídlo','0'), ('003','Zvířata','0'), ('004','Smazaná','1');" &
+        Prostredi.SQL(appPath & "/slovnik.mdb", "insert into lekce (cislekce, nazevlekce, smazat) values ('001','Rodina','0'), ('002','Jídlo','0'), ('003','Zvířata','0'), ('004','Smazaná','1');" &
             "insert into slovicka (ang, ces, cislekce, zvukang, zvukces, nahranoang, smazat, spatne, kolikratspatne) values " &
             "('mother','matka','001','a1','c1','Nahráno','0',0,0), ('father','otec','001','a2','c2','Nahráno','0',1,2), ('sister','sestra','001','a3','c3','Nahráno','0',1,1)," &
             "('bread','chléb','002','a4','c4','Nahráno','0',0,0), ('cat','kočka','003','a5','c5','Nahráno','0',1,1)")
-        ' What the menu's start and its ButtonStres / ButtonStresNeznal set before the setup form opens.
+        ' Until FormMenu is merged: what the menu's start and its ButtonStres / ButtonStresNeznal set.
         ZkouseniPomalu.appPath = appPath
         ZkouseniPomalu.conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "\slovnik.mdb"
         ZkouseniPomalu.zkousetNeznal = neznal
@@ -36,7 +29,7 @@ Public Class FormSkouseniStresTests
         Return f
     End Function
 
-    ' Picks the lessons (list indexes) in order and starts; the drill's own timer is stopped so the test ticks it.
+    ' Picks the lessons (list indexes) in order and starts; the drill's timer is held so the test lets it tick.
     Private Function Spust(ByVal nastav As FormNastavZkouseniStres, ByVal ParamArray lekce As Integer()) As FormSkouseniStres
         For Each i In lekce
             nastav.ListLekce.SetItemChecked(i, True)
@@ -47,6 +40,16 @@ Public Class FormSkouseniStresTests
         stres.Timer.Stop()
         Return stres
     End Function
+
+    ' Lets one of the drill's timers fire once.
+    Private Sub Tik(ByVal casovac As Timer, ByVal stres As FormSkouseniStres)
+        Dim pred = stres.LabelPocet.Text & stres.LabelCes.Text
+        casovac.Interval = 1
+        casovac.Start()
+        Cekej(Function() stres.LabelPocet.Text & stres.LabelCes.Text <> pred)
+        stres.Timer.Stop()
+        stres.TimerMeziSlovicky.Stop()
+    End Sub
 
     Private Sub Cekej(ByVal podminka As Func(Of Boolean))
         Dim konec = Now.AddSeconds(10)
@@ -65,7 +68,7 @@ Public Class FormSkouseniStresTests
     <Fact>
     Public Sub KonecUloziPoziciAZavre()
         Dim stres = Spust(Otevri(False), 0)
-        Prostredi.Udalost(stres, "Timer", "Tick")
+        Tik(stres.Timer, stres)
         Prostredi.Klik(stres, "ButtonKonec")
         Assert.Equal("1", Sql("select count(*) from savestres where id=1"))
         Assert.False(stres.Visible)
@@ -81,7 +84,7 @@ Public Class FormSkouseniStresTests
         Assert.False(nastav.Visible)
         Assert.Equal("0 / 4", stres.LabelPocet.Text)
         Assert.Equal("2 s", stres.LabelMeziSlovicky.Text)
-        Prostredi.Udalost(stres, "Timer", "Tick")
+        Tik(stres.Timer, stres)
         Assert.Equal("matka", stres.LabelText.Text)
     End Sub
 
@@ -114,13 +117,13 @@ Public Class FormSkouseniStresTests
     <Fact>
     Public Sub ZkouseniNaCasAzKonci()
         Dim stres = Spust(Otevri(False), 1, 2)
-        Prostredi.Udalost(stres, "Timer", "Tick")
+        Tik(stres.Timer, stres)
         Assert.Equal("bread", stres.LabelText.Text)
         Assert.Equal("1 / 2", stres.LabelPocet.Text)
         Prostredi.Klik(stres, "ButtonVim")
         Assert.Equal("chléb", stres.LabelCes.Text)
         Assert.Equal("0 0", Slovo(4))
-        Prostredi.Udalost(stres, "Timer", "Tick")
+        Tik(stres.Timer, stres)
         Prostredi.Klik(stres, "ButtonPredchoziNeznal")
         Assert.Equal("1 2", Slovo(4))
         Dialogy.Zpravy.Clear()
@@ -154,10 +157,10 @@ Public Class FormSkouseniStresTests
     <Fact>
     Public Sub NeznalVimSnizujeAzOdznaci()
         Dim stres = Spust(Otevri(True), 0)
-        Prostredi.Udalost(stres, "Timer", "Tick")
+        Tik(stres.Timer, stres)
         Prostredi.Klik(stres, "ButtonVim")
         Assert.Equal("1 1", Slovo(2))
-        Prostredi.Udalost(stres, "Timer", "Tick")
+        Tik(stres.Timer, stres)
         Prostredi.Klik(stres, "ButtonVim")
         Assert.Equal("0 0", Slovo(3))
     End Sub
@@ -165,8 +168,8 @@ Public Class FormSkouseniStresTests
     <Fact>
     Public Sub NeodpovezeneSlovickoJeSpatne()
         Dim stres = Spust(Otevri(False), 0)
-        Prostredi.Udalost(stres, "Timer", "Tick")
-        Prostredi.Udalost(stres, "TimerMeziSlovicky", "Tick")
+        Tik(stres.Timer, stres)
+        Tik(stres.TimerMeziSlovicky, stres)
         Assert.Equal("1 2", Slovo(1))
         Assert.Equal("matka", stres.LabelCes.Text)
     End Sub
@@ -177,15 +180,15 @@ Public Class FormSkouseniStresTests
         Directory.CreateDirectory(appPath & "/lekce/001")
         File.WriteAllBytes(appPath & "/lekce/001/a1.mp3", New Byte(1599) {})
         File.WriteAllBytes(appPath & "/lekce/001/c1.mp3", New Byte(3199) {})
-        Prostredi.Udalost(stres, "Timer", "Tick")
+        Tik(stres.Timer, stres)
         Assert.Equal(1500 + 100, stres.TimerMeziSlovicky.Interval)
     End Sub
 
     <Fact>
     Public Sub UlozeniPoziceAPokracovani()
         Dim stres = Spust(Otevri(True), 0, 2)
-        Prostredi.Udalost(stres, "Timer", "Tick")
-        Prostredi.Udalost(stres, "Timer", "Tick")
+        Tik(stres.Timer, stres)
+        Tik(stres.Timer, stres)
         Assert.Equal("sister", stres.LabelText.Text)
         Prostredi.Klik(stres, "ButtonMenu")
         Assert.Equal("3", Sql("select group_concat(id) from savestresneznal"))
@@ -194,7 +197,7 @@ Public Class FormSkouseniStresTests
         Assert.True(nastav.Visible)
         nastav.CheckBoxPosledniPozice.Checked = True
         Dim znovu = Spust(nastav)
-        Prostredi.Udalost(znovu, "Timer", "Tick")
+        Tik(znovu.Timer, znovu)
         Assert.Equal("sister", znovu.LabelText.Text)
     End Sub
 
