@@ -60,7 +60,7 @@ Public Class FormSkouseniStresTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        For Each f In Application.OpenForms.Cast(Of Form).Where(Function(o) TypeOf o Is FormSkouseniStres OrElse TypeOf o Is FormNastavZkouseniStres).ToArray()
+        For Each f In Application.OpenForms.Cast(Of Form).ToArray()
             f.Dispose()
         Next
     End Sub
