@@ -20,13 +20,8 @@ Public Class FormSkouseniStresTests
             "insert into slovicka (ang, ces, cislekce, zvukang, zvukces, nahranoang, smazat, spatne, kolikratspatne) values " &
             "('mother','matka','001','a1','c1','Nahráno','0',0,0), ('father','otec','001','a2','c2','Nahráno','0',1,2), ('sister','sestra','001','a3','c3','Nahráno','0',1,1)," &
             "('bread','chléb','002','a4','c4','Nahráno','0',0,0), ('cat','kočka','003','a5','c5','Nahráno','0',1,1)")
-        ' Until FormMenu is merged: what the menu's start and its ButtonStres / ButtonStresNeznal set.
-        ZkouseniPomalu.appPath = appPath
-        ZkouseniPomalu.conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "\slovnik.mdb"
-        ZkouseniPomalu.zkousetNeznal = neznal
-        Dim f As New FormNastavZkouseniStres
-        f.Show()
-        Return f
+        Prostredi.Klik(Prostredi.SpustMenu(), If(neznal, "ButtonStresNeznal", "ButtonStres"))
+        Return Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last()
     End Function
 
     ' Picks the lessons (list indexes) in order and starts; the drill's timer is held so the test lets it tick.
