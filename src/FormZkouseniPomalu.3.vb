@@ -256,6 +256,10 @@ Partial Public Class FormZkouseniPomalu
         StopMP()
     End Sub
 
+    'kolikate kliknuti na LabelText (g) a LabelCes (h) a kurziva po kliknuti pravym tlacitkem
+    Private g, h As Integer
+    Private kurzivaLabelText, kurzivaLabelCes As Boolean
+
 #Region "Semslichatukliky"
     ''' <summary>
     ''' A left click moves g on by one, and g Mod 4 picks the size: 14, 16, 20 or 26 pt, bold

@@ -11,7 +11,6 @@ Partial Public Class FormZkouseniUceni
     ''' m and p hold the italic state that a right click flips for LabelOtazka and LabelOdpoved.
     ''' </summary>
     Private p, m As Boolean
-    Private Declare Function StopMP Lib "mp3player.dll" Alias "StopMP3" () As Integer
 
 #Region "Kliknuti na tlacitko zenikliku -> ukonceni formulare, tlacitko konec, Load"
     ''' <summary>
@@ -166,7 +165,7 @@ Partial Public Class FormZkouseniUceni
         Connection.ConnectionString = ZkouseniPomalu.conStr
 
         If ZkouseniPomalu.nacistPosledniPozici = False Then
-            cmdText = "SELECT  * from slovicka where smazat='0' and spatne=1 and("
+            cmdText = "SELECT  * from slovicka where smazat='0' and spatne=1 and ("
             If ZkouseniPomalu.zkousetOzvucene = True Then 'bud zkousim ozvucene slovicka, pokud je zatrzeno, tak se nacitaji slovicka bez ohledu na to, zda jsou ozvucena. 
                 cmdText = cmdText.Substring(0, cmdText.Length - 1) + "nahranoang='Nahráno' and ("
             End If
@@ -341,9 +340,9 @@ Partial Public Class FormZkouseniUceni
     Private Sub ButtonMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.Click
         'Ulozeni pozice a navrat na vyber lekci.
         If ZkouseniPomalu.zkousetNeznal = True Then
-            Call ulozeniSave("savestresneznal")
+            Call ulozeniSave("saveuceni")
         Else
-            Call ulozeniSave("savestres")
+            Call ulozeniSave("saveuceni")
         End If
 
         Dim form As New FormNastavZkouseniStres

@@ -3,11 +3,6 @@ Imports System.Runtime.InteropServices
 Partial Public Class FormZkouseniUceni
     Inherits System.Windows.Forms.Form
 
-    '<=== mp3 ===>
-    Private Declare Function Play Lib "mp3player.dll" Alias "PlayMP3" (ByVal src As String) As Integer
-    Private Declare Function StopMP Lib "mp3player.dll" Alias "StopMP3" () As Integer
-    '<=== mp3 ===>
-
     ''' <summary>
     ''' Replays the current word from its question. It reads the sound ids again because the
     ''' navigation buttons do not set them.

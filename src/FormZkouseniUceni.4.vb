@@ -173,12 +173,12 @@ Partial Public Class FormZkouseniUceni
         ' Trackbar steps are half seconds. Value 3 gives 1.5 s, which the tick handler turns into
         ' 1500 ms.
         ZkouseniPomalu.meziSlovicky = TrackBarMeziSlovicky.Value * 0.5
-        Label3.Text = ZkouseniPomalu.meziSlovicky & " s"
+        LabelMeziSlovicky.Text = ZkouseniPomalu.meziSlovicky & " s"
     End Sub
 
     Private Sub TrackBarMeziDvojici_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarMeziDvojici.Scroll
         ZkouseniPomalu.meziDvojici = TrackBarMeziDvojici.Value * 0.5
-        Label1.Text = ZkouseniPomalu.meziDvojici & " s"
+        LabelMeziDvojici.Text = ZkouseniPomalu.meziDvojici & " s"
     End Sub
 
     Private Sub CheckBoxOtazkaZvuk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOtazkaZvuk.Click
@@ -220,9 +220,9 @@ Partial Public Class FormZkouseniUceni
 
     Private Sub ButtonHlavniMenu_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.Click
         If ZkouseniPomalu.zkousetNeznal = True Then
-            ulozeniSave("savestresneznal")
+            ulozeniSave("saveuceni")
         Else
-            ulozeniSave("savestres")
+            ulozeniSave("saveuceni")
         End If
 
         Dim formMenu As New FormMenu(ZkouseniPomalu.Me_Width, ZkouseniPomalu.Me_Height)

@@ -5,8 +5,6 @@ Imports System.Diagnostics
 Partial Public Class FormZkouseniPomalu
     Inherits System.Windows.Forms.Form
 
-    Private i As Boolean
-
     Private Sub ButtonHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHelp.Click
         Dim t As Integer
         Dim t1 As Integer
