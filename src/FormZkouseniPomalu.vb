@@ -54,9 +54,10 @@ Partial Public Class FormZkouseniPomalu
                        Alias "StopMP3" () As Integer
 
     'promenne potrebne na nahravani
+    ' lpstrReturnString as LPStr: the callers pass Nothing, which Mono cannot marshal as a VB ByVal String.
     Private Declare Function mciSendString& Lib "winmm.dll" Alias _
                            "mciSendStringA" (ByVal lpstrCommand As String, _
-                           ByVal lpstrReturnString As String, _
+                           <MarshalAs(UnmanagedType.LPStr)> ByVal lpstrReturnString As String, _
                            ByVal uReturnLength&, ByVal hwndCallback&)
 
     Friend WithEvents TimerDialog As System.Windows.Forms.Timer
