@@ -26,7 +26,7 @@ Public Class FormZkouseniTests
         ' What the menu and FormNastavZkouseniStres set before a drill opens.
         ZkouseniPomalu.appPath = appPath
         ZkouseniPomalu.conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "\slovnik.mdb"
-        ZkouseniPomalu.diskName = appPath
+        ZkouseniPomalu.diskName = appPath.Substring(0, 1) & ":"
         ZkouseniPomalu.Me_Width = 915
         ZkouseniPomalu.Me_Height = 670
         ZkouseniPomalu.vybralLekce.Clear()
@@ -60,9 +60,11 @@ Public Class FormZkouseniTests
     End Sub
 
     Private Sub Nahraj(ByVal okno As Form, ByVal nahrat As String, ByVal prehrat As String, ByVal nahrano As Timer)
+        Dim zvuk = ZkouseniPomalu.diskName & "/sound.wav"
+        File.Delete(zvuk)
         Prostredi.Klik(okno, nahrat)
         Prostredi.Klik(okno, nahrat)
-        Assert.True(File.Exists(appPath & "/sound.wav"))
+        Assert.True(File.Exists(zvuk))
         Prostredi.Klik(okno, prehrat)
         Assert.True(nahrano.Enabled)
     End Sub
