@@ -141,7 +141,7 @@ Partial Public Class FormMenu
         Me.ClientSize = New System.Drawing.Size(915, 670)
         Me.Name = "FormMenu"
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = "EuroWord Francouzština"
+        Me.Text = "rennelor"
         Me.ResumeLayout(False)
 
     End Sub
