@@ -369,9 +369,9 @@ SkocUmisteniKtedyPokracovat:
 
         Dim namedDV As DataView
         namedDV = DSLekce.Tables("lekce").DefaultView
-        ' The filter value is not quoted, so the comparison is numeric. The filter stays set on
+        ' The filter value is quoted, so the comparison is on text. The filter stays set on
         ' the shared DefaultView after this function returns.
-        namedDV.RowFilter = "cislekce = " & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce")
+        namedDV.RowFilter = "cislekce = '" & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "'"
         Dim nazevSouboru As String
         Try
             ' If no lesson row matches, the exception is ignored and nazevSouboru stays empty. The

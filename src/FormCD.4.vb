@@ -365,7 +365,7 @@ Partial Public Class FormCD
 
         Dim rowsLek As DataView = DSLekce.Tables("lekce").DefaultView
         ' Looks up the lesson name by the lesson number of the first word row.
-        rowsLek.RowFilter = "cislekce = " & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce")
+        rowsLek.RowFilter = "cislekce = '" & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "'"
         Dim nazevLek As String
 
         Try
