@@ -5,8 +5,11 @@ Partial Public Class FormCD
     ''' Z každé vybrané lekce vytvoří jeden zvukový soubor ve zvoleném adresáři.
     ''' </summary>
     Private Sub ButtonVytvorCD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonVytvorCD.Click
-        'přesun kurzoru ze sloupce Vybrat, aby se uložilo poslední zaškrtnutí
-        DataGrid.CurrentCell = New DataGridCell(DataGrid.CurrentCell.RowNumber, 0)
+        Try
+            'přesun kurzoru ze sloupce Vybrat, aby se uložilo poslední zaškrtnutí (prázdná tabulka nemá kam)
+            DataGrid.CurrentCell = New DataGridCell(DataGrid.CurrentCell.RowNumber, 0)
+        Catch ex As Exception
+        End Try
         getLekce()
         If lekce.Count = 0 Then
             MsgBox("Není vybrána žádná lekce. Lekce, ze kterých se mají vytvořit zvukové soubory, označte ve sloupci Vybrat.", MsgBoxStyle.Information)

@@ -145,20 +145,23 @@ Public Class FormCDTests
     End Sub
 
     <Fact>
-    Public Sub BezVybraneLekceSNahrankamiJenZprava()
+    Public Sub BezVybraneLekceJenZprava()
+        Dialogy.Zpravy.Clear()
+        Dim prazdny = Otevri()
+        Dialogy.Odpovidej("OK")
+        Klik(prazdny, "ButtonVytvorCD")
+
         Lekce("001", "Jídlo", 0, 0)
         Dim formular = Otevri()
         Dialogy.Odpovidej("OK")
         Klik(formular, "ButtonVytvorCD")
-        Assert.StartsWith("Není vybrána žádná lekce", Dialogy.Zpravy.Last())
-
-        ' Jen problémová slovíčka: lekce bez problémových se nepočítá
+        ' Jen problémová slovíčka: vybraná lekce bez problémových se nepočítá
         Vyber(formular, "001")
         formular.RadioVybrane.Checked = True
-        Dialogy.Zpravy.Clear()
         Dialogy.Odpovidej("OK")
         Klik(formular, "ButtonVytvorCD")
-        Assert.StartsWith("Není vybrána žádná lekce", Dialogy.Zpravy.Single())
+
+        Assert.Equal(3, Dialogy.Zpravy.Where(Function(z) z.StartsWith("Není vybrána žádná lekce")).Count())
         Assert.Empty(Directory.GetFiles(cil))
     End Sub
 
