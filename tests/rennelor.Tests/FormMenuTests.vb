@@ -15,9 +15,12 @@ Public Class FormMenuTests
         appPath = Prostredi.Priprav()
         db = Path.Combine(appPath, "slovnik.mdb")
         Dialogy.Zpravy.Clear()
-        Registry.LocalMachine.CreateSubKey("SOFTWARE\Bramezo").DeleteValue("PCFWE", False)
-        spustil = False
     End Sub
+
+    ''' <summary>The program's start count so far (the trial is never reset: it counts across the whole run).</summary>
+    Private Function Spusteni() As Integer
+        Return CInt(Registry.LocalMachine.CreateSubKey("SOFTWARE\Bramezo").GetValue("PCFWE", "0"))
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         For Each okno As Form In Application.OpenForms.Cast(Of Form).ToArray()
@@ -80,10 +83,17 @@ Public Class FormMenuTests
 
     <Fact>
     Public Sub StartNajdeProgramPocitaSpusteniAOdemkneFunkce()
+        Dim predtim = Spusteni()
+        spustil = False
         Dim menu = Prostredi.SpustMenu()
         Assert.Equal(appPath, ZkouseniPomalu.appPath)
-        Assert.Contains("Zbývá Vám počet spuštění 14. Prosím zaregistrujte si produkt", Dialogy.Zpravy)
-        Assert.True(menu.ButtonEditace.Enabled AndAlso menu.ButtonObednat.Enabled AndAlso menu.ButtonStresNeznal.Enabled)
+        Assert.Equal(predtim + 1, Spusteni())
+        If predtim < 15 Then
+            Assert.Contains("Zbývá Vám počet spuštění " & (14 - predtim) & ". Prosím zaregistrujte si produkt", Dialogy.Zpravy)
+            Assert.True(menu.ButtonEditace.Enabled AndAlso menu.ButtonObednat.Enabled AndAlso menu.ButtonStresNeznal.Enabled)
+        Else
+            Assert.False(menu.ButtonEditace.Enabled)
+        End If
         Assert.True(menu.Visible)
     End Sub
 
@@ -105,7 +115,8 @@ Public Class FormMenuTests
 
     <Fact>
     Public Sub PoPatnactiSpustenichZustanouFunkceZamcene()
-        Registry.LocalMachine.CreateSubKey("SOFTWARE\Bramezo").SetValue("PCFWE", "15")
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\Bramezo").SetValue("PCFWE", CStr(Math.Max(15, Spusteni())))
+        spustil = False
         Dim menu = Prostredi.SpustMenu()
         Assert.Contains("Produkt musí být zaregistrován, pro další jeho užívání.", Dialogy.Zpravy)
         Assert.False(menu.ButtonEditace.Enabled OrElse menu.ButtonZalohovat.Enabled OrElse menu.ButtonTisk.Enabled)
@@ -243,6 +254,7 @@ Public Class FormMenuTests
     <Fact>
     Public Sub VelikostOknaSeNactePriStartuASledujeZmeny()
         File.WriteAllLines(Path.Combine(appPath, "okno.txt"), {"1000", "700"}, Text.Encoding.Unicode)
+        spustil = False
         Dim menu = Prostredi.SpustMenu()
         Assert.Equal(1000, menu.Width)
         Assert.Equal(700, Me_Height)

@@ -155,8 +155,6 @@ Public Class FormTiskTests
     <Fact>
     Public Sub Napoveda_menu_konec_a_obrazky_tlacitek()
         Dim okno = Tisk()
-        Prostredi.Klik(okno, "ComboBoxPocet")
-        Prostredi.Klik(okno, "CBZkPoc")
         For Each tlacitko In {"ButtonTisk", "ButtonHelp", "ButtonMenu", "ButtonKonec", "ComboBoxPocet", "CBZkPoc"}
             For Each druh In {"MouseEnter", "MouseDown", "MouseLeave"}
                 Prostredi.Udalost(okno, tlacitko, druh)

@@ -69,6 +69,8 @@ Partial Public Module Prostredi
 
     ''' <summary>Raises Click on the control named so (a field of the form; Nothing: the form itself).</summary>
     Public Sub Klik(ByVal formular As Form, ByVal nazev As String)
+        ' A disabled control takes no click, as for a person.
+        Assert.True(formular.Controls.Find(nazev, True).All(Function(c) c.Enabled), nazev & " is disabled")
         Udalost(formular, nazev, "Click")
     End Sub
 
