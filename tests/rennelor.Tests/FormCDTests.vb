@@ -22,18 +22,10 @@ Public Class FormCDTests
         Next
     End Sub
 
-    ''' <summary>Opens the form as the menu's ButtonCD does, after the menu has set the paths.</summary>
+    ''' <summary>Opens the form as the program does: the menu's ButtonCD.</summary>
     Private Function Otevri() As FormCD
-        appPath = app
-        lekcePath = app & "\lekce\"
-        dbPath = app & "\slovnik.mdb"
-        conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & dbPath
-        Me_Width = 915
-        Me_Height = 670
-        Dim formular As New FormCD
-        formular.Show()
-        Application.DoEvents()
-        Return formular
+        Klik(SpustMenu(), "ButtonCD")
+        Return Application.OpenForms.OfType(Of FormCD).Last()
     End Function
 
     Private Sub Vyber(ByVal formular As FormCD, ByVal ParamArray cisla As String())
