@@ -2,7 +2,7 @@
 ''' Window with word search results. Jdi na passes the selected row's lesson number and foreign word
 ''' to FormEditace.hledej.
 ''' </summary>
-Public Class FormHledej
+Partial Public Class FormHledej
 
 	Public Sub New()
 		MyBase.New()

@@ -1,7 +1,7 @@
 ''' <summary>
 ''' Wait notice only. It has no close box, so closing it is up to its caller.
 ''' </summary>
-Public Class FormStavZpracovani
+Partial Public Class FormStavZpracovani
 
 	Public Sub New()
 		MyBase.New()
