@@ -8,7 +8,7 @@ Imports Mono.Data.Sqlite
 ''' Lays out a fresh program folder for a test, as the installer does, and starts the program as it starts
 ''' itself, so each test runs through the program's own code from the menu on.
 ''' </summary>
-Partial Public Module Prostredi
+Public Module Prostredi
     ''' <summary>The installed program folder: the build output, where the tests run from.</summary>
     Public ReadOnly Program As String = Path.GetDirectoryName(GetType(Prostredi).Assembly.Location)
 
@@ -65,6 +65,15 @@ Partial Public Module Prostredi
             End Using
         End Using
         Return vysledek
+    End Function
+
+    ''' <summary>Starts the program as it starts itself: the main form, shown (its messages answered).</summary>
+    Public Function SpustMenu() As FormMenu
+        Dialogy.Odpovidej()
+        Dim menu As New FormMenu
+        menu.Show()
+        Application.DoEvents()
+        Return menu
     End Function
 
     ''' <summary>Raises Click on the control named so (a field of the form; Nothing: the form itself).</summary>
