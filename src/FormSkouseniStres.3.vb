@@ -121,11 +121,12 @@ Partial Public Class FormSkouseniStres
 
             LabelPocet.Text = "0 / " & CStr(pocetZaznamu)
         Else
-            ' Nothing matched: the form is disabled and only ButtonMenu stays usable, for a new
-            ' choice of lessons.
+            ' Nothing matched: the controls are disabled and only ButtonMenu (a new choice of
+            ' lessons) and ButtonKonec stay usable.
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
-            Me.Enabled = False
-            ButtonMenu.Enabled = True
+            For Each ovladac As Control In Controls
+                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
+            Next
         End If
     End Sub
 
@@ -192,8 +193,9 @@ Partial Public Class FormSkouseniStres
             LabelPocet.Text = "0 / " & CStr(pocetZaznamu)
         Else
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
-            Me.Enabled = False
-            ButtonMenu.Enabled = True
+            For Each ovladac As Control In Controls
+                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
+            Next
         End If
     End Sub
 

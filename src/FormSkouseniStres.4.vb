@@ -276,8 +276,8 @@ Partial Public Class FormSkouseniStres
 
     ''' <summary>
     ''' This replaces the whole save table. All stored rows are loaded, deleted and pushed to the
-    ''' database, then the ids of positions aktualniZaznam through pocetZaznamu - 1 are added. For
-    ''' example, 4 and 10 store six ids.
+    ''' database, then the ids of positions aktualniZaznam through pocetZaznamu are added. For
+    ''' example, 4 and 10 store seven ids.
     ''' </summary>
     Private Sub ulozeniSave(ByVal tabulka As String)
         Dim dsulozeniSelect As New DataSet
@@ -310,7 +310,7 @@ Partial Public Class FormSkouseniStres
                     Me.aktualniZaznam = 1
                 End If
 
-                For aktualni = Me.aktualniZaznam To Me.pocetZaznamu - 1
+                For aktualni = Me.aktualniZaznam To Me.pocetZaznamu
                     deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
                     deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
                     dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)
@@ -340,7 +340,7 @@ Partial Public Class FormSkouseniStres
                     Me.aktualniZaznam = 1
                 End If
 
-                For aktualni = Me.aktualniZaznam To Me.pocetZaznamu - 1
+                For aktualni = Me.aktualniZaznam To Me.pocetZaznamu
                     deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
                     deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
                     dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)

@@ -119,7 +119,7 @@ Partial Public Class FormZkouseniPomalu
             ZkouseniPomalu.ZamichaniZaznamu(pocetZaznamu, nahodnaRadaZaznamu)
         End If
 
-        ' With no records the timer is never started and the form is disabled.
+        ' With no records the timer is never started and only ButtonMenu and ButtonKonec stay usable.
         If pocetZaznamu <> 0 Then
             'pripraveni zkouseni
             Timer.Interval = 2000
@@ -128,8 +128,9 @@ Partial Public Class FormZkouseniPomalu
         Else
 
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
-            Me.Enabled = False
-            ButtonKonec.Enabled = True
+            For Each ovladac As Control In Controls
+                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
+            Next
         End If
     End Sub
 
@@ -196,7 +197,9 @@ Partial Public Class FormZkouseniPomalu
         Else
 
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
-            Me.Enabled = False
+            For Each ovladac As Control In Controls
+                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
+            Next
 
         End If
 

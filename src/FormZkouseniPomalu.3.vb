@@ -95,10 +95,10 @@ Partial Public Class FormZkouseniPomalu
                     aktualniZaznam = 1
                 End If
                 Dim k As Integer
-                ' For example, with pocetZaznamu = 10 and aktualniZaznam = 4, k runs from 4 to 9
-                ' and six ids are stored. If the position is at or past the end, nothing is added
+                ' For example, with pocetZaznamu = 10 and aktualniZaznam = 4, k runs from 4 to 10
+                ' and seven ids are stored. If the position is past the end, nothing is added
                 ' and the table stays empty.
-                For k = aktualniZaznam To pocetZaznamu - 1
+                For k = aktualniZaznam To pocetZaznamu
                     Rs = MojeSimpleGrid.Tables(tabulka).NewRow() 'Nový datový řádek bude mít strukturu našich dat
                     ' nahodnaRadaZaznamu holds 1-based row numbers into the slovicka table, hence
                     ' the -1.
@@ -132,7 +132,7 @@ Partial Public Class FormZkouseniPomalu
                     aktualniZaznam = 1
                 End If
                 Dim k As Integer
-                For k = aktualniZaznam To pocetZaznamu - 1
+                For k = aktualniZaznam To pocetZaznamu
                     Rs = MojeSimpleGrid.Tables(tabulka).NewRow() 'Nový datový řádek bude mít strukturu našich dat
                     Rs.Item("id") = SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id")
                     MojeSimpleGrid.Tables(tabulka).Rows.Add(Rs) 'A přidáme ho do datové gridu

@@ -28,10 +28,17 @@ Partial Public Class FormZkouseniUceni
         Else
             Call zkouseniZnal()
         End If
+        ' With no words (the loader has said so) only ButtonMenu and ButtonKonec stay usable, as in
+        ' the other drills.
+        If pocetZaznamu = 0 Then
+            For Each ovladac As Control In Controls
+                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
+            Next
+            Return
+        End If
 
         ' Set only after loading, because pretypovaniDBNull and the first display both read the
-        ' row at this position. At least one row must be loaded: Collection.Item(1) on an empty
-        ' collection throws.
+        ' row at this position.
         aktualniZaznam = 1
         Call pretypovaniDBNull()
         Call ukazPomalu(SetZkouseni.Tables("slovicka").Rows.Item(nahodnaRadaZaznamu.Item(aktualniZaznam) - 1).Item("ang"), SetZkouseni.Tables("slovicka").Rows.Item(nahodnaRadaZaznamu.Item(aktualniZaznam) - 1).Item("ces"), ZkouseniPomalu.zkousetVPoradiJazyku, komDBNullAng, komDBNullCes)
@@ -298,9 +305,9 @@ Partial Public Class FormZkouseniUceni
             If aktualniZaznam = 0 Then 'Pokud se ukončí celé zkoušení bez kliknutí na jakékoliv tlačítko.
                 aktualniZaznam = 1
             End If
-            ' Stores positions aktualniZaznam to pocetZaznamu - 1. For example, aktualniZaznam = 2
-            ' and pocetZaznamu = 5 store the ids at positions 2, 3 and 4.
-            For i = aktualniZaznam To pocetZaznamu - 1
+            ' Stores positions aktualniZaznam to pocetZaznamu. For example, aktualniZaznam = 2
+            ' and pocetZaznamu = 5 store the ids at positions 2, 3, 4 and 5.
+            For i = aktualniZaznam To pocetZaznamu
                 Dim row = datasave.Tables(tabulka).NewRow()
                 row("id") = SetZkouseni.Tables("slovicka").Rows.Item(nahodnaRadaZaznamu.Item(i) - 1).Item("id")
                 datasave.Tables(tabulka).Rows.Add(row)

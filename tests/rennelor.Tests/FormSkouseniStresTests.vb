@@ -65,7 +65,7 @@ Public Class FormSkouseniStresTests
         Dim stres = Spust(Otevri(False), 0)
         Tik(stres.Timer, stres)
         Prostredi.Klik(stres, "ButtonKonec")
-        Assert.Equal("1", Sql("select count(*) from savestres where id=1"))
+        Assert.Equal("1,2,3", Sql("select id from savestres order by id"))
         Assert.False(stres.Visible)
     End Sub
 
@@ -88,13 +88,24 @@ Public Class FormSkouseniStresTests
         Assert.Equal("0 / 2", Spust(Otevri(True), 0, 1).LabelPocet.Text)
     End Sub
 
-    <Fact>
-    Public Sub NeznalBezSpatnychSlovHlasiZpravu()
+    ' No word to drill in any of the three drills: the message, then only the way back and the end are live.
+    <Theory>
+    <InlineData("RadioStres")>
+    <InlineData("RadioPomalu")>
+    <InlineData("RadioUceni")>
+    Public Sub NeznalBezSpatnychSlovVraciNaVyberLekci(ByVal druh As String)
+        Dim nastav = Otevri(True)
+        CType(nastav.Controls.Find(druh, True)(0), RadioButton).Checked = True
+        nastav.ListLekce.SetItemChecked(1, True)
         Dialogy.Zpravy.Clear()
         Dialogy.Odpovidej("OK")
-        Dim stres = Spust(Otevri(True), 1)
+        Prostredi.Klik(nastav, "ButtonSpustit")
+        Dim drill = Application.OpenForms.Cast(Of Form).Last()
         Assert.Equal({"Nevybrali jste žádné slovíčka. Vyberte je znovu."}, Dialogy.Zpravy)
-        Assert.False(stres.Enabled)
+        Assert.Equal({"ButtonMenu", "ButtonKonec"}, drill.Controls.Cast(Of Control).Where(Function(c) c.Enabled).Select(Function(c) c.Name).OrderByDescending(Function(n) n))
+        Prostredi.Klik(drill, "ButtonMenu")
+        Assert.False(drill.Visible)
+        Assert.True(Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last().Visible)
     End Sub
 
     <Fact>
@@ -186,7 +197,7 @@ Public Class FormSkouseniStresTests
         Tik(stres.Timer, stres)
         Assert.Equal("sister", stres.LabelText.Text)
         Prostredi.Klik(stres, "ButtonMenu")
-        Assert.Equal("3", Sql("select group_concat(id) from savestresneznal"))
+        Assert.Equal("3,5", Sql("select id from savestresneznal order by id"))
         Assert.Equal("0", Sql("select count(*) from savestres"))
         Dim nastav = Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last()
         Assert.True(nastav.Visible)
@@ -194,6 +205,8 @@ Public Class FormSkouseniStresTests
         Dim znovu = Spust(nastav)
         Tik(znovu.Timer, znovu)
         Assert.Equal("sister", znovu.LabelText.Text)
+        Tik(znovu.Timer, znovu)
+        Assert.Equal("cat", znovu.LabelText.Text)
     End Sub
 
     <Fact>

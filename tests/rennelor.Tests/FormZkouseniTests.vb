@@ -88,7 +88,7 @@ Public Class FormZkouseniTests
         Assert.Contains(Application.OpenForms.OfType(Of FormNastavZkouseniStres)(), Function(f) f.Visible)
         Assert.Equal(0, ZkouseniPomalu.vybralLekce.Count)
         Dim ulozeno = Radky("SELECT slovicka.ang FROM save JOIN slovicka ON slovicka.id = save.id")
-        Assert.NotEmpty(ulozeno)
+        Assert.Equal({"cat", "house"}, ulozeno)
         ZkouseniPomalu.nacistPosledniPozici = True
         Dim dale = Otevri(Of FormZkouseniPomalu)()
         Tik(dale.Timer)
@@ -116,13 +116,15 @@ Public Class FormZkouseniTests
     End Sub
 
     <Fact>
-    Public Sub Pomalu_bez_slovicek_ohlasi_to_a_zustane_zastavene()
+    Public Sub Pomalu_bez_slovicek_ohlasi_to_a_vrati_na_vyber_lekci()
         Nastav(False, "009")
         Dialogy.Odpovidej("OK")
         Dim okno = Otevri(Of FormZkouseniPomalu)()
         Assert.Equal({"Nevybrali jste žádné slovíčka. Vyberte je znovu."}, Dialogy.Zpravy)
-        Assert.False(okno.Enabled)
         Assert.False(okno.Timer.Enabled)
+        Assert.False(okno.ButtonPlay.Enabled)
+        Prostredi.Klik(okno, "ButtonMenu")
+        Assert.Contains(Application.OpenForms.OfType(Of FormNastavZkouseniStres)(), Function(f) f.Visible)
         okno.Dispose()
     End Sub
 
@@ -167,7 +169,7 @@ Public Class FormZkouseniTests
         Assert.Empty(Dialogy.Zpravy)
         Assert.Contains(Application.OpenForms.OfType(Of FormNastavZkouseniStres)(), Function(f) f.Visible)
         Dim ulozeno = Radky("SELECT slovicka.ang FROM saveuceni JOIN slovicka ON slovicka.id = saveuceni.id")
-        Assert.Equal("cat", ulozeno(0))
+        Assert.Equal({"cat", "house"}, ulozeno)
         ZkouseniPomalu.nacistPosledniPozici = True
         Dim dale = Otevri(Of FormZkouseniUceni)()
         Assert.Equal({"cat", "1/" & ulozeno.Count}, {dale.LabelOtazka.Text, dale.LabelPocet.Text})
@@ -209,7 +211,7 @@ Public Class FormZkouseniTests
         Assert.Contains(Application.OpenForms.OfType(Of FormMenu)(), Function(menu) menu.Visible)
         Assert.Equal(0, ZkouseniPomalu.vybralLekce.Count)
         Prostredi.Klik(uceni, "ButtonKonec")
-        Assert.Equal({"1"}, Radky("SELECT count(*) FROM saveuceni"))
+        Assert.Equal({"2"}, Radky("SELECT count(*) FROM saveuceni"))
         Assert.Empty(Application.OpenForms)
     End Sub
 End Class
