@@ -391,7 +391,8 @@ SkocUmisteniKtedyPokracovat:
 
 nahrejZac2:
         ' Parts are joined in number order, 1 up to cisNovZac, so the order they were filled in is
-        ' the order heard.
+        ' the order heard. An old track of the same name goes first, as Concatenate appends.
+        File.Delete(adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevSouboru & ".wav")
         For poradekKontoly = 1 To cisNovZac Step 1
 
             ' adrKdeChceUloz is glued directly onto the name, so it must end with a path

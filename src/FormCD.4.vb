@@ -382,7 +382,9 @@ Partial Public Class FormCD
         Catch
         End Try
         ' Chunks must be joined in ascending order to keep the word order. The result goes to
-        ' adrKdeChceUloz, named as lesson number, underscore, lesson name.
+        ' adrKdeChceUloz, named as lesson number, underscore, lesson name; an old track of that name
+        ' goes first, as Concatenate appends.
+        File.Delete(adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevLek & ".wav")
         For I = 1 To durPoj
             fait = Concatenate(hlav & ":\smazfdsl\" & I & ".wav", adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevLek & ".wav")
         Next

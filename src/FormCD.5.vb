@@ -52,6 +52,7 @@ Partial Public Class FormCD
         ToolTip.SetToolTip(ButtonHelp, "Nápověda")
         ToolTip.SetToolTip(ButtonKonec, "Konec")
         ToolTip.SetToolTip(ButtonMenu, "Návrat na hlavní menu")
+        ToolTip.Active = zobrazovatNapovedu
     End Sub
 
     Private Sub TrackBarMeziSLovicky_Scroll(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TrackBarMeziSLovicky.Scroll

@@ -190,6 +190,8 @@ Partial Public Class FormEditace
         SelectOLE = New OleDbCommand(SQL, Connection)
         AdapterSlovicka.SelectCommand = SelectOLE
         AdapterSlovicka.Fill(DataSetSlovicka)
+        dv = DataGrid.DataSource()
+        LabelPocet.Text = dv.Count
     End Sub
 
     Private Sub ButtonHledej_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHledej.Click
@@ -322,6 +324,7 @@ Partial Public Class FormEditace
         ToolTiped.SetToolTip(ButtonHelp, "Nápověda")
         ToolTiped.SetToolTip(ButtonKonec, "Konec")
         ToolTiped.SetToolTip(ButtonMenu, "Návrat na hlavní menu")
+        ToolTiped.Active = zobrazovatNapovedu
     End Sub
 
     Private Sub ButtonSmazLekci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSmazLekci.Click

@@ -277,6 +277,7 @@ Partial Public Class FormMenu
 
         End If
         nacistNastaveni(appPath)
+        zobrazovaniNapovedy()
 
         If (registrovano) Then
 

@@ -450,7 +450,7 @@ Partial Public Class FormMenu
         zobrazovaniNapovedy()
     End Sub
     ''' <summary>
-    ''' Checking sets fOtevrena. Unchecking leaves fOtevrena as it was.
+    ''' Checking sets fOtevrena. Unchecking leaves fOtevrena as it was. The menu's tips follow the flag.
     ''' </summary>
     Private Sub zobrazovaniNapovedy()
         If CheckNapoveda.Checked Then
@@ -460,6 +460,7 @@ Partial Public Class FormMenu
             zobrazovatNapovedu = False
 
         End If
+        ToolTip1.Active = zobrazovatNapovedu
     End Sub
 
     ''' <summary>

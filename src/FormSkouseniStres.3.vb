@@ -44,7 +44,7 @@ Partial Public Class FormSkouseniStres
         ToolTipAu.SetToolTip(ButtonMenu, "Návrat na výběr lekcí zkoušení")
         ToolTipAu.SetToolTip(ButtonHlavniMenu, "Návrat na hlavní menu")
 
-        ToolTipAu.Active = True
+        ToolTipAu.Active = ZkouseniPomalu.zobrazovatNapovedu
 
     End Sub
 

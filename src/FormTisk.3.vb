@@ -159,6 +159,7 @@ Partial Public Class FormTisk
         ToolTipti.SetToolTip(ButtonHelp, "Nápověda")
         ToolTipti.SetToolTip(ButtonKonec, "Konec")
         ToolTipti.SetToolTip(ButtonMenu, "Návrat na hlavní menu")
+        ToolTipti.Active = zobrazovatNapovedu
     End Sub
 
     Sub creatDT()

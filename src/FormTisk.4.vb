@@ -37,9 +37,7 @@ Partial Public Class FormTisk
                 ' ".rtf". "C:\t\test.rtf" gives "C:\t\testReseni.rtf". A name shorter than four
                 ' characters throws, and the Catch shows the message.
                 Dim nazev2 = nazev.Substring(0, nazev.Length - 4) & "Reseni.rtf"
-                ' CreateNew throws if this answer file already exists, because only the exercise
-                ' file is deleted beforehand.
-                Dim fic2 As New System.IO.FileStream(nazev2, IO.FileMode.CreateNew, IO.FileAccess.Write)
+                Dim fic2 As New System.IO.FileStream(nazev2, IO.FileMode.Create, IO.FileAccess.Write)
                 Dim sw2 As New System.IO.StreamWriter(fic2, System.Text.Encoding.Unicode)
 
                 sw.WriteLine("<html>")
@@ -238,7 +236,7 @@ Partial Public Class FormTisk
                 Dim sw As New System.IO.StreamWriter(fic, System.Text.Encoding.Unicode)
 
                 Dim nazev2 = nazev.Substring(0, nazev.Length - 4) & "Reseni.rtf"
-                Dim fic2 As New System.IO.FileStream(nazev2, IO.FileMode.CreateNew, IO.FileAccess.Write)
+                Dim fic2 As New System.IO.FileStream(nazev2, IO.FileMode.Create, IO.FileAccess.Write)
                 Dim sw2 As New System.IO.StreamWriter(fic2, System.Text.Encoding.Unicode)
 
 

@@ -52,7 +52,7 @@ Partial Public Class FormZkouseniPomalu
         ToolTipPo.SetToolTip(ButtonMenu, "Návrat na výběr lekcí zkoušení")
         ToolTipPo.SetToolTip(ButtonHlavniMenu, "Návrat na hlavní menu")
 
-        ToolTipPo.Active = True
+        ToolTipPo.Active = ZkouseniPomalu.zobrazovatNapovedu
 
     End Sub
 

@@ -93,7 +93,7 @@ Partial Public Class FormZkouseniUceni
         ToolTipUc.SetToolTip(ButtonKonec, "Konec")
         ToolTipUc.SetToolTip(ButtonMenu, "Návrat na výběr lekcí zkoušení")
         ToolTipUc.SetToolTip(ButtonHlavniMenu, "Návrat na hlavní menu")
-        ToolTipUc.Active = True
+        ToolTipUc.Active = ZkouseniPomalu.zobrazovatNapovedu
     End Sub
 #End Region
 

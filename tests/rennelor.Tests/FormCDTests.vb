@@ -137,6 +137,22 @@ Public Class FormCDTests
     End Sub
 
     <Fact>
+    Public Sub DruhyBehDoStejneSlozkyDaStejnouStopu()
+        Lekce("001", "Jídlo", 0)
+        Dim formular = Otevri()
+        Dim stopa = Path.Combine(cil, "001_Jídlo.wav")
+        For Each mod121 In {False, True}
+            formular.Radio121.Checked = mod121
+            Vyber(formular, "001")
+            Vytvor(formular)
+            Dim prvni = Delka(stopa)
+            Vyber(formular, "001")
+            Vytvor(formular)
+            Assert.Equal(prvni, Delka(stopa))
+        Next
+    End Sub
+
+    <Fact>
     Public Sub BezVybraneLekceJenZprava()
         Dialogy.Zpravy.Clear()
         Dim prazdny = Otevri()

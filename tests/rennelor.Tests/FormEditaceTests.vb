@@ -18,14 +18,8 @@ Public Class FormEditaceTests
             "('bonjour', '', 'dobrý den', '', '001', 'Nahráno', 'Nahráno', '0011', '0', 1, '0011', '0011c')," &
             "('chat', '', 'kočka', '', '500', 'Nenahráno', 'Nenahráno', '5001', '0', 0, '5001', '5001c')," &
             "('ami', '', 'přítel', '', '500', 'Nahráno', 'Nahráno', '5002', '0', 0, '5002', '5002c')")
-        ' Until FormMenu is merged: what the menu sets before ButtonEditace opens the editor.
-        ZkouseniPomalu.appPath = appPath
-        ZkouseniPomalu.conStr = "Provider=Microsoft.Jet.OLEDB.4.0;Data Source=" & appPath & "\slovnik.mdb"
-        ZkouseniPomalu.Me_Width = 915
-        ZkouseniPomalu.Me_Height = 670
-        Dim okno As New FormEditace
-        okno.Show()
-        Application.DoEvents()
+        Prostredi.Klik(Prostredi.SpustMenu(), "ButtonEditace")
+        Dim okno = Application.OpenForms.OfType(Of FormEditace).Last()
         okno.ComboBoxLekce.SelectedIndex = lekce
         Return okno
     End Function
@@ -128,6 +122,7 @@ Public Class FormEditaceTests
         okno.DataGrid.CurrentRowIndex = 1
         Prostredi.Klik(okno, "ButtonSmazat")
         Assert.Equal({"ami"}, Radky("SELECT group_concat(ang) FROM slovicka WHERE cislekce = '500'"))
+        Assert.Equal("1", okno.LabelPocet.Text)
         okno.Dispose()
     End Sub
 

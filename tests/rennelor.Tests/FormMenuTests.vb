@@ -252,6 +252,17 @@ Public Class FormMenuTests
     End Sub
 
     <Fact>
+    Public Sub TipyMenuSledujiNastaveniNapovedyOdStartu()
+        File.WriteAllLines(Path.Combine(appPath, "napoveda.txt"), {"False"}, Text.Encoding.Unicode)
+        Dim menu = Prostredi.SpustMenu()
+        Assert.False(menu.ToolTip1.Active)
+        menu.CheckNapoveda.Checked = True
+        Assert.True(menu.ToolTip1.Active)
+        Prostredi.Klik(menu, "ButtonEditace")
+        Assert.True(Application.OpenForms.OfType(Of FormEditace).Last().ToolTiped.Active)
+    End Sub
+
+    <Fact>
     Public Sub VelikostOknaSeNactePriStartuASledujeZmeny()
         File.WriteAllLines(Path.Combine(appPath, "okno.txt"), {"1000", "700"}, Text.Encoding.Unicode)
         spustil = False
@@ -273,6 +284,9 @@ Public Class FormMenuTests
         zkousetNeznal = Not neznal
         Prostredi.Klik(menu, tlacitko)
         Assert.Contains(Application.OpenForms.Cast(Of Form), Function(f) f.GetType() Is formular AndAlso f.Visible)
+        ' Without "Zobrazovat nápovědu" (a first start) the form's tips are off.
+        Dim okno = Application.OpenForms.Cast(Of Form).Last(Function(f) f.GetType() Is formular)
+        Assert.All(formular.GetProperties(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Where(Function(p) p.PropertyType Is GetType(ToolTip)), Sub(p) Assert.False(CType(p.GetValue(okno), ToolTip).Active))
         Assert.False(menu.Visible)
         If formular Is GetType(FormNastavZkouseniStres) Then Assert.Equal(neznal, zkousetNeznal)
     End Sub

@@ -79,6 +79,7 @@ Public Class FormSkouseniStresTests
         Assert.False(nastav.Visible)
         Assert.Equal("0 / 4", stres.LabelPocet.Text)
         Assert.Equal("2 s", stres.LabelMeziSlovicky.Text)
+        Assert.False(stres.ToolTipAu.Active)
         Tik(stres.Timer, stres)
         Assert.Equal("matka", stres.LabelText.Text)
     End Sub

@@ -107,6 +107,18 @@ Public Class FormTiskTests
     End Sub
 
     <Fact>
+    Public Sub Test_a_vety_znovu_do_stejneho_souboru_nahradi_i_reseni()
+        Dim okno = Tisk()
+        okno.DataGrid(1, 4) = True
+        okno.RadioButtonTest.Checked = True
+        Tiskni(okno, "No", "znovu")
+        Assert.Equal({"Test", "I have a dog", "The cat is black"}, Tiskni(okno, "No", "znovu"))
+        okno.RBRozhodit.Checked = True
+        Tiskni(okno, "No", "znovu")
+        Assert.Equal({"Věty", "Mám psa", "I have a dog", "Kočka je černá", "The cat is black"}, Slova(Path.Combine(appPath, "znovuReseni.html")))
+    End Sub
+
+    <Fact>
     Public Sub Rozhazene_vety_a_reseni()
         Dim okno = Tisk()
         okno.DataGrid(1, 4) = True

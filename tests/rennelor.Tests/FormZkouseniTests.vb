@@ -42,6 +42,7 @@ Public Class FormZkouseniTests
         ZkouseniPomalu.zkousetDokola = False
         ZkouseniPomalu.meziSlovicky = 1
         ZkouseniPomalu.meziDvojici = 1.5
+        ZkouseniPomalu.zobrazovatNapovedu = False
         Dialogy.Zpravy.Clear()
         Dialogy.Odpovidej()
     End Sub
@@ -73,6 +74,7 @@ Public Class FormZkouseniTests
     Public Sub Pomalu_odpovedi_zvuk_ulozeni_a_pokracovani()
         Nastav(False, "001", "002")
         Dim okno = Otevri(Of FormZkouseniPomalu)()
+        Assert.False(okno.ToolTipPo.Active)
         Tik(okno.Timer)
         Assert.Equal({"dog", "1 / 3"}, {okno.LabelText.Text, okno.LabelPocet.Text})
         Prostredi.Klik(okno, "ButtonPlay")
@@ -133,6 +135,7 @@ Public Class FormZkouseniTests
         Nastav(False, "001", "002")
         Dim okno = Otevri(Of FormZkouseniUceni)()
         Assert.Equal({"dog", "pes", "noun", "1/3"}, {okno.LabelOtazka.Text, okno.LabelOdpoved.Text, okno.LabelKomen.Text, okno.LabelPocet.Text})
+        Assert.False(okno.ToolTipUc.Active)
         Prostredi.Klik(okno, "ButtonVpred")
         Assert.Equal({"cat", "2/3"}, {okno.LabelOtazka.Text, okno.LabelPocet.Text})
         Prostredi.Klik(okno, "ButtonPosledni")
