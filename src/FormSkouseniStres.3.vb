@@ -124,9 +124,7 @@ Partial Public Class FormSkouseniStres
             ' Nothing matched: the controls are disabled and only ButtonMenu (a new choice of
             ' lessons) and ButtonKonec stay usable.
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
-            For Each ovladac As Control In Controls
-                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
-            Next
+            ZkouseniPomalu.JenNavratAKonec(Me, ButtonMenu, ButtonKonec)
         End If
     End Sub
 
@@ -193,9 +191,7 @@ Partial Public Class FormSkouseniStres
             LabelPocet.Text = "0 / " & CStr(pocetZaznamu)
         Else
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
-            For Each ovladac As Control In Controls
-                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
-            Next
+            ZkouseniPomalu.JenNavratAKonec(Me, ButtonMenu, ButtonKonec)
         End If
     End Sub
 

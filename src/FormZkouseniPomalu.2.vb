@@ -128,9 +128,7 @@ Partial Public Class FormZkouseniPomalu
         Else
 
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
-            For Each ovladac As Control In Controls
-                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
-            Next
+            ZkouseniPomalu.JenNavratAKonec(Me, ButtonMenu, ButtonKonec)
         End If
     End Sub
 
@@ -197,9 +195,7 @@ Partial Public Class FormZkouseniPomalu
         Else
 
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
-            For Each ovladac As Control In Controls
-                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
-            Next
+            ZkouseniPomalu.JenNavratAKonec(Me, ButtonMenu, ButtonKonec)
 
         End If
 

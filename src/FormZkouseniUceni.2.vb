@@ -31,9 +31,7 @@ Partial Public Class FormZkouseniUceni
         ' With no words (the loader has said so) only ButtonMenu and ButtonKonec stay usable, as in
         ' the other drills.
         If pocetZaznamu = 0 Then
-            For Each ovladac As Control In Controls
-                ovladac.Enabled = ovladac Is ButtonMenu OrElse ovladac Is ButtonKonec
-            Next
+            ZkouseniPomalu.JenNavratAKonec(Me, ButtonMenu, ButtonKonec)
             Return
         End If
 

@@ -28,6 +28,16 @@ Module ZkouseniPomalu
     Public vybralLekce As New Collection
 
     ''' <summary>
+    ''' With no words to drill: every control of the drill is disabled but the way back to the lesson
+    ''' choice and the end.
+    ''' </summary>
+    Public Sub JenNavratAKonec(ByVal formular As Form, ByVal menu As Control, ByVal konec As Control)
+        For Each ovladac As Control In formular.Controls
+            ovladac.Enabled = ovladac Is menu OrElse ovladac Is konec
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Appends 1 to pocetZaznamu to kolekce in random order, each once; existing items stay, and a
     ''' zero or negative count adds nothing. For 3 records it might add 2, 3, 1.
     ''' </summary>
