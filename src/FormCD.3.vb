@@ -392,13 +392,14 @@ SkocUmisteniKtedyPokracovat:
 nahrejZac2:
         ' Parts are joined in number order, 1 up to cisNovZac, so the order they were filled in is
         ' the order heard. An old track of the same name goes first, as Concatenate appends.
-        File.Delete(adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevSouboru & ".wav")
+        Dim stopa As String = adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevSouboru & ".wav"
+        File.Delete(stopa)
         For poradekKontoly = 1 To cisNovZac Step 1
 
             ' adrKdeChceUloz is glued directly onto the name, so it must end with a path
             ' separator. With adrKdeChceUloz = "D:\out\", lesson "012" and title "Travel/Food",
             ' the result is D:\out\012_TravelFood.wav.
-            navratovaHortodnota = Concatenate(cesta + ":\smazfdsl\" + CStr(poradekKontoly) & ".wav", adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevSouboru & ".wav")
+            navratovaHortodnota = Concatenate(cesta + ":\smazfdsl\" + CStr(poradekKontoly) & ".wav", stopa)
         Next poradekKontoly
         Try
             ' The whole working folder goes, including the converted words and the parts. Errors

@@ -384,9 +384,10 @@ Partial Public Class FormCD
         ' Chunks must be joined in ascending order to keep the word order. The result goes to
         ' adrKdeChceUloz, named as lesson number, underscore, lesson name; an old track of that name
         ' goes first, as Concatenate appends.
-        File.Delete(adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevLek & ".wav")
+        Dim stopa As String = adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevLek & ".wav"
+        File.Delete(stopa)
         For I = 1 To durPoj
-            fait = Concatenate(hlav & ":\smazfdsl\" & I & ".wav", adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevLek & ".wav")
+            fait = Concatenate(hlav & ":\smazfdsl\" & I & ".wav", stopa)
         Next
 
         'This smaze vsecko
