@@ -174,9 +174,9 @@ Partial Public Class FormEditace
         '<Help>
         Dim varStrHelp As String
         ' This is the help topic number passed to winhlp32 with -i. The argument becomes " -i  40
-        ' " followed by appPath and "\euroword.hlp".
+        ' " followed by appPath and "\euroword.hlp" in quotes.
         Dim varCisloHelp As Integer = 40
-        varStrHelp = " -i  " & varCisloHelp & " " & appPath & "\euroword.hlp"
+        varStrHelp = " -i  " & varCisloHelp & " """ & appPath & "\euroword.hlp"""
         Dim varProcess As New Process
         ' winhlp32.exe must be present on the machine, or Process.Start throws.
         Process.Start("winhlp32.exe", varStrHelp)

@@ -369,7 +369,7 @@ Partial Public Class FormMenu
     Private Sub ButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         Dim topic As Integer = 10
 
-        Dim path As String = " -i  " & CStr(topic) & " " & appPath & "\euroword.hlp"
+        Dim path As String = " -i  " & CStr(topic) & " """ & appPath & "\euroword.hlp"""
 
         Dim ow As New Process
         System.Diagnostics.Process.Start("winhlp32.exe", path)

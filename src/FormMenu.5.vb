@@ -150,9 +150,9 @@ Partial Public Class FormMenu
 
     Private Sub ButtonHelp_HelpRequested(ByVal sender As Object, ByVal hlpevent As System.Windows.Forms.HelpEventArgs) Handles PictureBox1.HelpRequested
         Dim stranka As Integer = 10
-        ' With stranka = 10 the arguments read " -i  10 " followed by the help file path, so
+        ' With stranka = 10 the arguments read " -i  10 " followed by the quoted help file path, so
         ' winhlp32 opens euroword.hlp at that page.
-        Dim prikazovy_radek As String = " -i  " & stranka & " " & ZkouseniPomalu.appPath & "\euroword.hlp"
+        Dim prikazovy_radek As String = " -i  " & stranka & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
 
         Dim proces As System.Diagnostics.Process = New System.Diagnostics.Process
 

@@ -872,7 +872,7 @@ Partial Public Class FormSkouseniStres
         Else
             t = 90
         End If
-        Dim param As String = " -i  " & t & " " & ZkouseniPomalu.appPath & "\euroword.hlp"
+        Dim param As String = " -i  " & t & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
         Process.Start("winhlp32.exe", param)
     End Sub
 

@@ -495,7 +495,7 @@ Partial Public Class FormTisk
 
     Private Sub ButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHelp.Click
         Dim varCisloHelp As Integer = 50
-        Dim varStrHelp As String = " -i  " & varCisloHelp & " " & ZkouseniPomalu.appPath & "\euroword.hlp"
+        Dim varStrHelp As String = " -i  " & varCisloHelp & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
         Process.Start("winhlp32.exe", varStrHelp)
     End Sub
 

@@ -13,12 +13,12 @@ Partial Public Class FormZkouseniPomalu
         If ZkouseniPomalu.zkousetNeznal Then
             t1 = 120
             ' The help file must sit in the application folder.
-            Dim param1 As String = " -i  " & t1 & " " & ZkouseniPomalu.appPath & "\euroword.hlp"
+            Dim param1 As String = " -i  " & t1 & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
             Dim proces1 As Process = New Process()
             Process.Start("winhlp32.exe", param1)
         Else
             t = 80
-            Dim param As String = " -i  " & t & " " & ZkouseniPomalu.appPath & "\euroword.hlp"
+            Dim param As String = " -i  " & t & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
             Dim proces As Process = New Process()
             Process.Start("winhlp32.exe", param)
         End If

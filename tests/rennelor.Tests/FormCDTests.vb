@@ -185,7 +185,7 @@ Public Class FormCDTests
         Do Until File.Exists(log) AndAlso File.ReadAllLines(log).Length = 2 OrElse cekat.ElapsedMilliseconds > 5000
             Threading.Thread.Sleep(50)
         Loop
-        Assert.Equal(2, File.ReadAllLines(log).Count(Function(r) r.Contains("topic 60, file ") And r.EndsWith("euroword.hlp")))
+        Assert.Equal(2, File.ReadAllLines(log).Count(Function(r) r = "winhlp32: topic 60, file " & app & "\euroword.hlp"))
 
         Klik(formular, "ComboAnglicky")
         Klik(formular, "ComboAnglicky")

@@ -185,7 +185,7 @@ Public Class FormEditaceTests
         Environment.SetEnvironmentVariable("WINHLP32_LOG", zaznam)
         Prostredi.Klik(okno, "ButtonHelp")
         Threading.Thread.Sleep(500)
-        Assert.Contains("topic 40", File.ReadAllText(zaznam))
+        Assert.Equal("winhlp32: topic 40, file " & appPath & "\euroword.hlp", File.ReadAllText(zaznam).Trim())
         Prostredi.Klik(okno, "ButtonMenu")
         Assert.False(okno.Visible)
         Assert.Contains(Application.OpenForms.OfType(Of FormMenu)(), Function(menu) menu.Visible)

@@ -232,7 +232,7 @@ Public Class FormMenuTests
             Threading.Thread.Sleep(50)
         Next
         Environment.SetEnvironmentVariable("WINHLP32_LOG", Nothing)
-        Assert.All(File.ReadAllLines(log), Sub(radek) Assert.Matches("topic 10, file .*euroword\.hlp$", radek))
+        Assert.All(File.ReadAllLines(log), Sub(radek) Assert.Equal("winhlp32: topic 10, file " & appPath & "\euroword.hlp", radek))
         Assert.Equal(2, File.ReadAllLines(log).Length)
         ' Mono opens no document here (PLAN.md): the shipped file is found and refused, a missing one not found.
         Dim chyba = Assert.Throws(Of Reflection.TargetInvocationException)(Sub() Prostredi.Klik(menu, "PictureBox2"))

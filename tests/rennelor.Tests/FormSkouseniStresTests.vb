@@ -227,7 +227,7 @@ Public Class FormSkouseniStresTests
         Environment.SetEnvironmentVariable("WINHLP32_LOG", zaznam)
         Prostredi.Klik(stres, "ButtonHelp")
         Cekej(Function() File.Exists(zaznam))
-        Assert.StartsWith("winhlp32: topic 90, file", File.ReadAllText(zaznam))
+        Assert.Equal("winhlp32: topic 90, file " & appPath & "\euroword.hlp", File.ReadAllText(zaznam).Trim())
 
         Dim menu = Application.OpenForms.OfType(Of FormMenu).Count()
         Prostredi.Klik(stres, "ButtonHlavniMenu")

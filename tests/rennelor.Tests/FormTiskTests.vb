@@ -176,7 +176,7 @@ Public Class FormTiskTests
         Environment.SetEnvironmentVariable("WINHLP32_LOG", zaznam)
         Prostredi.Klik(okno, "ButtonHelp")
         Threading.Thread.Sleep(500)
-        Assert.Contains("topic 50", File.ReadAllText(zaznam))
+        Assert.Equal("winhlp32: topic 50, file " & appPath & "\euroword.hlp", File.ReadAllText(zaznam).Trim())
         Prostredi.Klik(okno, "ButtonMenu")
         Assert.False(okno.Visible)
         Assert.Contains(Application.OpenForms.OfType(Of FormMenu)(), Function(menu) menu.Visible)

@@ -207,8 +207,8 @@ Public Class FormZkouseniTests
             Prostredi.Klik(okno, "ButtonHelp")
         Next
         Threading.Thread.Sleep(500)
-        Assert.Contains(File.ReadAllLines(zaznam), Function(r) r.StartsWith("winhlp32: topic 80, file " & appPath))
-        Assert.Contains(File.ReadAllLines(zaznam), Function(r) r.StartsWith("winhlp32: topic 70, file " & appPath))
+        Assert.Contains(File.ReadAllLines(zaznam), Function(r) r = "winhlp32: topic 80, file " & appPath & "\euroword.hlp")
+        Assert.Contains(File.ReadAllLines(zaznam), Function(r) r = "winhlp32: topic 70, file " & appPath & "\euroword.hlp")
         Prostredi.Klik(pomalu, "ButtonHlavniMenu")
         Assert.False(pomalu.Visible)
         Assert.Contains(Application.OpenForms.OfType(Of FormMenu)(), Function(menu) menu.Visible)

@@ -13,11 +13,11 @@ Public Module Prostredi
     Public ReadOnly Program As String = Path.GetDirectoryName(GetType(Prostredi).Assembly.Location)
 
     ''' <summary>
-    ''' A new program folder in a temp dir: slovnik.mdb made from src/slovnik.sql, the shipped data folders and
+    ''' A new program folder in a temp dir, its name with a space as in the usual program files folder: slovnik.mdb made from src/slovnik.sql, the shipped data folders and
     ''' licence.dll of the build, and HKLM TargetDir pointed at it. Returns appPath (no trailing "/").
     ''' </summary>
     Public Function Priprav() As String
-        Dim appPath = Path.Combine(Path.GetTempPath(), "rennelor-" & Guid.NewGuid().ToString("N").Substring(0, 8))
+        Dim appPath = Path.Combine(Path.GetTempPath(), "rennelor test-" & Guid.NewGuid().ToString("N").Substring(0, 8))
         Directory.CreateDirectory(appPath)
         Kopiruj(Path.Combine(Program, "lekce", "000"), Path.Combine(appPath, "lekce", "000"))
         Kopiruj(Path.Combine(Program, "mez"), Path.Combine(appPath, "mez"))
