@@ -62,7 +62,8 @@ Partial Public Class FormTisk
         dvvse.AllowNew = False
 
         Dim dvs As New DataView(dt)
-        ' The lesson number column is a string, so this sort is textual: "10" comes before "2".
+        ' The lesson number column is text. Lesson numbers have three digits ("001"), so this text
+        ' order is their numeric order.
         dvs.Sort = "Číslo lekce asc"
         dvs.AllowDelete = False
         dvs.AllowNew = False
@@ -679,6 +680,7 @@ Partial Public Class FormTisk
                 End If
             Next
 
+            Dim oInfoFile As StreamWriter = Nothing
             Try
 
                 ' FileMode.CreateNew fails if the file exists, so an existing file is removed
@@ -690,7 +692,7 @@ Partial Public Class FormTisk
                 Dim oPitureStream As FileStream = New FileStream(fName, FileMode.CreateNew, FileAccess.Write)
                 ' Encoding.Unicode writes UTF-16 with a byte order mark. The meta tag below
                 ' declares a matching charset.
-                Dim oInfoFile As StreamWriter = New StreamWriter(oPitureStream, System.Text.Encoding.Unicode)
+                oInfoFile = New StreamWriter(oPitureStream, System.Text.Encoding.Unicode)
 
                 'tisk nadpisu lekce
                 oInfoFile.WriteLine("<html>")
@@ -750,7 +752,7 @@ Partial Public Class FormTisk
                                 'FONT ITALIC pro komentáře
                                 oInfoFile.WriteLine("<i>" & DSSlovicka.Tables("slovicka").Rows(k).Item("angkomentar") & "</i></td>")
                             Else
-                                oInfoFile.WriteLine("</dt>")
+                                oInfoFile.WriteLine("</td>")
                             End If
 
                             oInfoFile.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>" & DSSlovicka.Tables("slovicka").Rows(k).Item("ces") & "</p>")
@@ -759,7 +761,7 @@ Partial Public Class FormTisk
                                 'FONT ITALIC pro komentáře
                                 oInfoFile.WriteLine("<i>" & DSSlovicka.Tables("slovicka").Rows(k).Item("ceskomentar") & "</i></td></tr>")
                             Else
-                                oInfoFile.WriteLine("</dt></tr>")
+                                oInfoFile.WriteLine("</td></tr>")
                             End If
 
                         Next k
@@ -774,7 +776,7 @@ Partial Public Class FormTisk
                                 'FONT ITALIC pro komentáře
                                 oInfoFile.WriteLine("<i>" & DSSlovicka.Tables("slovicka").Rows(k).Item("angkomentar") & "</i></td>")
                             Else
-                                oInfoFile.WriteLine("</dt>")
+                                oInfoFile.WriteLine("</td>")
                             End If
 
                             oInfoFile.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>" & DSSlovicka.Tables("slovicka").Rows(k).Item("ces") & "</p>")
@@ -782,7 +784,7 @@ Partial Public Class FormTisk
                                 'FONT ITALIC pro komentáře
                                 oInfoFile.WriteLine("<i>" & DSSlovicka.Tables("slovicka").Rows(k).Item("ceskomentar") & "</i></td>")
                             Else
-                                oInfoFile.WriteLine("</dt>")
+                                oInfoFile.WriteLine("</td>")
                             End If
 
                             ' This check handles an odd last word that has no partner.
@@ -792,7 +794,7 @@ Partial Public Class FormTisk
                                     'FONT ITALIC pro komentáře
                                     oInfoFile.WriteLine("<i>" & DSSlovicka.Tables("slovicka").Rows(k + 1).Item("angkomentar") & "</i></td>")
                                 Else
-                                    oInfoFile.WriteLine("</dt>")
+                                    oInfoFile.WriteLine("</td>")
                                 End If
 
                                 oInfoFile.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>" & DSSlovicka.Tables("slovicka").Rows(k + 1).Item("ces") & "</p>")
@@ -800,7 +802,7 @@ Partial Public Class FormTisk
                                     'FONT ITALIC pro komentáře
                                     oInfoFile.WriteLine("<i>" & DSSlovicka.Tables("slovicka").Rows(k + 1).Item("ceskomentar") & "</i></td></tr>")
                                 Else
-                                    oInfoFile.WriteLine("</dt></tr> ")
+                                    oInfoFile.WriteLine("</td></tr> ")
                                 End If
                             End If
 
@@ -837,6 +839,7 @@ Partial Public Class FormTisk
                 File.Copy(fName, adresar & priponaP & ".html", True)
 
             Catch ex As Exception
+                If oInfoFile IsNot Nothing Then oInfoFile.Close()
                 MsgBox(ex.Message)
             End Try
 
@@ -866,12 +869,13 @@ Partial Public Class FormTisk
                 End If
             Next
 
+            Dim oInfoFile As StreamWriter = Nothing
             Try
                 If File.Exists(fName) Then
                     File.Delete(fName)
                 End If
 
-                Dim oInfoFile As StreamWriter = New StreamWriter(New FileStream(fName, FileMode.CreateNew, FileAccess.Write), System.Text.Encoding.Unicode)
+                oInfoFile = New StreamWriter(New FileStream(fName, FileMode.CreateNew, FileAccess.Write), System.Text.Encoding.Unicode)
 
                 oInfoFile.WriteLine("<html>")
                 oInfoFile.WriteLine("<head>")
@@ -922,6 +926,7 @@ Partial Public Class FormTisk
                 File.Copy(fName, Path.ChangeExtension(fName, ".html"), True)
 
             Catch ex As Exception
+                If oInfoFile IsNot Nothing Then oInfoFile.Close()
                 MsgBox(ex.Message)
             End Try
 

@@ -25,20 +25,22 @@ Partial Public Class FormTisk
                     pole.Add(dt.Rows(i).Item("Číslo lekce"))
                 End If
             Next i
+            Dim sw As System.IO.StreamWriter = Nothing
+            Dim sw2 As System.IO.StreamWriter = Nothing
             Try
                 If System.IO.File.Exists(nazev) = True Then
                     ' Removed first so the CreateNew below does not throw on an existing file.
                     System.IO.File.Delete(nazev)
                 End If
                 Dim fic As New System.IO.FileStream(nazev, IO.FileMode.CreateNew, IO.FileAccess.Write)
-                Dim sw As New System.IO.StreamWriter(fic, System.Text.Encoding.Unicode)
+                sw = New System.IO.StreamWriter(fic, System.Text.Encoding.Unicode)
 
                 ' Drops the last four characters, which assumes a four-character extension such as
                 ' ".rtf". "C:\t\test.rtf" gives "C:\t\testReseni.rtf". A name shorter than four
                 ' characters throws, and the Catch shows the message.
                 Dim nazev2 = nazev.Substring(0, nazev.Length - 4) & "Reseni.rtf"
                 Dim fic2 As New System.IO.FileStream(nazev2, IO.FileMode.Create, IO.FileAccess.Write)
-                Dim sw2 As New System.IO.StreamWriter(fic2, System.Text.Encoding.Unicode)
+                sw2 = New System.IO.StreamWriter(fic2, System.Text.Encoding.Unicode)
 
                 sw.WriteLine("<html>")
                 sw.WriteLine("<head>")
@@ -123,9 +125,9 @@ Partial Public Class FormTisk
                             sw2.WriteLine("</dt>")
                             sw2.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ces") & "</p></li>")
                             sw2.WriteLine("</dt>")
-                            ' Guards the second pair of a row when the word count is odd, so
-                            ' Rows(kk + 1) is never read past the last row.
-                            If kk < DSSlovicka.Tables("slovicka").Rows.Count - 1 Then
+                            ' Guards the second pair of a row when the count is odd, so no word past
+                            ' the count, which is capped at the row count above, is printed.
+                            If kk < CInt(TBPocet.Text) - 1 Then
                                 sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk + 1).Item("ang") & "</p></li>")
                                 sw.WriteLine("</dt>")
                                 sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>................................</p>")
@@ -156,7 +158,7 @@ Partial Public Class FormTisk
                             sw2.WriteLine("</dt>")
                             sw2.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ang") & "</p></li>")
                             sw2.WriteLine("</dt>")
-                            If kk < DSSlovicka.Tables("slovicka").Rows.Count - 1 Then
+                            If kk < CInt(TBPocet.Text) - 1 Then
                                 sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk + 1).Item("ces") & "</p></li>")
                                 sw.WriteLine("</dt>")
                                 sw.WriteLine("<td width=25% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>................................</p>")
@@ -201,6 +203,8 @@ Partial Public Class FormTisk
                 System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
 
             Catch ex As Exception
+                If sw IsNot Nothing Then sw.Close()
+                If sw2 IsNot Nothing Then sw2.Close()
                 MsgBox(ex.Message)
             End Try
         Else
@@ -228,16 +232,18 @@ Partial Public Class FormTisk
                     pole.Add(dt.Rows(i).Item("Číslo lekce"))
                 End If
             Next i
+            Dim sw As System.IO.StreamWriter = Nothing
+            Dim sw2 As System.IO.StreamWriter = Nothing
             Try
                 If System.IO.File.Exists(nazev) = True Then
                     System.IO.File.Delete(nazev)
                 End If
                 Dim fic As New System.IO.FileStream(nazev, IO.FileMode.CreateNew, IO.FileAccess.Write)
-                Dim sw As New System.IO.StreamWriter(fic, System.Text.Encoding.Unicode)
+                sw = New System.IO.StreamWriter(fic, System.Text.Encoding.Unicode)
 
                 Dim nazev2 = nazev.Substring(0, nazev.Length - 4) & "Reseni.rtf"
                 Dim fic2 As New System.IO.FileStream(nazev2, IO.FileMode.Create, IO.FileAccess.Write)
-                Dim sw2 As New System.IO.StreamWriter(fic2, System.Text.Encoding.Unicode)
+                sw2 = New System.IO.StreamWriter(fic2, System.Text.Encoding.Unicode)
 
 
                 sw.WriteLine("<html>")
@@ -320,6 +326,8 @@ Partial Public Class FormTisk
                 System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
 
             Catch ex As Exception
+                If sw IsNot Nothing Then sw.Close()
+                If sw2 IsNot Nothing Then sw2.Close()
                 MsgBox(ex.Message)
             End Try
         Else
