@@ -44,6 +44,9 @@ Partial Public Class FormCD
             End If
         Else
             'if bez create : nevybrer jenom zmen tag
+            ' Part files left in the root by a run whose clean-up failed go too, or the new words
+            ' would be appended after their sound.
+            Directory.Delete(cesta + ":\smazfdsl\", True)
             If Directory.Exists(cesta + ":\smazfdsl\" + cislekce) = True Then
                 Directory.Delete(cesta + ":\smazfdsl\" + cislekce, True)
                 Directory.CreateDirectory(cesta + ":\smazfdsl\" + cislekce)
@@ -379,9 +382,10 @@ SkocUmisteniKtedyPokracovat:
             nazevSouboru = (namedDV(0).Item("nazevlekce"))
 
             'z nazve oddladr kudy je cesta a cislo lekce
-            For poradekKontoly = 0 To nazevSouboru.Length
+            For poradekKontoly = nazevSouboru.Length - 1 To 0 Step -1
                 ' Only /, \ and ? are stripped, so the lesson title can be part of a file name.
-                ' Other characters Windows rejects in names are kept.
+                ' Other characters Windows rejects in names are kept. The loop runs from the end,
+                ' so a removal shifts no character that is still to be checked.
                 If nazevSouboru(poradekKontoly) = "/" Or nazevSouboru(poradekKontoly) = "\" Or nazevSouboru(poradekKontoly) = "?" Then
                     nazevSouboru = nazevSouboru.Remove(poradekKontoly, 1)
                 End If

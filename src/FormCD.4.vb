@@ -36,7 +36,8 @@ Partial Public Class FormCD
         'TADY JE BULA PRI PREDVYROBE DASDU CD
         Dim zarazkaOFD As Boolean
         ' Both branches do the same thing: the lesson subfolder is emptied by deleting and
-        ' recreating it. CreateDirectory also makes the scratch root when it is missing.
+        ' recreating it. CreateDirectory also makes the scratch root when it is missing. An
+        ' existing root is deleted first, so chunks left by a run whose clean-up failed go too.
         If Directory.Exists(hlav & ":\smazfdsl\") = False Then
             zarazkaOFD = Directory.Exists(hlav & ":\smazfdsl\" & cisLekce)
             If zarazkaOFD = True Then
@@ -46,6 +47,7 @@ Partial Public Class FormCD
                 Directory.CreateDirectory(hlav & ":\smazfdsl\" & cisLekce)
             End If
         Else
+            Directory.Delete(hlav & ":\smazfdsl\", True)
             zarazkaOFD = Directory.Exists(hlav & ":\smazfdsl\" & cisLekce)
             If zarazkaOFD = True Then
                 Directory.Delete(hlav & ":\smazfdsl\" & cisLekce, True)
@@ -371,10 +373,11 @@ Partial Public Class FormCD
         Try
             ' Slash, backslash and question mark are removed because they cannot appear in a file
             ' name. If no lesson matches, nazevLek stays Nothing and the output name ends with the
-            ' underscore.
+            ' underscore. The loop runs from the end, so a removal shifts no character that is
+            ' still to be checked.
             nazevLek = rowsLek.Item(0).Item("nazevlekce")
             Dim y As Integer
-            For y = 0 To nazevLek.Length
+            For y = nazevLek.Length - 1 To 0 Step -1
                 If nazevLek(y) = "/" Or nazevLek(y) = "\" Or nazevLek(y) = "?" Then
                     nazevLek = nazevLek.Remove(y, 1)
                 End If
