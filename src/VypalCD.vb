@@ -115,15 +115,16 @@ Public Class VypalCD
     End Sub
 
     ''' <summary>
-    ''' An existing file path is refused with a message and m_cilovySoubor keeps its old value.
-    ''' File.Exists is False for a folder, so an existing folder is accepted, and the builders use
-    ''' the value as a folder.
+    ''' An existing file path is refused with a message and False, and m_cilovySoubor keeps its old
+    ''' value; any other path is taken, with True. File.Exists is False for a folder, so an
+    ''' existing folder is accepted, and the builders use the value as a folder.
     ''' </summary>
     Public Function setCilovySoubor(ByVal soubor As String) As Boolean
         If File.Exists(soubor) Then
             MsgBox("V tomto adresáři se již nachízí soubor: " & soubor & ". To neni přípustné. Proto soubor nebude vytvořen.", MsgBoxStyle.Critical, "www.rennelor.cz")
         Else
             m_cilovySoubor = soubor
+            Return True
         End If
     End Function
 
@@ -512,6 +513,7 @@ Public Class VypalCD
 
         'Konverze a slepeni souboru
         Dim q As Integer = 0
+        Dim mezeraNastavena As Double = m_mezeraMeziSlovicky
         For i As Integer = 0 To table.Rows.Count - 1
 
             If i Mod pocet10 = 0 Then
@@ -527,9 +529,9 @@ Public Class VypalCD
                     m_mezeraMeziSlovicky = 1
                     VlozMezeraMeziSlovicky(q)
                 End If
-                ' This overwrites the configured value. After any row the field holds 3, so
-                ' MezeraMeziSlovicky and later builds on this instance see 3.
-                m_mezeraMeziSlovicky = 3
+                ' The configured value is put back after each repeat, so MezeraMeziSlovicky and
+                ' later builds on this instance keep it.
+                m_mezeraMeziSlovicky = mezeraNastavena
             Next
             VlozMezeraMeziDvojiciSlovicek(q)
 
@@ -608,12 +610,12 @@ Public Class VypalCD
             IO.File.SetAttributes(dscFile, IO.FileAttributes.Normal)
         End If
 
-        concatenate(srcFile, dscFile)
+        Dim vysledek As Integer = concatenate(srcFile, dscFile)
 
         If File.Exists(srcFile) Then
             IO.File.SetAttributes(srcFile, IO.FileAttributes.Normal)
         End If
-        Return 0
+        Return vysledek
     End Function
 
     ''' <summary>
@@ -621,12 +623,12 @@ Public Class VypalCD
     ''' touch it.
     ''' </summary>
     Private Function transformace(ByVal srcFile As String, ByVal dscFile As String) As Integer
-        Convert(srcFile, dscFile)
+        Dim vysledek As Integer = Convert(srcFile, dscFile)
 
         If File.Exists(dscFile) Then
             IO.File.SetAttributes(dscFile, IO.FileAttributes.Normal)
         End If
-        Return 0
+        Return vysledek
     End Function
 
     ''' <summary>
