@@ -286,12 +286,13 @@ Partial Public Class FormCD
         Try
             Sw.WriteLine("</BODY> </HTML>")
             ' The writer is flushed and closed before the stream so buffered text reaches the
-            ' file. Any error while closing is swallowed.
+            ' file. An error (a full disk) is shown, and the stream is closed all the same.
             Sw.Flush()
             Sw.Close()
             Fs.Close()
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+            Fs.Close()
         End Try
     End Sub
 
