@@ -10,11 +10,11 @@ Partial Public Class FormSkouseniStres
     Private Sub ButtonPredchoziNeznal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPredchoziNeznal.Click
 
         Try
-            ' The missed pair goes back on the end of the queue, and pocetZaznamu grows so the
-            ' drill still reaches it.
+            ' The missed pair (the previous one, indexKolekce - 2) goes back on the end of the
+            ' queue, and pocetZaznamu grows so the drill still reaches it.
             If ZkouseniPomalu.zkousetDokola = True Then
                 'opet pridame do radky
-                Me.nahodnaRadaZaznamu.Add(Me.nahodnaRadaZaznamu.Item(indexKolekce - 1))
+                Me.nahodnaRadaZaznamu.Add(Me.nahodnaRadaZaznamu.Item(indexKolekce - 2))
                 pocetZaznamu = pocetZaznamu + 1
             End If
 

@@ -142,6 +142,24 @@ Public Class FormSkouseniStresTests
         Assert.True(Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last().Visible)
     End Sub
 
+    ' Repeat mode: the word marked as previously not known comes round again, not the one on screen.
+    <Fact>
+    Public Sub DokolaPredchoziNeznalZaradiPredchoziZnovu()
+        Dim nastav = Otevri(False)
+        nastav.CheckBoxDokola.Checked = True
+        Dim stres = Spust(nastav, 1, 2)
+        Tik(stres.Timer, stres)
+        Prostredi.Klik(stres, "ButtonVim")
+        Tik(stres.Timer, stres)
+        Assert.Equal("cat", stres.LabelText.Text)
+        Prostredi.Klik(stres, "ButtonPredchoziNeznal")
+        Assert.Equal("1 2", Slovo(4))
+        Prostredi.Klik(stres, "ButtonVim")
+        Tik(stres.Timer, stres)
+        Assert.Equal("3 / 3", stres.LabelPocet.Text)
+        Assert.Equal("bread", stres.LabelText.Text)
+    End Sub
+
     <Fact>
     Public Sub PauzaSlideryASkryvaniTextu()
         Dim nastav = Otevri(False)
