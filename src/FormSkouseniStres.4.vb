@@ -30,11 +30,16 @@ Partial Public Class FormSkouseniStres
             End If
 
             ' Counts are written to the database at once, so a miss is kept even if the drill is
-            ' left before the end.
-            Me.AdapterZkouseni.Update(Me.SetZkouseni)
+            ' left before the end. A failed write is shown, as in ButtonNevim_Click.
+            Try
+                Me.AdapterZkouseni.Update(Me.SetZkouseni)
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Information)
+            End Try
 
         Catch ex As Exception
-
+            ' On the first pair there is no previous one (indexKolekce - 2 is 0): the lookup throws
+            ' before anything is changed.
         End Try
     End Sub
 
@@ -145,7 +150,12 @@ Partial Public Class FormSkouseniStres
 
                 End If
 
-                Me.AdapterZkouseni.Update(Me.SetZkouseni)
+                ' A failed write is shown, and the pair is still queued again and the end checked.
+                Try
+                    Me.AdapterZkouseni.Update(Me.SetZkouseni)
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Information)
+                End Try
 
                 Ukaz("nic", "nic", 1, False, "ahoj", "ahoj", Me.adresar, "nic", "nic")
 
