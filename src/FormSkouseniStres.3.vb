@@ -396,9 +396,11 @@ Partial Public Class FormSkouseniStres
             Try
                 'predchozi nezatizelo slovicka
                 SetZkouseni.Tables("slovicka").Rows(CInt(nahodnaRadaZaznamu(indexKolekce - 1) - 1)).Item("kolikratspatne") = SetZkouseni.Tables("slovicka").Rows(CInt(nahodnaRadaZaznamu(indexKolekce - 1) - 1)).Item("kolikratspatne") + 1
+                SetZkouseni.Tables("slovicka").Rows(CInt(nahodnaRadaZaznamu(indexKolekce - 1) - 1)).Item("spatne") = 1
             Catch errEx
                 'jinak stejne zatizeny zaznam
                 SetZkouseni.Tables("slovicka").Rows(CInt(nahodnaRadaZaznamu(indexKolekce) - 1)).Item("kolikratspatne") = SetZkouseni.Tables("slovicka").Rows(CInt(nahodnaRadaZaznamu(indexKolekce) - 1)).Item("kolikratspatne") + 1
+                SetZkouseni.Tables("slovicka").Rows(CInt(nahodnaRadaZaznamu(indexKolekce) - 1)).Item("spatne") = 1
             End Try
             AdapterZkouseni.Update(SetZkouseni)
         End If
