@@ -530,10 +530,10 @@ Partial Public Class FormSkouseniStres
 
                 Case 0
                     If VelOtaz = False Then
-                        font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 14, FontStyle.Bold))
                         VelOtaz = True
                     Else
-                        font = (New Font("Times New Roman", 14, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
                         VelOtaz = False
                     End If
                     Me.LabelText.Font = font
@@ -541,10 +541,10 @@ Partial Public Class FormSkouseniStres
 
                 Case 1
                     If VelOtaz = False Then
-                        font = (New Font("Times New Roman", 16, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 16, FontStyle.Bold))
                         VelOtaz = True
                     Else
-                        font = (New Font("Times New Roman", 16, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 16, FontStyle.Italic Or FontStyle.Bold))
                         VelOtaz = False
                     End If
                     Me.LabelText.Font = font
@@ -619,10 +619,10 @@ Partial Public Class FormSkouseniStres
                 Case 0
 
                     If Me.VelOdp = False Then
-                        font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 14, FontStyle.Bold))
                         Me.VelOdp = True
                     Else
-                        font = (New Font("Times New Roman", 14, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
                         Me.VelOdp = False
                     End If
                     Me.LabelText.Font = font
@@ -631,10 +631,10 @@ Partial Public Class FormSkouseniStres
                 Case 1
 
                     If VelOdp = False Then
-                        font = (New Font("Times New Roman", 16, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 16, FontStyle.Bold))
                         Me.VelOdp = True
                     Else
-                        font = (New Font("Times New Roman", 16, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 16, FontStyle.Italic Or FontStyle.Bold))
                         Me.VelOdp = False
                     End If
                     Me.LabelText.Font = font
@@ -643,10 +643,10 @@ Partial Public Class FormSkouseniStres
                 Case 2
 
                     If VelOdp = False Then
-                        font = (New Font("Times New Roman", 20, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 20, FontStyle.Bold))
                         VelOdp = True
                     Else
-                        font = (New Font("Times New Roman", 20, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 20, FontStyle.Italic Or FontStyle.Bold))
                         VelOdp = False
                     End If
                     Me.LabelText.Font = font
@@ -655,10 +655,10 @@ Partial Public Class FormSkouseniStres
                 Case 3
 
                     If VelOdp = False Then
-                        font = (New Font("Times New Roman", 26, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 26, FontStyle.Bold))
                         VelOdp = True
                     Else
-                        font = (New Font("Times New Roman", 26, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 26, FontStyle.Italic Or FontStyle.Bold))
                         VelOdp = False
                     End If
                     Me.LabelText.Font = font
