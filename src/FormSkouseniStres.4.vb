@@ -708,14 +708,14 @@ Partial Public Class FormSkouseniStres
 
     Private Sub ButtonMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter
 
-        Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(1)
 
     End Sub
 
     Private Sub ButtonMenu_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
 
-        Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(2)
 
     End Sub
@@ -725,7 +725,7 @@ Partial Public Class FormSkouseniStres
         ' The image is set only when the list has images, so an empty list does not throw on
         ' leave.
         If Me.ImageListMenu.Images.Count <> 0 Then
-            Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+            Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
             Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(0)
         End If
 
