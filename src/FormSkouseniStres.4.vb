@@ -276,7 +276,7 @@ Partial Public Class FormSkouseniStres
         FormNastavZkouseniStres.Show()
         Me.Hide()
 
-        Me.Finalize()
+        Me.Dispose()
 
     End Sub
 
@@ -469,6 +469,8 @@ Partial Public Class FormSkouseniStres
         Next
 
         Call StopMP()
+
+        Me.Dispose()
 
     End Sub
 
@@ -702,7 +704,7 @@ Partial Public Class FormSkouseniStres
         FormMenu.Show()
         Me.Hide()
 
-        Me.Finalize()
+        Me.Dispose()
 
     End Sub
 
