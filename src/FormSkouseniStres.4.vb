@@ -10,11 +10,11 @@ Partial Public Class FormSkouseniStres
     Private Sub ButtonPredchoziNeznal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPredchoziNeznal.Click
 
         Try
-            ' The missed pair goes back on the end of the queue, and pocetZaznamu grows so the
-            ' drill still reaches it.
+            ' The missed pair (the previous one, indexKolekce - 2) goes back on the end of the
+            ' queue, and pocetZaznamu grows so the drill still reaches it.
             If ZkouseniPomalu.zkousetDokola = True Then
                 'opet pridame do radky
-                Me.nahodnaRadaZaznamu.Add(Me.nahodnaRadaZaznamu.Item(indexKolekce - 1))
+                Me.nahodnaRadaZaznamu.Add(Me.nahodnaRadaZaznamu.Item(indexKolekce - 2))
                 pocetZaznamu = pocetZaznamu + 1
             End If
 
@@ -30,11 +30,16 @@ Partial Public Class FormSkouseniStres
             End If
 
             ' Counts are written to the database at once, so a miss is kept even if the drill is
-            ' left before the end.
-            Me.AdapterZkouseni.Update(Me.SetZkouseni)
+            ' left before the end. A failed write is shown, as in ButtonNevim_Click.
+            Try
+                Me.AdapterZkouseni.Update(Me.SetZkouseni)
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.Information)
+            End Try
 
         Catch ex As Exception
-
+            ' On the first pair there is no previous one (indexKolekce - 2 is 0): the lookup throws
+            ' before anything is changed.
         End Try
     End Sub
 
@@ -145,7 +150,12 @@ Partial Public Class FormSkouseniStres
 
                 End If
 
-                Me.AdapterZkouseni.Update(Me.SetZkouseni)
+                ' A failed write is shown, and the pair is still queued again and the end checked.
+                Try
+                    Me.AdapterZkouseni.Update(Me.SetZkouseni)
+                Catch ex As Exception
+                    MsgBox(ex.Message, MsgBoxStyle.Information)
+                End Try
 
                 Ukaz("nic", "nic", 1, False, "ahoj", "ahoj", Me.adresar, "nic", "nic")
 
@@ -266,7 +276,7 @@ Partial Public Class FormSkouseniStres
         FormNastavZkouseniStres.Show()
         Me.Hide()
 
-        Me.Finalize()
+        Me.Dispose()
 
     End Sub
 
@@ -460,6 +470,8 @@ Partial Public Class FormSkouseniStres
 
         Call StopMP()
 
+        Me.Dispose()
+
     End Sub
 
 #End Region
@@ -520,10 +532,10 @@ Partial Public Class FormSkouseniStres
 
                 Case 0
                     If VelOtaz = False Then
-                        font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 14, FontStyle.Bold))
                         VelOtaz = True
                     Else
-                        font = (New Font("Times New Roman", 14, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
                         VelOtaz = False
                     End If
                     Me.LabelText.Font = font
@@ -531,10 +543,10 @@ Partial Public Class FormSkouseniStres
 
                 Case 1
                     If VelOtaz = False Then
-                        font = (New Font("Times New Roman", 16, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 16, FontStyle.Bold))
                         VelOtaz = True
                     Else
-                        font = (New Font("Times New Roman", 16, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 16, FontStyle.Italic Or FontStyle.Bold))
                         VelOtaz = False
                     End If
                     Me.LabelText.Font = font
@@ -609,10 +621,10 @@ Partial Public Class FormSkouseniStres
                 Case 0
 
                     If Me.VelOdp = False Then
-                        font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 14, FontStyle.Bold))
                         Me.VelOdp = True
                     Else
-                        font = (New Font("Times New Roman", 14, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
                         Me.VelOdp = False
                     End If
                     Me.LabelText.Font = font
@@ -621,10 +633,10 @@ Partial Public Class FormSkouseniStres
                 Case 1
 
                     If VelOdp = False Then
-                        font = (New Font("Times New Roman", 16, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 16, FontStyle.Bold))
                         Me.VelOdp = True
                     Else
-                        font = (New Font("Times New Roman", 16, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 16, FontStyle.Italic Or FontStyle.Bold))
                         Me.VelOdp = False
                     End If
                     Me.LabelText.Font = font
@@ -633,10 +645,10 @@ Partial Public Class FormSkouseniStres
                 Case 2
 
                     If VelOdp = False Then
-                        font = (New Font("Times New Roman", 20, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 20, FontStyle.Bold))
                         VelOdp = True
                     Else
-                        font = (New Font("Times New Roman", 20, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 20, FontStyle.Italic Or FontStyle.Bold))
                         VelOdp = False
                     End If
                     Me.LabelText.Font = font
@@ -645,10 +657,10 @@ Partial Public Class FormSkouseniStres
                 Case 3
 
                     If VelOdp = False Then
-                        font = (New Font("Times New Roman", 26, FontStyle.Italic Or FontStyle.Bold))
+                        font = (New Font("Times New Roman", 26, FontStyle.Bold))
                         VelOdp = True
                     Else
-                        font = (New Font("Times New Roman", 26, FontStyle.Bold))
+                        font = (New Font("Times New Roman", 26, FontStyle.Italic Or FontStyle.Bold))
                         VelOdp = False
                     End If
                     Me.LabelText.Font = font
@@ -692,20 +704,20 @@ Partial Public Class FormSkouseniStres
         FormMenu.Show()
         Me.Hide()
 
-        Me.Finalize()
+        Me.Dispose()
 
     End Sub
 
     Private Sub ButtonMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter
 
-        Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(1)
 
     End Sub
 
     Private Sub ButtonMenu_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
 
-        Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+        Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(2)
 
     End Sub
@@ -715,7 +727,7 @@ Partial Public Class FormSkouseniStres
         ' The image is set only when the list has images, so an empty list does not throw on
         ' leave.
         If Me.ImageListMenu.Images.Count <> 0 Then
-            Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
+            Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
             Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(0)
         End If
 
