@@ -42,13 +42,18 @@ Partial Public Class FormEditace
             Catch OleDbExceptionex As OleDbException
                 MsgBox(OleDbExceptionex.Message, MsgBoxStyle.Information)
             End Try
+        Catch ex As OleDbException
+            ' A database that cannot be read is reported. Other errors stay unshown: the sort
+            ' order's handler, run above before any lesson is selected, fails on the empty choice.
+            MsgBox(ex.Message, MsgBoxStyle.Information)
         Catch ex As Exception
         Finally
         End Try
         ButtonPrejmenuj.Enabled = False
         ' Setting the index fires SelectedIndexChanged, which binds the grid and enables
         ' ButtonPrejmenuj again. It therefore has to come after the fills and table styles above.
-        ComboBoxLekce.SelectedIndex = 0
+        ' A load that failed before the combo was filled leaves it empty, with nothing to select.
+        If ComboBoxLekce.Items.Count <> 0 Then ComboBoxLekce.SelectedIndex = 0
     End Sub
     Private Sub NaplneniCombo()
         Dim i As Integer
@@ -573,7 +578,7 @@ Partial Public Class FormEditace
                 ' for the renamed lesson.
                 ComboBoxLekce.SelectedIndex() = pomocny
             Catch ex As Exception
-
+                MsgBox(ex.Message, MsgBoxStyle.Information)
             End Try
         End If
     End Sub

@@ -75,6 +75,9 @@ Partial Public Class FormEditace
                     AdapterLekce.SelectCommand = SelectOLE2
                     AdapterLekce.Fill(DataSetLekce, "lekce")
                 Catch ex As Exception
+                    ' Not saved or not reloaded: the lesson is not listed as if it were.
+                    MsgBox(ex.Message, MsgBoxStyle.Information)
+                    Exit Sub
                 End Try
                 cislo = cislo
                 ComboBoxLekce.Items.Add(CStr(cislo) & " - " & lek)

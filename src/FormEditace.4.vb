@@ -267,6 +267,9 @@ Partial Public Class FormEditace
                     MsgBox(exc.Message, MsgBoxStyle.Information)
                 End Try
 
+            Catch exep As OleDbException
+                ' A reload that cannot read the database is reported; other errors stay ignored.
+                MsgBox(exep.Message, MsgBoxStyle.Information)
             Catch exep As Exception
             End Try
 

@@ -11,14 +11,16 @@ Public Class FormEditaceTests
         Return Prostredi.Radky(appPath & "/slovnik.mdb", dotaz)
     End Function
 
-    Private Function Editor(Optional ByVal lekce As Integer = 0) As FormEditace
+    Private Function Editor(Optional ByVal lekce As Integer = 0, Optional ByVal dalsi As String = "") As FormEditace
         appPath = Prostredi.Priprav()
         Prostredi.SQL(appPath & "/slovnik.mdb", "INSERT INTO lekce (cislekce, nazevlekce, smazat, datum) VALUES ('001', 'Pozdravy', '0', '2007-01-15'), ('500', 'Moje', '0', '2008-03-01');" &
             "INSERT INTO slovicka (ang, angkomentar, ces, ceskomentar, cislekce, nahranoang, nahranoces, poradi, smazat, zkouset, zvukang, zvukces) VALUES " &
             "('bonjour', '', 'dobrý den', '', '001', 'Nahráno', 'Nahráno', '0011', '0', 1, '0011', '0011c')," &
             "('chat', '', 'kočka', '', '500', 'Nenahráno', 'Nenahráno', '5001', '0', 0, '5001', '5001c')," &
-            "('ami', '', 'přítel', '', '500', 'Nahráno', 'Nahráno', '5002', '0', 0, '5002', '5002c')")
-        Prostredi.Klik(Prostredi.SpustMenu(), "ButtonEditace")
+            "('ami', '', 'přítel', '', '500', 'Nahráno', 'Nahráno', '5002', '0', 0, '5002', '5002c');" & dalsi)
+        Dim menu = Prostredi.SpustMenu()
+        Dialogy.Zpravy.Clear()
+        Prostredi.Klik(menu, "ButtonEditace")
         Dim okno = Application.OpenForms.OfType(Of FormEditace).Last()
         okno.ComboBoxLekce.SelectedIndex = lekce
         Return okno
@@ -27,6 +29,7 @@ Public Class FormEditaceTests
     <Fact>
     Public Sub Otevreni_ukaze_lekce_slovicka_a_razeni()
         Dim okno = Editor()
+        Assert.Empty(Dialogy.Zpravy)
         Assert.Equal({"Zobraz všechno", "001 - Pozdravy", "500 - Moje"}, okno.ComboBoxLekce.Items.Cast(Of String)())
         Assert.Equal("3", okno.LabelPocet.Text)
         Assert.False(okno.TextAng.Visible)
@@ -49,6 +52,7 @@ Public Class FormEditaceTests
         Prostredi.Klik(okno, "ButtonNovaLekce")
         Assert.Equal({"Slovesa"}, Radky("SELECT nazevlekce FROM lekce WHERE cislekce = '501' AND smazat = '0'"))
         Assert.Equal("501 - Slovesa", okno.ComboBoxLekce.SelectedItem)
+        Assert.Empty(Dialogy.Zpravy)
         okno.Dispose()
     End Sub
 
@@ -85,12 +89,41 @@ Public Class FormEditaceTests
     End Sub
 
     <Fact>
+    Public Sub Otevreni_bez_databaze_ohlasi_chybu()
+        appPath = Prostredi.Priprav()
+        Dim menu = Prostredi.SpustMenu()
+        ' The database goes missing after the menu has checked it.
+        File.Delete(appPath & "/slovnik.mdb")
+        Dialogy.Zpravy.Clear()
+        Prostredi.Klik(menu, "ButtonEditace")
+        Dim okno = Application.OpenForms.OfType(Of FormEditace).Last()
+        Assert.True(okno.Visible)
+        Assert.Equal(1, Dialogy.Zpravy.Count)
+        Assert.Empty(okno.ComboBoxLekce.Items)
+        okno.Dispose()
+    End Sub
+
+    <Fact>
+    Public Sub Nova_lekce_neulozena_ohlasi_chybu_a_neprida_se()
+        Dim okno = Editor()
+        ' The database file goes away while the editor is open: reading still works, writing fails.
+        File.Delete(appPath & "/slovnik.mdb")
+        Dialogy.Zpravy.Clear()
+        Dialogy.Odpovidej("Slovesa")
+        Prostredi.Klik(okno, "ButtonNovaLekce")
+        Assert.Equal(1, Dialogy.Zpravy.Count)
+        Assert.Equal({"Zobraz všechno", "001 - Pozdravy", "500 - Moje"}, okno.ComboBoxLekce.Items.Cast(Of String)())
+        okno.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub Prejmenovani_a_smazani_lekce()
         Dim okno = Editor(2)
         Dialogy.Odpovidej("Zvířata")
         Prostredi.Klik(okno, "ButtonPrejmenuj")
         Assert.Equal({"Zvířata"}, Radky("SELECT nazevlekce FROM lekce WHERE cislekce = '500'"))
         Assert.Equal("500 - Zvířata", okno.ComboBoxLekce.SelectedItem)
+        Assert.Empty(Dialogy.Zpravy)
         Dialogy.Odpovidej("Yes")
         Prostredi.Klik(okno, "ButtonSmazLekci")
         Assert.Equal({"1"}, Radky("SELECT smazat FROM lekce WHERE cislekce = '500'"))
