@@ -513,9 +513,9 @@ Partial Public Class FormEditace
     End Sub
     Function overeniZdaSlovickoUzExistuje(ByVal MyDSSlovicka As DataSet, ByVal anglicky As String, ByVal cesky As String) As Boolean
         Dim filtr As String
-        ' Apostrophes are replaced with "´" so the input cannot end the quoted literal in the
-        ' filter. A word typed with "'" is therefore compared in its "´" form.
-        filtr = "ang = '" & anglicky.Replace("'", "´") & "' and ces ='" & cesky.Replace("'", "´") & "'"
+        ' Apostrophes are doubled, as a quoted literal in a filter asks, so the input cannot end
+        ' it and a word typed with "'" is compared as it is stored. Example: O'Neil becomes O''Neil.
+        filtr = "ang = '" & anglicky.Replace("'", "''") & "' and ces ='" & cesky.Replace("'", "''") & "'"
         Dim slovicka() As DataRow
         slovicka = MyDSSlovicka.Tables("slovicka").Select(filtr)
         Dim pomocFor As Integer

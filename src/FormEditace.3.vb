@@ -146,16 +146,20 @@ Partial Public Class FormEditace
             Exit Sub
         End If
 
-        lek = CStr(ComboBoxLekce.SelectedItem)
+        ' The lesson is the word's own: the all-words entry of the combo names none.
+        lek = CStr(CType(DataGrid.DataSource, DataView).Item(index).Item("cislekce"))
         ces = CStr(DataGrid.Item(index, 1))
         ang = CStr(DataGrid.Item(index, 0))
 
-        ' If either comment is DBNull, both are matched as empty strings.
-        If DataGrid.Item(index, 2).GetType().Name = "DBNull" Or DataGrid.Item(index, 3).GetType().Name = "DBNull" Then
+        ' A DBNull comment (NULL in the database) is matched as an empty one; each comment on its own.
+        If DataGrid.Item(index, 2).GetType().Name = "DBNull" Then
             angkom = ""
-            ceskom = ""
         Else
             angkom = CStr(DataGrid.Item(index, 2))
+        End If
+        If DataGrid.Item(index, 3).GetType().Name = "DBNull" Then
+            ceskom = ""
+        Else
             ceskom = CStr(DataGrid.Item(index, 3))
         End If
 
@@ -169,12 +173,14 @@ Partial Public Class FormEditace
         ' OleDb binds "?" placeholders by position and ignores the parameter names, so the
         ' AddWithValue calls must stay in this order. The word has no id in the grid, so it is
         ' matched by its text, comments and lesson. All identical rows in the lesson are removed
-        ' together.
-        SQL = "SELECT  * from slovicka where ang= ? and ces= ? and angkomentar= ? and ceskomentar= ? and cislekce = ?"
+        ' together. An empty comment matches both NULL and '', so each comment is passed twice.
+        SQL = "SELECT  * from slovicka where ang= ? and ces= ? and (angkomentar= ? or angkomentar is null and ? = '') and (ceskomentar= ? or ceskomentar is null and ? = '') and cislekce = ?"
         Dim SelectOLE As New OleDbCommand(SQL, Connection)
         SelectOLE.Parameters.AddWithValue("@ang", ang)
         SelectOLE.Parameters.AddWithValue("@ces", ces)
         SelectOLE.Parameters.AddWithValue("@angkomentar", angkom)
+        SelectOLE.Parameters.AddWithValue("@angkomentar", angkom)
+        SelectOLE.Parameters.AddWithValue("@ceskomentar", ceskom)
         SelectOLE.Parameters.AddWithValue("@ceskomentar", ceskom)
         SelectOLE.Parameters.AddWithValue("@cislekce", lek.Substring(0, 3))
         AdapterSlovicka.SelectCommand = SelectOLE
