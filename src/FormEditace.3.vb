@@ -68,9 +68,9 @@ Partial Public Class FormEditace
                     DataSetLekce.Tables("lekce").Rows.Add(newRow)
                     AdapterLekce.Update(DataSetLekce)
                     DataSetLekce.Clear()
-                    ' After saving, only undeleted lessons are loaded again, so the dataset
-                    ' matches what the combo lists.
-                    SQL2 = "SELECT * from lekce where smazat='0'"
+                    ' After saving, only undeleted lessons are loaded again, in the combo's order
+                    ' (by number), so the dataset matches what the combo lists.
+                    SQL2 = "SELECT * from lekce where smazat='0' ORDER BY cislekce"
                     SelectOLE2 = New OleDbCommand(SQL2, Connection)
                     AdapterLekce.SelectCommand = SelectOLE2
                     AdapterLekce.Fill(DataSetLekce, "lekce")

@@ -133,6 +133,21 @@ Public Class FormEditaceTests
     End Sub
 
     <Fact>
+    Public Sub Po_nove_lekci_se_prejmenuje_vybrana_lekce()
+        ' Lesson 002 came later (an import), so the table holds it after 500.
+        Dim okno = Editor(0, "INSERT INTO lekce (cislekce, nazevlekce, smazat, datum) VALUES ('002', 'Čísla', '0', '2009-01-10')")
+        Dialogy.Odpovidej("Slovesa")
+        Prostredi.Klik(okno, "ButtonNovaLekce")
+        okno.ComboBoxLekce.SelectedIndex = 3
+        Assert.Equal("500 - Moje", okno.ComboBoxLekce.SelectedItem)
+        Dialogy.Odpovidej("Zvířata")
+        Prostredi.Klik(okno, "ButtonPrejmenuj")
+        Assert.Equal({"Zvířata"}, Radky("SELECT nazevlekce FROM lekce WHERE cislekce = '500'"))
+        Assert.Equal({"Čísla"}, Radky("SELECT nazevlekce FROM lekce WHERE cislekce = '002'"))
+        okno.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub Lekce_RENNELOR_nejde_prejmenovat_ani_smazat()
         Dim okno = Editor(1)
         Dialogy.Zpravy.Clear()
