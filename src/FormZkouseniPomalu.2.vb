@@ -376,6 +376,9 @@ Partial Public Class FormZkouseniPomalu
                 TimerDialog.Enabled = True
                 TimerDialog.Start()
 
+            Else
+                ' The last word may have been queued again above, after zkousi turned the timer off.
+                Timer.Enabled = True
             End If
         End If
 
@@ -440,7 +443,7 @@ Partial Public Class FormZkouseniPomalu
     Private Sub ButtonPredhcoziNeznal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPredchoziNeznal.Click
         Try
             If ZkouseniPomalu.zkousetDokola = True Then
-                nahodnaRadaZaznamu.Add(nahodnaRadaZaznamu(indexKolekce - 1))
+                nahodnaRadaZaznamu.Add(nahodnaRadaZaznamu(indexKolekce - 2))
                 pocetZaznamu = pocetZaznamu + 1
             End If
 

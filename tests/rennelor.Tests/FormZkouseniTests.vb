@@ -118,6 +118,36 @@ Public Class FormZkouseniTests
     End Sub
 
     <Fact>
+    Public Sub Pomalu_dokola_zaradi_znovu_predchozi_neznale_i_posledni_slovicko()
+        Nastav(False, "001")
+        ZkouseniPomalu.zkousetDokola = True
+        Dim okno = Otevri(Of FormZkouseniPomalu)()
+        Tik(okno.Timer)
+        Prostredi.Klik(okno, "ButtonVim")
+        Tik(okno.Timer)
+        Prostredi.Klik(okno, "ButtonPredchoziNeznal")
+        Prostredi.Klik(okno, "ButtonVim")
+        Assert.True(okno.Timer.Enabled)
+        Tik(okno.Timer)
+        Assert.Equal({"dog", "3 / 3"}, {okno.LabelText.Text, okno.LabelPocet.Text})
+        okno.Dispose()
+        ' Only dog (missed 3 times) to drill: missed once more, then known on the last place, it comes again.
+        Nastav(True, "001")
+        Prostredi.SQL(appPath & "/slovnik.mdb", "UPDATE slovicka SET spatne = 0 WHERE ang <> 'dog'")
+        ZkouseniPomalu.zkousetDokola = True
+        okno = Otevri(Of FormZkouseniPomalu)()
+        Tik(okno.Timer)
+        Prostredi.Klik(okno, "ButtonNevim")
+        Tik(okno.Timer)
+        Prostredi.Klik(okno, "ButtonVim")
+        Assert.True(okno.Timer.Enabled)
+        Tik(okno.Timer)
+        Assert.Equal({"dog", "3 / 3"}, {okno.LabelText.Text, okno.LabelPocet.Text})
+        Assert.Equal({"1 3"}, Radky("SELECT spatne || ' ' || kolikratspatne FROM slovicka WHERE ang = 'dog'"))
+        okno.Dispose()
+    End Sub
+
+    <Fact>
     Public Sub Pomalu_bez_slovicek_ohlasi_to_a_vrati_na_vyber_lekci()
         Nastav(False, "009")
         Dialogy.Odpovidej("OK")
