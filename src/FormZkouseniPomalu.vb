@@ -41,8 +41,8 @@ Partial Public Class FormZkouseniPomalu
     Dim komDBNullCes As String
 
     'promesne potrebne pro prehravani zvuku
-    Private Declare Function PlayWav& Lib "winmm.dll" Alias "PlaySoundA" _
-(ByVal lpszName As String, ByVal hModule As Long, ByVal dwFlags As Long)
+    Private Declare Function PlayWav% Lib "winmm.dll" Alias "PlaySoundA" _
+(ByVal lpszName As String, ByVal hModule As IntPtr, ByVal dwFlags%)
     Private Declare Function IsPlaying Lib "mp3player.dll" () As Integer
     ''' <summary>
     ''' A Declare with no charset marshals the String as ANSI, so the path reaches PlayMP3 in the
@@ -55,10 +55,10 @@ Partial Public Class FormZkouseniPomalu
 
     'promenne potrebne na nahravani
     ' lpstrReturnString as LPStr: the callers pass Nothing, which Mono cannot marshal as a VB ByVal String.
-    Private Declare Function mciSendString& Lib "winmm.dll" Alias _
+    Private Declare Function mciSendString% Lib "winmm.dll" Alias _
                            "mciSendStringA" (ByVal lpstrCommand As String, _
                            <MarshalAs(UnmanagedType.LPStr)> ByVal lpstrReturnString As String, _
-                           ByVal uReturnLength&, ByVal hwndCallback&)
+                           ByVal uReturnLength%, ByVal hwndCallback As IntPtr)
 
     Friend WithEvents TimerDialog As System.Windows.Forms.Timer
     Friend WithEvents TLP As System.Windows.Forms.TableLayoutPanel

@@ -128,9 +128,9 @@ Partial Public Class FormZkouseniUceni
 	''' The "A" aliases pick the ANSI entry points, which matches the ANSI string marshalling that
 	''' Declare uses by default.
 	''' </summary>
-	Private Declare Function PlayWav Lib "winmm.dll" Alias "PlaySoundA" (ByVal lpszName As String, ByVal hModule As Long, ByVal dwFlags As Long) As Long
+	Private Declare Function PlayWav Lib "winmm.dll" Alias "PlaySoundA" (ByVal lpszName As String, ByVal hModule As IntPtr, ByVal dwFlags As Integer) As Integer
 	' lpstrReturnString as LPStr: the callers pass Nothing, which Mono cannot marshal as a VB ByVal String.
-	Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpstrReturnString As String, ByVal uReturnLength As Long, ByVal hwndCallback As Long) As Long
+	Private Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, <MarshalAs(UnmanagedType.LPStr)> ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As IntPtr) As Integer
 	''' <summary>
 	''' A Declare'd library is loaded at the first call, so a missing DLL shows up as an exception
 	''' at that call rather than when the form opens.

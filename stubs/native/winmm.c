@@ -3,7 +3,8 @@
  * PlaySoundA and mciSendStringA, the calls the program makes. There is no sound device here:
  * playing reports success, and a recording is kept as its length only, so "save" writes a silent
  * PCM WAV of the time between "record" and "save" (capped by "record ... to N" ms) in the format
- * that "set" asked for. The VB declarations read 64-bit results, hence long long. */
+ * that "set" asked for. Arguments and results have winmm's own widths (BOOL, MCIERROR, DWORD,
+ * UINT, handles). */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -32,7 +33,7 @@ static double now_ms(void)
     return t.tv_sec * 1000.0 + t.tv_nsec / 1e6;
 }
 
-long long PlaySoundA(const char *name, long long hmod, long long flags)
+int PlaySoundA(const char *name, void *hmod, unsigned int flags)
 {
     return 1;
 }
@@ -83,7 +84,7 @@ static long long save(const char *path)
     return fclose(f) == 0 && ok ? 0 : MCIERR_FILE_NOT_SAVED;
 }
 
-long long mciSendStringA(const char *command, char *returnString, long long returnLength, long long callback)
+unsigned int mciSendStringA(const char *command, char *returnString, unsigned int returnLength, void *callback)
 {
     char verb[16], alias[64];
     int rest = 0;
