@@ -183,7 +183,7 @@ Partial Public Class FormZkouseniUceni
     ''' </summary>
     Private Sub ButtonVpred_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonVpred.Click
         TimerNahrano.Stop()
-        ButtonPrehrat.Enabled = True
+        ButtonRec.Enabled = True
         ButtonSpustit.SizeMode = PictureBoxSizeMode.StretchImage
         ButtonSpustit.Image = ImageListSpust.Images.Item(0)
         ButtonRecPlay.Enabled = True
@@ -209,7 +209,7 @@ Partial Public Class FormZkouseniUceni
 
     Private Sub ButtonZpet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonZpet.Click
         TimerNahrano.Stop()
-        ButtonPrehrat.Enabled = True
+        ButtonRec.Enabled = True
         ButtonSpustit.SizeMode = PictureBoxSizeMode.StretchImage
         ButtonSpustit.Image = ImageListSpust.Images.Item(0)
         ButtonRecPlay.Enabled = True
@@ -235,7 +235,7 @@ Partial Public Class FormZkouseniUceni
 
     Private Sub ButtonPrvni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPrvni.Click
         TimerNahrano.Stop()
-        ButtonPrehrat.Enabled = True
+        ButtonRec.Enabled = True
         ButtonSpustit.SizeMode = PictureBoxSizeMode.StretchImage
         ButtonSpustit.Image = ImageListSpust.Images.Item(0)
         ButtonRecPlay.Enabled = True
@@ -256,7 +256,7 @@ Partial Public Class FormZkouseniUceni
 
     Private Sub ButtonPosledni_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPosledni.Click
         TimerNahrano.Stop()
-        ButtonPrehrat.Enabled = True
+        ButtonRec.Enabled = True
         ButtonSpustit.SizeMode = PictureBoxSizeMode.StretchImage
         ButtonSpustit.Image = ImageListSpust.Images.Item(0)
         ButtonRecPlay.Enabled = True
@@ -323,7 +323,7 @@ Partial Public Class FormZkouseniUceni
                 otazkaPorad = True
             Else
                 ButtonSpustit.SizeMode = PictureBoxSizeMode.StretchImage
-                ButtonSpustit.Image = ImageListSpust.Images.Item(0)
+                ButtonSpustit.Image = ImageListSpust.Images.Item(3)
 
                 Try
                     ces = SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(aktualniZaznam) - 1).Item("ces")
