@@ -118,7 +118,7 @@ Public Class FormZkouseniTests
     End Sub
 
     <Fact>
-    Public Sub Pomalu_dokola_zaradi_znovu_predchozi_neznale_i_posledni_slovicko()
+    Public Sub Pomalu_dokola_zaradi_znovu_predchozi_neznale_i_posledni_slovicko_a_ulozi_je_jednou()
         Nastav(False, "001")
         ZkouseniPomalu.zkousetDokola = True
         Dim okno = Otevri(Of FormZkouseniPomalu)()
@@ -144,7 +144,15 @@ Public Class FormZkouseniTests
         Tik(okno.Timer)
         Assert.Equal({"dog", "3 / 3"}, {okno.LabelText.Text, okno.LabelPocet.Text})
         Assert.Equal({"1 3"}, Radky("SELECT spatne || ' ' || kolikratspatne FROM slovicka WHERE ang = 'dog'"))
-        okno.Dispose()
+        ' Queued twice when left, then left again: each save keeps the place.
+        Prostredi.Klik(okno, "ButtonNevim")
+        Prostredi.Klik(okno, "ButtonMenu")
+        ZkouseniPomalu.nacistPosledniPozici = True
+        okno = Otevri(Of FormZkouseniPomalu)()
+        Tik(okno.Timer)
+        Prostredi.Klik(okno, "ButtonMenu")
+        Assert.Empty(Dialogy.Zpravy)
+        Assert.Equal({"dog"}, Radky("SELECT slovicka.ang FROM saveneznal JOIN slovicka ON slovicka.id = saveneznal.id"))
     End Sub
 
     <Fact>
