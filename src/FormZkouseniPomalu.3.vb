@@ -150,7 +150,8 @@ Partial Public Class FormZkouseniPomalu
     End Sub
     ''' <summary>
     ''' Leaves the drill for the settings form. It closes the connection and stops the timer,
-    ''' empties vybralLekce, stops playback, then shows FormNastavZkouseniStres and hides this form.
+    ''' empties vybralLekce, stops playback, then shows FormNastavZkouseniStres, hides this form and
+    ''' releases it (Dispose raises no FormClosed, so the application goes on).
     ''' </summary>
     Private Sub zavreni()
         Dim FormMenuNastavit As New FormNastavZkouseniStres
@@ -171,7 +172,7 @@ Partial Public Class FormZkouseniPomalu
         StopMP()
         FormMenuNastavit.Show() 'zobrazíme formulář menu nastavit
         Me.Hide() 'schováme zvláštní formulář menu
-        Me.Finalize()
+        Me.Dispose()
     End Sub
 
     Private Sub ButtonPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPlay.Click 'prehraje se zvuk znovu
@@ -462,7 +463,7 @@ Partial Public Class FormZkouseniPomalu
         StopMP()
         FormMenuNastavit.Show() 'zobrazíme formulář menu nastavit
         Me.Hide() 'schováme zvláštní formulář menu
-        Me.Finalize()
+        Me.Dispose()
     End Sub
 
 #Region "ikonykolikakolikrat"

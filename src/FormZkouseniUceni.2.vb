@@ -364,7 +364,7 @@ Partial Public Class FormZkouseniUceni
         form.Show()
         ' Hiding instead of closing keeps FormClosed from ending the application.
         Me.Hide() 'skryje form
-        Me.Finalize()
+        Me.Dispose()
     End Sub
 
     Private Sub CheckBoxOtazkaText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOtazkaText.Click

@@ -242,7 +242,7 @@ Partial Public Class FormZkouseniUceni
 
         formMenu.Show()
         Me.Hide()
-        Me.Finalize()
+        Me.Dispose()
     End Sub
 
 
