@@ -99,6 +99,9 @@ Partial Public Class FormZkouseniPomalu
                 ' and seven ids are stored. If the position is past the end, nothing is added
                 ' and the table stays empty.
                 For k = aktualniZaznam To pocetZaznamu
+                    ' A word queued again in the repeat mode is stored once: a resumed test loads
+                    ' each word once, and a second row would fail the next save's deletes.
+                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & CStr(SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id"))).Length > 0 Then Continue For
                     Rs = MojeSimpleGrid.Tables(tabulka).NewRow() 'Nový datový řádek bude mít strukturu našich dat
                     ' nahodnaRadaZaznamu holds 1-based row numbers into the slovicka table, hence
                     ' the -1.
@@ -133,6 +136,7 @@ Partial Public Class FormZkouseniPomalu
                 End If
                 Dim k As Integer
                 For k = aktualniZaznam To pocetZaznamu
+                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & CStr(SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id"))).Length > 0 Then Continue For
                     Rs = MojeSimpleGrid.Tables(tabulka).NewRow() 'Nový datový řádek bude mít strukturu našich dat
                     Rs.Item("id") = SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id")
                     MojeSimpleGrid.Tables(tabulka).Rows.Add(Rs) 'A přidáme ho do datové gridu
@@ -146,7 +150,8 @@ Partial Public Class FormZkouseniPomalu
     End Sub
     ''' <summary>
     ''' Leaves the drill for the settings form. It closes the connection and stops the timer,
-    ''' empties vybralLekce, stops playback, then shows FormNastavZkouseniStres and hides this form.
+    ''' empties vybralLekce, stops playback, then shows FormNastavZkouseniStres, hides this form and
+    ''' releases it (Dispose raises no FormClosed, so the application goes on).
     ''' </summary>
     Private Sub zavreni()
         Dim FormMenuNastavit As New FormNastavZkouseniStres
@@ -167,7 +172,7 @@ Partial Public Class FormZkouseniPomalu
         StopMP()
         FormMenuNastavit.Show() 'zobrazíme formulář menu nastavit
         Me.Hide() 'schováme zvláštní formulář menu
-        Me.Finalize()
+        Me.Dispose()
     End Sub
 
     Private Sub ButtonPlay_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPlay.Click 'prehraje se zvuk znovu
@@ -458,7 +463,7 @@ Partial Public Class FormZkouseniPomalu
         StopMP()
         FormMenuNastavit.Show() 'zobrazíme formulář menu nastavit
         Me.Hide() 'schováme zvláštní formulář menu
-        Me.Finalize()
+        Me.Dispose()
     End Sub
 
 #Region "ikonykolikakolikrat"

@@ -83,8 +83,8 @@ Partial Public Class FormZkouseniUceni
         ToolTipUc.SetToolTip(ButtonRecPlay, "Přehrání vlastní výslovnosti slovíčka a poté originalního slovíčka")
         ToolTipUc.SetToolTip(TrackBarMeziDvojici, "Nastavení mezery mezi dvojicí slovíček")
         ToolTipUc.SetToolTip(TrackBarMeziSlovicky, "Nastavení mezery mezi jednotlivými slovíčky")
-        ToolTipUc.SetToolTip(CheckBoxOdpovedZvuk, "Počet opakování zvuku")
-        ToolTipUc.SetToolTip(CheckBoxOtazkaZvuk, "Počet opakování zvuku")
+        ToolTipUc.SetToolTip(ComboBoxOdpoved, "Počet opakování zvuku")
+        ToolTipUc.SetToolTip(ComboBoxOtazka, "Počet opakování zvuku")
         ToolTipUc.SetToolTip(LabelOtazka, "Pravým tlačítkem měníte typ písma/Levým tlačítkem velikost písma")
         ToolTipUc.SetToolTip(LabelOdpoved, "Pravým tlačítkem měníte typ písma/Levým tlačítkem velikost písma")
         ToolTipUc.SetToolTip(ButtonHelp, "Nápověda")
@@ -364,7 +364,7 @@ Partial Public Class FormZkouseniUceni
         form.Show()
         ' Hiding instead of closing keeps FormClosed from ending the application.
         Me.Hide() 'skryje form
-        Me.Finalize()
+        Me.Dispose()
     End Sub
 
     Private Sub CheckBoxOtazkaText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOtazkaText.Click
