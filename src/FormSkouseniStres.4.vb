@@ -321,6 +321,9 @@ Partial Public Class FormSkouseniStres
                 End If
 
                 For aktualni = Me.aktualniZaznam To Me.pocetZaznamu
+                    ' A word queued again in the repeat mode is stored once: a resumed drill loads
+                    ' each word once, and a second row would fail the next save's deletes.
+                    If dsulozeniSelect.Tables(tabulka).Select("id = " & CStr(Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id"))).Length > 0 Then Continue For
                     deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
                     deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
                     dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)
@@ -351,6 +354,7 @@ Partial Public Class FormSkouseniStres
                 End If
 
                 For aktualni = Me.aktualniZaznam To Me.pocetZaznamu
+                    If dsulozeniSelect.Tables(tabulka).Select("id = " & CStr(Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id"))).Length > 0 Then Continue For
                     deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
                     deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
                     dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)

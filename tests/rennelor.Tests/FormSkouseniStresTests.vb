@@ -228,6 +228,26 @@ Public Class FormSkouseniStresTests
         Assert.Equal("cat", znovu.LabelText.Text)
     End Sub
 
+    ' Repeat mode: a word queued again is saved once, so the drill resumes from it and saves again.
+    <Fact>
+    Public Sub DokolaNeznalUloziSlovickoJednou()
+        Dim nastav = Otevri(False)
+        nastav.CheckBoxDokola.Checked = True
+        Dim stres = Spust(nastav, 1, 2)
+        Tik(stres.Timer, stres)
+        Prostredi.Klik(stres, "ButtonNevim")
+        Prostredi.Klik(stres, "ButtonMenu")
+        Assert.Equal("4,5", Sql("select id from savestres order by id"))
+        nastav = Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last()
+        nastav.CheckBoxPosledniPozice.Checked = True
+        Dialogy.Zpravy.Clear()
+        Dim znovu = Spust(nastav)
+        Tik(znovu.Timer, znovu)
+        Prostredi.Klik(znovu, "ButtonMenu")
+        Assert.Empty(Dialogy.Zpravy)
+        Assert.Equal("4,5", Sql("select id from savestres order by id"))
+    End Sub
+
     <Fact>
     Public Sub NapovedaMenuAObrazky()
         Dim nastav = Otevri(False)
