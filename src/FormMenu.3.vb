@@ -154,6 +154,7 @@ Partial Public Class FormMenu
                     If (freeSpace < 2 * freeSpceEstimate) Then
                         path = ""
                         MsgBox("Import nelze provést. Na disku C chybí " + CStr(2 * freeSpceEstimate - freeSpace + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", 64)
+                        Me.Enabled = True
                         Exit Sub
 
                     Else
@@ -169,6 +170,7 @@ Partial Public Class FormMenu
             If Not (vP_zip) Then
 
                 MsgBox(unZip1.LastErrorText)
+                Me.Enabled = True
 
             Else
                 nalezeno = (unZip1.OpenZip(path))
@@ -661,8 +663,8 @@ Partial Public Class FormMenu
 
     ''' <summary>
     ''' Restores from an extracted folder that must contain slovnik.mdb at its root; without it the
-    ''' folder is deleted and False is returned. The current lesson folder and database are
-    ''' replaced, and errors while doing so are ignored.
+    ''' folder is deleted and False is returned. The current lesson folder (if any) and database are
+    ''' replaced; an error while doing so returns False.
     ''' </summary>
     Public Function moveFile(ByVal zipPath As String, ByVal appPath As String) As Boolean
 
@@ -678,13 +680,13 @@ Partial Public Class FormMenu
         Dim sloz As String
 
         Try
-            Directory.Delete(appPath + "\lekce\", True)
+            If Directory.Exists(appPath + "\lekce\") Then Directory.Delete(appPath + "\lekce\", True)
             File.Delete(appPath + "\slovnik.mdb")
             File.Copy(zipPath + "slovnik.mdb", appPath + "\slovnik.mdb")
             Directory.CreateDirectory(appPath + "\lekce\")
 
         Catch ex As Exception
-
+            Return False
         End Try
 
         path = zipPath

@@ -147,8 +147,11 @@ Public Class FormMenuTests
         CekejNaKonecOkna()
     End Sub
 
-    <Fact>
-    Public Sub ObnovaNahradiSlovnikALekce()
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub ObnovaNahradiSlovnikALekce(ByVal bezSlozkyLekci As Boolean)
+        If bezSlozkyLekci Then Directory.Delete(Path.Combine(appPath, "lekce"), True)
         Obnov(True)
         Assert.Equal("Slovník je úspěšně obnoven", Dialogy.Zpravy.Last())
         Assert.Equal({"007" & vbTab & "Obnovená"}, Prostredi.Radky(db, "SELECT cislekce, nazevlekce FROM lekce"))
@@ -188,6 +191,32 @@ Public Class FormMenuTests
         Assert.Equal("Import dat proběhl v pořádku", Dialogy.Zpravy.Last())
         Assert.Equal({"001" & vbTab & "Moje", "002" & vbTab & "Lekce 002"}, Prostredi.Radky(db, "SELECT cislekce, nazevlekce FROM lekce ORDER BY cislekce"))
         Assert.Equal({"002"}, Prostredi.Radky(db, "SELECT cislekce FROM slovicka"))
+    End Sub
+
+    <Theory>
+    <InlineData(False)>
+    <InlineData(True)>
+    Public Sub InstalackaKteraNemuzeRozbalitNechaMenuPouzitelne(ByVal poZkusebniDobeZipu As Boolean)
+        Dim soubor = Balik("001")
+        If poZkusebniDobeZipu Then
+            Registry.LocalMachine.CreateSubKey("SOFTWARE\ChilkatZip2").SetValue("FirstUnlock", "2000-01-01")
+        Else
+            ' An archive bigger than the free space of the drive (sparse: it takes no room).
+            Using f As New FileStream(soubor, FileMode.Open)
+                f.SetLength(1L << 40)
+            End Using
+        End If
+        Try
+            Dim menu = Prostredi.SpustMenu()
+            Dialogy.Odpovidej("OK")
+            menu.instalackaKopirujeLekce(soubor)
+            Assert.Contains(If(poZkusebniDobeZipu, "has expired", "MB volného místa"), Dialogy.Zpravy.Last())
+            Assert.Empty(Prostredi.Radky(db, "SELECT * FROM lekce"))
+            Assert.True(menu.Enabled)
+        Finally
+            File.Delete(soubor)
+            If poZkusebniDobeZipu Then Registry.LocalMachine.CreateSubKey("SOFTWARE\ChilkatZip2").DeleteValue("FirstUnlock")
+        End Try
     End Sub
 
     <Fact>
