@@ -395,11 +395,13 @@ Partial Public Class FormMenu
                 sr = New StreamReader(fs, Encoding.Unicode)
 
 
-                ' The line holds the text of a Boolean, as written by ulozitNastaveni.
-                CheckNapoveda.Checked = sr.ReadLine()
-                fOtevrena = CheckNapoveda.Checked 'a do fOtevrena
+                ' The line holds the text of a Boolean, as written by ulozitNastaveni. The file is
+                ' closed before the checkbox is set, because its change event writes the file anew.
+                odstavec = sr.ReadLine()
                 sr.Close()
                 fs.Close()
+                CheckNapoveda.Checked = odstavec
+                fOtevrena = CheckNapoveda.Checked 'a do fOtevrena
             Else
                 fs = New FileStream(cesta, FileMode.CreateNew, FileAccess.Write)
                 fs.Close()
