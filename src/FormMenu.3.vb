@@ -123,6 +123,7 @@ Partial Public Class FormMenu
                 appPath = appPath.Substring(0, appPath.Length - 1)
             Catch ex As Exception
                 MessageBox.Show("Chyba v registrech!", "www.vocabulary-trainer.example", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
 
             lekcePath = appPath + "\lekce\"
@@ -194,6 +195,8 @@ Partial Public Class FormMenu
                 If i = -1 Then
 
                     MsgBox(unZip1.LastErrorText)
+                    Me.Enabled = True
+                    Exit Sub
 
                 Else
                 End If
@@ -256,6 +259,8 @@ Partial Public Class FormMenu
             appPath = appPath.Substring(0, appPath.Length - 1)
         Catch ex As Exception
             MessageBox.Show("Chyba v registrech!", "www.vocabulary-trainer.example", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Application.Exit()
+            Exit Sub
         End Try
 
         lekcePath = appPath + "\lekce\"
@@ -610,7 +615,11 @@ Partial Public Class FormMenu
 
             Next
 
-            ' Extraction uses the same staging folder as the import.
+            ' Extraction uses the same staging folder as the import, and like the import it first
+            ' removes one left from an earlier run.
+            If Directory.Exists(diskName + "\" + "smaztree") Then
+                System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
+            End If
             If Not Directory.Exists(diskName + "\" + "smaztree" + "\tree") Then
 
                 Directory.CreateDirectory(diskName + "\" + "smaztree" + "\tree")

@@ -91,6 +91,8 @@ Partial Public Class FormMenu
             If success = -1 Then
                 MsgBox(zip.LastErrorText)
                 vlakno.Abort()
+                path = ""
+                Exit Sub
             Else
 
             End If
@@ -206,7 +208,7 @@ Partial Public Class FormMenu
         Catch ex As Exception
             Connection.Close()
             MsgBox(ex.Message, MsgBoxStyle.Information)
-            Exit Try
+            Return False
         End Try
 
         'nahrani slovicek
@@ -352,8 +354,8 @@ Partial Public Class FormMenu
         ' nacteniSlovicek opens.
         nazevImportu = Dir(currentImportFolder, FileAttribute.Normal)
 
-        ' Keeps every other name, items 1, 3, 5 and so on. With five names, three are kept.
-        For k As Integer = 1 To zvukyExistujiTmp.Count Step 2
+        ' Keeps every name of a sound file that was already there.
+        For k As Integer = 1 To zvukyExistujiTmp.Count
 
             zvukyExistuji.Add(zvukyExistujiTmp.Item(k))
         Next
