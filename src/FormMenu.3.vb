@@ -123,6 +123,7 @@ Partial Public Class FormMenu
                 appPath = appPath.Substring(0, appPath.Length - 1)
             Catch ex As Exception
                 MessageBox.Show("Chyba v registrech!", "www.vocabulary-trainer.example", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
             End Try
 
             lekcePath = appPath + "\lekce\"
@@ -154,6 +155,7 @@ Partial Public Class FormMenu
                     If (freeSpace < 2 * freeSpceEstimate) Then
                         path = ""
                         MsgBox("Import nelze provést. Na disku C chybí " + CStr(2 * freeSpceEstimate - freeSpace + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", 64)
+                        Me.Enabled = True
                         Exit Sub
 
                     Else
@@ -169,6 +171,7 @@ Partial Public Class FormMenu
             If Not (vP_zip) Then
 
                 MsgBox(unZip1.LastErrorText)
+                Me.Enabled = True
 
             Else
                 nalezeno = (unZip1.OpenZip(path))
@@ -192,6 +195,8 @@ Partial Public Class FormMenu
                 If i = -1 Then
 
                     MsgBox(unZip1.LastErrorText)
+                    Me.Enabled = True
+                    Exit Sub
 
                 Else
                 End If
@@ -254,6 +259,8 @@ Partial Public Class FormMenu
             appPath = appPath.Substring(0, appPath.Length - 1)
         Catch ex As Exception
             MessageBox.Show("Chyba v registrech!", "www.vocabulary-trainer.example", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Application.Exit()
+            Exit Sub
         End Try
 
         lekcePath = appPath + "\lekce\"
@@ -608,7 +615,11 @@ Partial Public Class FormMenu
 
             Next
 
-            ' Extraction uses the same staging folder as the import.
+            ' Extraction uses the same staging folder as the import, and like the import it first
+            ' removes one left from an earlier run.
+            If Directory.Exists(diskName + "\" + "smaztree") Then
+                System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
+            End If
             If Not Directory.Exists(diskName + "\" + "smaztree" + "\tree") Then
 
                 Directory.CreateDirectory(diskName + "\" + "smaztree" + "\tree")
@@ -661,8 +672,8 @@ Partial Public Class FormMenu
 
     ''' <summary>
     ''' Restores from an extracted folder that must contain slovnik.mdb at its root; without it the
-    ''' folder is deleted and False is returned. The current lesson folder and database are
-    ''' replaced, and errors while doing so are ignored.
+    ''' folder is deleted and False is returned. The current lesson folder (if any) and database are
+    ''' replaced; an error while doing so returns False.
     ''' </summary>
     Public Function moveFile(ByVal zipPath As String, ByVal appPath As String) As Boolean
 
@@ -678,13 +689,13 @@ Partial Public Class FormMenu
         Dim sloz As String
 
         Try
-            Directory.Delete(appPath + "\lekce\", True)
+            If Directory.Exists(appPath + "\lekce\") Then Directory.Delete(appPath + "\lekce\", True)
             File.Delete(appPath + "\slovnik.mdb")
             File.Copy(zipPath + "slovnik.mdb", appPath + "\slovnik.mdb")
             Directory.CreateDirectory(appPath + "\lekce\")
 
         Catch ex As Exception
-
+            Return False
         End Try
 
         path = zipPath
