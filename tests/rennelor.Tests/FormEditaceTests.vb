@@ -175,7 +175,7 @@ Public Class FormEditaceTests
     End Sub
 
     <Fact>
-    Public Sub Smazani_slovicka_s_komentarem_nezapsanym_v_databazi()
+    Public Sub Smazani_slovicka_s_komentarem_nezapsanym_v_databazi_a_ve_vsech_slovickach()
         ' A comment never written is NULL in the database; the other comment is there.
         Dim okno = Editor(2, "INSERT INTO slovicka (ang, angkomentar, ces, ceskomentar, cislekce, nahranoang, nahranoces, poradi, smazat, zkouset, zvukang, zvukces) VALUES " &
             "('chien', NULL, 'pes', 'zvíře', '500', 'Nenahráno', 'Nenahráno', '5003', '0', 0, '5003', '5003c')")
@@ -185,11 +185,8 @@ Public Class FormEditaceTests
         Assert.Equal({"0"}, Radky("SELECT COUNT(*) FROM slovicka WHERE ang = 'chien'"))
         Assert.Equal("2", okno.LabelPocet.Text)
         okno.Dispose()
-    End Sub
-
-    <Fact>
-    Public Sub Smazani_slovicka_ve_vsech_slovickach()
-        Dim okno = Editor()
+        ' In the all-words view the lesson is the word's own.
+        okno = Editor()
         okno.DataGrid.CurrentRowIndex = 2
         Assert.Equal("chat", okno.DataGrid.Item(2, 0))
         Prostredi.Klik(okno, "ButtonSmazat")

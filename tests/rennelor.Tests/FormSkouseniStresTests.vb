@@ -142,7 +142,7 @@ Public Class FormSkouseniStresTests
         Assert.True(Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last().Visible)
     End Sub
 
-    ' Repeat mode: the word marked as previously not known comes round again, not the one on screen.
+    ' Repeat mode: the word marked as previously not known comes round again, not the one on screen, and is saved once.
     <Fact>
     Public Sub DokolaPredchoziNeznalZaradiPredchoziZnovu()
         Dim nastav = Otevri(False)
@@ -158,6 +158,18 @@ Public Class FormSkouseniStresTests
         Tik(stres.Timer, stres)
         Assert.Equal("3 / 3", stres.LabelPocet.Text)
         Assert.Equal("bread", stres.LabelText.Text)
+        ' Not known again, then left: the word queued twice is saved once, so the drill resumes and saves again.
+        Prostredi.Klik(stres, "ButtonNevim")
+        Prostredi.Klik(stres, "ButtonMenu")
+        Assert.Equal("4", Sql("select id from savestres"))
+        nastav = Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last()
+        nastav.CheckBoxPosledniPozice.Checked = True
+        Dialogy.Zpravy.Clear()
+        Dim znovu = Spust(nastav)
+        Tik(znovu.Timer, znovu)
+        Prostredi.Klik(znovu, "ButtonMenu")
+        Assert.Empty(Dialogy.Zpravy)
+        Assert.Equal("4", Sql("select id from savestres"))
     End Sub
 
     <Fact>
@@ -226,26 +238,6 @@ Public Class FormSkouseniStresTests
         Assert.Equal("sister", znovu.LabelText.Text)
         Tik(znovu.Timer, znovu)
         Assert.Equal("cat", znovu.LabelText.Text)
-    End Sub
-
-    ' Repeat mode: a word queued again is saved once, so the drill resumes from it and saves again.
-    <Fact>
-    Public Sub DokolaNeznalUloziSlovickoJednou()
-        Dim nastav = Otevri(False)
-        nastav.CheckBoxDokola.Checked = True
-        Dim stres = Spust(nastav, 1, 2)
-        Tik(stres.Timer, stres)
-        Prostredi.Klik(stres, "ButtonNevim")
-        Prostredi.Klik(stres, "ButtonMenu")
-        Assert.Equal("4,5", Sql("select id from savestres order by id"))
-        nastav = Application.OpenForms.OfType(Of FormNastavZkouseniStres).Last()
-        nastav.CheckBoxPosledniPozice.Checked = True
-        Dialogy.Zpravy.Clear()
-        Dim znovu = Spust(nastav)
-        Tik(znovu.Timer, znovu)
-        Prostredi.Klik(znovu, "ButtonMenu")
-        Assert.Empty(Dialogy.Zpravy)
-        Assert.Equal("4,5", Sql("select id from savestres order by id"))
     End Sub
 
     <Fact>
