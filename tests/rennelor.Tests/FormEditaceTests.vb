@@ -46,13 +46,19 @@ Public Class FormEditaceTests
     End Sub
 
     <Fact>
-    Public Sub Nova_lekce_dostane_cislo_nad_500_a_je_vybrana()
+    Public Sub Nova_lekce_dostane_cislo_nad_500_a_je_vybrana_neulozena_ohlasi_chybu()
         Dim okno = Editor()
         Dialogy.Odpovidej("Slovesa")
         Prostredi.Klik(okno, "ButtonNovaLekce")
         Assert.Equal({"Slovesa"}, Radky("SELECT nazevlekce FROM lekce WHERE cislekce = '501' AND smazat = '0'"))
         Assert.Equal("501 - Slovesa", okno.ComboBoxLekce.SelectedItem)
         Assert.Empty(Dialogy.Zpravy)
+        ' The database file goes away while the editor is open: reading still works, writing fails.
+        File.Delete(appPath & "/slovnik.mdb")
+        Dialogy.Odpovidej("Slovesa")
+        Prostredi.Klik(okno, "ButtonNovaLekce")
+        Assert.Equal(1, Dialogy.Zpravy.Count)
+        Assert.Equal({"Zobraz všechno", "001 - Pozdravy", "500 - Moje", "501 - Slovesa"}, okno.ComboBoxLekce.Items.Cast(Of String)())
         okno.Dispose()
     End Sub
 
@@ -100,19 +106,6 @@ Public Class FormEditaceTests
         Assert.True(okno.Visible)
         Assert.Equal(1, Dialogy.Zpravy.Count)
         Assert.Empty(okno.ComboBoxLekce.Items)
-        okno.Dispose()
-    End Sub
-
-    <Fact>
-    Public Sub Nova_lekce_neulozena_ohlasi_chybu_a_neprida_se()
-        Dim okno = Editor()
-        ' The database file goes away while the editor is open: reading still works, writing fails.
-        File.Delete(appPath & "/slovnik.mdb")
-        Dialogy.Zpravy.Clear()
-        Dialogy.Odpovidej("Slovesa")
-        Prostredi.Klik(okno, "ButtonNovaLekce")
-        Assert.Equal(1, Dialogy.Zpravy.Count)
-        Assert.Equal({"Zobraz všechno", "001 - Pozdravy", "500 - Moje"}, okno.ComboBoxLekce.Items.Cast(Of String)())
         okno.Dispose()
     End Sub
 
