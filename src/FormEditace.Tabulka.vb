@@ -17,7 +17,7 @@ Partial Public Class FormEditace
         ' Closing this form ends the whole application.
         Application.Exit()
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormEditace_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Connection.ConnectionString = ZkouseniPomalu.conStr
         toolTip()
         Dim SQL As String

@@ -519,7 +519,7 @@ Partial Public Class FormEditace
     ''' Wired to Click, not CheckedChanged. The all-words entry and built-in lessons below 500 leave
     ''' the comment field as it is.
     ''' </summary>
-    Private Sub CheckBoxVypnoutKomen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxVypnoutKomen.Click
+    Private Sub CheckBoxVypnoutKomen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxVypnoutKomen.Click
         ''''''''''''''''zatrhávátko u komentáře cizího jazyka - jestliže jej NErozkliknu, komentář se zapíná (uživatel je může vyplňovat).
         'V opačném případě je možné komentáře vypnout
         Dim lekce As String
@@ -542,7 +542,7 @@ Partial Public Class FormEditace
         End If
     End Sub
 
-    Private Sub CheckBoxCesKom_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCesKom.Click
+    Private Sub CheckBoxCesKom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCesKom.Click
         Dim lekce As String
         lekce = ComboBoxLekce.SelectedItem.ToString
         If lekce.Substring(0, 3) = "Zob" Then
