@@ -57,7 +57,6 @@ Partial Public Class FormEditace
     End Sub
     Private Sub NaplneniCombo()
         Dim i As Integer
-        Dim J As String
         DataGrid.Refresh()
         ComboBoxLekce.Items.Add("Zobraz všechno")
         ' Combo item n+1 matches lekce row n because both follow the table order sorted by
@@ -65,7 +64,6 @@ Partial Public Class FormEditace
         pocetLekci = DataSetLekce.Tables("lekce").Rows.Count()
         For i = 0 To pocetLekci - 1
             ComboBoxLekce.Items.Add(DataSetLekce.Tables("lekce").Rows(i).Item("cislekce") & " - " & DataSetLekce.Tables("lekce").Rows(i).Item("nazevlekce"))
-            J = DataSetLekce.Tables("lekce").Rows(i).Item("cislekce").ToString & " - " & DataSetLekce.Tables("lekce").Rows(i).Item("nazevlekce")
             nazvyLekci.Add(DataSetLekce.Tables("lekce").Rows(i).Item("cislekce"))
         Next
     End Sub
