@@ -112,25 +112,25 @@ Partial Public Class FormEditace
                 DataGrid.TableStyles.Clear()
                 DataGrid.TableStyles.Add(ts2)
                 povolitPridavani(False)
-                Dim ddddd As DataView
-                ddddd = Me.DataSetLekce.Tables.Item("Lekce").DefaultView()
-                ddddd.RowFilter = "cislekce = '" & pomocny.Substring(0, 3) & "'"
+                Dim pohledLekce As DataView
+                pohledLekce = Me.DataSetLekce.Tables.Item("Lekce").DefaultView()
+                pohledLekce.RowFilter = "cislekce = '" & pomocny.Substring(0, 3) & "'"
                 Dim hodnota As DataRowView
 
                 ' This assumes the filtered lesson view has at least one row. The filter is set on
                 ' the shared DefaultView of the lekce table and stays in place afterwards.
-                hodnota = ddddd.Item(0)
+                hodnota = pohledLekce.Item(0)
                 LabelDatum.Text = hodnota.Item("datum")
 
             Else
                 DataGrid.TableStyles.Clear()
                 DataGrid.TableStyles.Add(ts1)
                 povolitPridavani(True)
-                Dim ddddd As DataView
-                ddddd = Me.DataSetLekce.Tables.Item("Lekce").DefaultView()
-                ddddd.RowFilter = "cislekce = '" & pomocny.Substring(0, 3) & "'"
+                Dim pohledLekce As DataView
+                pohledLekce = Me.DataSetLekce.Tables.Item("Lekce").DefaultView()
+                pohledLekce.RowFilter = "cislekce = '" & pomocny.Substring(0, 3) & "'"
                 Dim hodnota As DataRowView
-                hodnota = ddddd.Item(0)
+                hodnota = pohledLekce.Item(0)
 
                 LabelDatum.Text = hodnota.Item("datum")
 
