@@ -455,30 +455,30 @@ Partial Public Class FormEditace
             DataGrid.DataSource = DataView("id", pomocny.Substring(0, 3), 2)
             MsgBox("Slovíčko už v této lekci existuje nebo existovalo. Zadejte ho do jiné lekce nebo jinak např. s mezerou na konci.", MsgBoxStyle.Critical, "www.rennelor.cz")
         Else
-            Dim zz As DataRow
-            zz = DataSetSlovicka.Tables("slovicka").NewRow
-            zz("cislekce") = pomocny.Substring(0, 3)
-            zz("ang") = TextAng.Text
-            zz("ces") = TextCes.Text
-            zz("angkomentar") = TextAngKom.Text
-            zz("ceskomentar") = TextCesKom.Text
+            Dim noveSlovicko As DataRow
+            noveSlovicko = DataSetSlovicka.Tables("slovicka").NewRow
+            noveSlovicko("cislekce") = pomocny.Substring(0, 3)
+            noveSlovicko("ang") = TextAng.Text
+            noveSlovicko("ces") = TextCes.Text
+            noveSlovicko("angkomentar") = TextAngKom.Text
+            noveSlovicko("ceskomentar") = TextCesKom.Text
             ' The lesson prefix and the row count are joined as text, but "+" binds tighter than
             ' "&", so the count is incremented first: lesson "512" holding 7 rows gives "5128".
             ' The count includes rows marked deleted, because this lesson was loaded without the
             ' smazat filter.
-            zz("poradi") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1
-            zz("spatne") = 0
-            zz("kolikratspatne") = 0
-            zz("frekvenceopakovani") = 0
-            zz("smazat") = 0
-            zz("zvukang") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1
+            noveSlovicko("poradi") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1
+            noveSlovicko("spatne") = 0
+            noveSlovicko("kolikratspatne") = 0
+            noveSlovicko("frekvenceopakovani") = 0
+            noveSlovicko("smazat") = 0
+            noveSlovicko("zvukang") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1
             ' The Czech sound name is the same key with a "c" suffix, e.g. "5128c", so both sound
             ' names of one word share the number used for poradi.
-            zz("zvukces") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1 & "c"
-            zz("nahranoang") = "Nenahráno"
-            zz("nahranoces") = "Nenahráno"
-            zz("zkouset") = True
-            DataSetSlovicka.Tables("slovicka").Rows.Add(zz)
+            noveSlovicko("zvukces") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1 & "c"
+            noveSlovicko("nahranoang") = "Nenahráno"
+            noveSlovicko("nahranoces") = "Nenahráno"
+            noveSlovicko("zkouset") = True
+            DataSetSlovicka.Tables("slovicka").Rows.Add(noveSlovicko)
             ' The new row is written at once, and the lesson is then reloaded, so the database is
             ' the only source for the count and the final list.
             AdapterSlovicka.Update(DataSetSlovicka)
