@@ -502,9 +502,7 @@ Partial Public Class FormEditace
         End If
 
 
-        Dim DG As DataGrid
-        DG = DataGrid
-        dv = DG.DataSource()
+        dv = DataGrid.DataSource()
         LabelPocet.Text = dv.Count
         nastaveniPridej()
 
