@@ -33,7 +33,7 @@ Partial Public Class FormEditace
                 ' Combo entries are "NNN - name". Every handler reads the lesson number as
                 ' Substring(0, 3), so numbers must stay three digits. Entry 0 is the all-words
                 ' entry, whose first three characters are "Zob".
-                ComboBoxLekce.Items.Add(CStr(novy) & " - " & lek)
+                ComboBoxLekce.Items.Add(novy & " - " & lek)
                 ComboBoxLekce.SelectedIndex = ComboBoxLekce.Items.Count - 1
                 pocetLekci = pocetLekci + 1
             Else
@@ -80,7 +80,7 @@ Partial Public Class FormEditace
                     Exit Sub
                 End Try
                 cislo = cislo
-                ComboBoxLekce.Items.Add(CStr(cislo) & " - " & lek)
+                ComboBoxLekce.Items.Add(cislo & " - " & lek)
                 ComboBoxLekce.SelectedIndex = ComboBoxLekce.Items.Count - 1
                 pocetLekci = pocetLekci + 1
             End If
