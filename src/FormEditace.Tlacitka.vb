@@ -79,7 +79,6 @@ Partial Public Class FormEditace
                     MsgBox(ex.Message, MsgBoxStyle.Information)
                     Exit Sub
                 End Try
-                cislo = cislo
                 ComboBoxLekce.Items.Add(cislo & " - " & lek)
                 ComboBoxLekce.SelectedIndex = ComboBoxLekce.Items.Count - 1
                 pocetLekci = pocetLekci + 1
@@ -267,7 +266,6 @@ Partial Public Class FormEditace
             DataGrid.DataSource = sorted_view
 
             Dim pocet As Integer
-            Dim i As Integer
 
             pocet = sorted_view.Count
             ' Stores the index of the first grid row whose column 0 equals hledejAng. oznac later
