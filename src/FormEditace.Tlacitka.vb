@@ -339,9 +339,9 @@ Partial Public Class FormEditace
         Dim SQL As String
 
         Dim SelectOLE As OleDbCommand
-        ' Starts at 6, the value of vbYes, so a lesson with no words is deleted without asking;
+        ' Starts at vbYes, so a lesson with no words is deleted without asking;
         ' only a non-empty lesson shows the Yes/No question.
-        Dim zvoleno As Integer = 6
+        Dim zvoleno As Integer = vbYes
         Dim i As Integer
         lekce = CStr(ComboBoxLekce.SelectedItem)
         If lekce.Substring(0, 3) = "Zob" Then
