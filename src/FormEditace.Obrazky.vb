@@ -177,7 +177,6 @@ Partial Public Class FormEditace
         ' " followed by appPath and "\euroword.hlp" in quotes.
         Dim varCisloHelp As Integer = 40
         varStrHelp = " -i  " & varCisloHelp & " """ & appPath & "\euroword.hlp"""
-        Dim varProcess As New Process
         ' winhlp32.exe must be present on the machine, or Process.Start throws.
         Process.Start("winhlp32.exe", varStrHelp)
 
