@@ -75,13 +75,13 @@ Partial Public Class FormHledej
 		indexUkazal = True
 		' With no visible rows there is nothing to jump to, so the window just closes.
 		If Me.Data.VisibleRowCount <> 0 Then
-			Dim i As String = Me.Data(Me.Data.CurrentRowIndex, 0)
-			Dim j As String = Me.Data(Me.Data.CurrentRowIndex, 1)
-			Dim o As String = Me.Data(Me.Data.CurrentRowIndex, 2)
+			Dim lekce As String = Me.Data(Me.Data.CurrentRowIndex, 0)
+			Dim anglicky As String = Me.Data(Me.Data.CurrentRowIndex, 1)
+			Dim cesky As String = Me.Data(Me.Data.CurrentRowIndex, 2)
 			Dim lekceDoEdita As New FormEditace
-			lekceDoEdita.hledejLekce = i
-			lekceDoEdita.hledejAng = j
-			lekceDoEdita.hledej(i, j)
+			lekceDoEdita.hledejLekce = lekce
+			lekceDoEdita.hledejAng = anglicky
+			lekceDoEdita.hledej(lekce, anglicky)
 			Me.Dispose()
 		Else
 			Me.Dispose()
