@@ -17,7 +17,7 @@ Partial Public Class FormEditace
         ' Closing this form ends the whole application.
         Application.Exit()
     End Sub
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormEditace_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Connection.ConnectionString = ZkouseniPomalu.conStr
         toolTip()
         Dim SQL As String
@@ -57,7 +57,6 @@ Partial Public Class FormEditace
     End Sub
     Private Sub NaplneniCombo()
         Dim i As Integer
-        Dim J As String
         DataGrid.Refresh()
         ComboBoxLekce.Items.Add("Zobraz všechno")
         ' Combo item n+1 matches lekce row n because both follow the table order sorted by
@@ -65,7 +64,6 @@ Partial Public Class FormEditace
         pocetLekci = DataSetLekce.Tables("lekce").Rows.Count()
         For i = 0 To pocetLekci - 1
             ComboBoxLekce.Items.Add(DataSetLekce.Tables("lekce").Rows(i).Item("cislekce") & " - " & DataSetLekce.Tables("lekce").Rows(i).Item("nazevlekce"))
-            J = DataSetLekce.Tables("lekce").Rows(i).Item("cislekce").ToString & " - " & DataSetLekce.Tables("lekce").Rows(i).Item("nazevlekce")
             nazvyLekci.Add(DataSetLekce.Tables("lekce").Rows(i).Item("cislekce"))
         Next
     End Sub
@@ -114,25 +112,25 @@ Partial Public Class FormEditace
                 DataGrid.TableStyles.Clear()
                 DataGrid.TableStyles.Add(ts2)
                 povolitPridavani(False)
-                Dim ddddd As DataView
-                ddddd = Me.DataSetLekce.Tables.Item("Lekce").DefaultView()
-                ddddd.RowFilter = "cislekce = '" & pomocny.Substring(0, 3) & "'"
+                Dim pohledLekce As DataView
+                pohledLekce = Me.DataSetLekce.Tables.Item("Lekce").DefaultView()
+                pohledLekce.RowFilter = "cislekce = '" & pomocny.Substring(0, 3) & "'"
                 Dim hodnota As DataRowView
 
                 ' This assumes the filtered lesson view has at least one row. The filter is set on
                 ' the shared DefaultView of the lekce table and stays in place afterwards.
-                hodnota = ddddd.Item(0)
+                hodnota = pohledLekce.Item(0)
                 LabelDatum.Text = hodnota.Item("datum")
 
             Else
                 DataGrid.TableStyles.Clear()
                 DataGrid.TableStyles.Add(ts1)
                 povolitPridavani(True)
-                Dim ddddd As DataView
-                ddddd = Me.DataSetLekce.Tables.Item("Lekce").DefaultView()
-                ddddd.RowFilter = "cislekce = '" & pomocny.Substring(0, 3) & "'"
+                Dim pohledLekce As DataView
+                pohledLekce = Me.DataSetLekce.Tables.Item("Lekce").DefaultView()
+                pohledLekce.RowFilter = "cislekce = '" & pomocny.Substring(0, 3) & "'"
                 Dim hodnota As DataRowView
-                hodnota = ddddd.Item(0)
+                hodnota = pohledLekce.Item(0)
 
                 LabelDatum.Text = hodnota.Item("datum")
 
@@ -457,30 +455,30 @@ Partial Public Class FormEditace
             DataGrid.DataSource = DataView("id", pomocny.Substring(0, 3), 2)
             MsgBox("Slovíčko už v této lekci existuje nebo existovalo. Zadejte ho do jiné lekce nebo jinak např. s mezerou na konci.", MsgBoxStyle.Critical, "www.rennelor.cz")
         Else
-            Dim zz As DataRow
-            zz = DataSetSlovicka.Tables("slovicka").NewRow
-            zz("cislekce") = pomocny.Substring(0, 3)
-            zz("ang") = TextAng.Text
-            zz("ces") = TextCes.Text
-            zz("angkomentar") = TextAngKom.Text
-            zz("ceskomentar") = TextCesKom.Text
+            Dim noveSlovicko As DataRow
+            noveSlovicko = DataSetSlovicka.Tables("slovicka").NewRow
+            noveSlovicko("cislekce") = pomocny.Substring(0, 3)
+            noveSlovicko("ang") = TextAng.Text
+            noveSlovicko("ces") = TextCes.Text
+            noveSlovicko("angkomentar") = TextAngKom.Text
+            noveSlovicko("ceskomentar") = TextCesKom.Text
             ' The lesson prefix and the row count are joined as text, but "+" binds tighter than
             ' "&", so the count is incremented first: lesson "512" holding 7 rows gives "5128".
             ' The count includes rows marked deleted, because this lesson was loaded without the
             ' smazat filter.
-            zz("poradi") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1
-            zz("spatne") = 0
-            zz("kolikratspatne") = 0
-            zz("frekvenceopakovani") = 0
-            zz("smazat") = 0
-            zz("zvukang") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1
+            noveSlovicko("poradi") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1
+            noveSlovicko("spatne") = 0
+            noveSlovicko("kolikratspatne") = 0
+            noveSlovicko("frekvenceopakovani") = 0
+            noveSlovicko("smazat") = 0
+            noveSlovicko("zvukang") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1
             ' The Czech sound name is the same key with a "c" suffix, e.g. "5128c", so both sound
             ' names of one word share the number used for poradi.
-            zz("zvukces") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1 & "c"
-            zz("nahranoang") = "Nenahráno"
-            zz("nahranoces") = "Nenahráno"
-            zz("zkouset") = True
-            DataSetSlovicka.Tables("slovicka").Rows.Add(zz)
+            noveSlovicko("zvukces") = pomocny.Substring(0, 3) & DataSetSlovicka.Tables("slovicka").Rows.Count() + 1 & "c"
+            noveSlovicko("nahranoang") = "Nenahráno"
+            noveSlovicko("nahranoces") = "Nenahráno"
+            noveSlovicko("zkouset") = True
+            DataSetSlovicka.Tables("slovicka").Rows.Add(noveSlovicko)
             ' The new row is written at once, and the lesson is then reloaded, so the database is
             ' the only source for the count and the final list.
             AdapterSlovicka.Update(DataSetSlovicka)
@@ -504,9 +502,7 @@ Partial Public Class FormEditace
         End If
 
 
-        Dim DG As DataGrid
-        DG = DataGrid
-        dv = DG.DataSource()
+        dv = DataGrid.DataSource()
         LabelPocet.Text = dv.Count
         nastaveniPridej()
 

@@ -33,7 +33,7 @@ Partial Public Class FormEditace
                 ' Combo entries are "NNN - name". Every handler reads the lesson number as
                 ' Substring(0, 3), so numbers must stay three digits. Entry 0 is the all-words
                 ' entry, whose first three characters are "Zob".
-                ComboBoxLekce.Items.Add(CStr(novy) & " - " & lek)
+                ComboBoxLekce.Items.Add(novy & " - " & lek)
                 ComboBoxLekce.SelectedIndex = ComboBoxLekce.Items.Count - 1
                 pocetLekci = pocetLekci + 1
             Else
@@ -79,8 +79,7 @@ Partial Public Class FormEditace
                     MsgBox(ex.Message, MsgBoxStyle.Information)
                     Exit Sub
                 End Try
-                cislo = cislo
-                ComboBoxLekce.Items.Add(CStr(cislo) & " - " & lek)
+                ComboBoxLekce.Items.Add(cislo & " - " & lek)
                 ComboBoxLekce.SelectedIndex = ComboBoxLekce.Items.Count - 1
                 pocetLekci = pocetLekci + 1
             End If
@@ -267,7 +266,6 @@ Partial Public Class FormEditace
             DataGrid.DataSource = sorted_view
 
             Dim pocet As Integer
-            Dim i As Integer
 
             pocet = sorted_view.Count
             ' Stores the index of the first grid row whose column 0 equals hledejAng. oznac later
@@ -341,9 +339,9 @@ Partial Public Class FormEditace
         Dim SQL As String
 
         Dim SelectOLE As OleDbCommand
-        ' Starts at 6, the value of vbYes, so a lesson with no words is deleted without asking;
+        ' Starts at vbYes, so a lesson with no words is deleted without asking;
         ' only a non-empty lesson shows the Yes/No question.
-        Dim zvoleno As Integer = 6
+        Dim zvoleno As Integer = vbYes
         Dim i As Integer
         lekce = CStr(ComboBoxLekce.SelectedItem)
         If lekce.Substring(0, 3) = "Zob" Then
@@ -519,7 +517,7 @@ Partial Public Class FormEditace
     ''' Wired to Click, not CheckedChanged. The all-words entry and built-in lessons below 500 leave
     ''' the comment field as it is.
     ''' </summary>
-    Private Sub CheckBoxVypnoutKomen_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxVypnoutKomen.Click
+    Private Sub CheckBoxVypnoutKomen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxVypnoutKomen.Click
         ''''''''''''''''zatrhávátko u komentáře cizího jazyka - jestliže jej NErozkliknu, komentář se zapíná (uživatel je může vyplňovat).
         'V opačném případě je možné komentáře vypnout
         Dim lekce As String
@@ -542,7 +540,7 @@ Partial Public Class FormEditace
         End If
     End Sub
 
-    Private Sub CheckBoxCesKom_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCesKom.Click
+    Private Sub CheckBoxCesKom_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxCesKom.Click
         Dim lekce As String
         lekce = ComboBoxLekce.SelectedItem.ToString
         If lekce.Substring(0, 3) = "Zob" Then
