@@ -63,7 +63,7 @@ Partial Public Class FormMenu
 
             If Not (nacteniSlovicek(myDSetLekce, myDSetSlovicka, path)) Then
 
-                MsgBox("Import nelze provést. Importovaný soubor je poškozen, nebo není určen pro import", 16, "www.vocabulary-trainer.example")
+                MsgBox("Import nelze provést. Importovaný soubor je poškozen, nebo není určen pro import", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
                 System.IO.Directory.Delete(path + "\tree", True)
                 zobrazit.Abort()
                 Me.Enabled = True
@@ -76,7 +76,7 @@ Partial Public Class FormMenu
             If (naplneniSlovicky()) Then
                 System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
                 zobrazit.Abort()
-                MsgBox("Import dat proběhl v pořádku", 64, "www.vocabulary-trainer.example")
+                MsgBox("Import dat proběhl v pořádku", MsgBoxStyle.Information, "www.vocabulary-trainer.example")
             Else
 
                 System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
@@ -154,7 +154,7 @@ Partial Public Class FormMenu
                     Dim freeSpace As Double = (Math.Round(CType(disk("FreeSpace"), Double) / 1024.0 / 1024.0, 2))
                     If (freeSpace < 2 * freeSpceEstimate) Then
                         path = ""
-                        MsgBox("Import nelze provést. Na disku C chybí " + CStr(2 * freeSpceEstimate - freeSpace + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", 64)
+                        MsgBox("Import nelze provést. Na disku C chybí " + CStr(2 * freeSpceEstimate - freeSpace + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", MsgBoxStyle.Information)
                         Me.Enabled = True
                         Exit Sub
 
@@ -216,7 +216,7 @@ Partial Public Class FormMenu
                 ' lessons and database are left as they were.
                 If Not (nacteniSlovicek(myDSetLekce, myDSetSlovicka, path)) Then
 
-                    MsgBox("Import nelze provést. Importovaný soubor je poškozen, nebo není určen pro import", 16, "www.vocabulary-trainer.example")
+                    MsgBox("Import nelze provést. Importovaný soubor je poškozen, nebo není určen pro import", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
                     System.IO.Directory.Delete(path + "\tree", True)
                     Me.Enabled = True
                     Exit Sub
@@ -230,7 +230,7 @@ Partial Public Class FormMenu
                 If (naplneniSlovicky()) Then
 
                     System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
-                    MsgBox("Import dat proběhl v pořádku", 64, "www.vocabulary-trainer.example")
+                    MsgBox("Import dat proběhl v pořádku", MsgBoxStyle.Information, "www.vocabulary-trainer.example")
                 Else
 
                     System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
@@ -456,8 +456,8 @@ Partial Public Class FormMenu
             Connection.Close()
 
         Catch ex As Exception
-            MsgBox(ex.Message, 64)
-            MsgBox("Program bude ukončen, doporučujeme uzavřít všechny aplikace následně restartovat počítač", 16, "www.vocabulary-trainer.example")
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+            MsgBox("Program bude ukončen, doporučujeme uzavřít všechny aplikace následně restartovat počítač", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
             Application.Exit()
         End Try
 
@@ -538,10 +538,10 @@ Partial Public Class FormMenu
 
                 If Not (zObjednat) Then
 
-                    MsgBox("Nepodařilo se vytvořit zálohu. Zkuste restartovat systém a vytvořit zálohu znovu.", 16, "www.vocabulary-trainer.example")
+                    MsgBox("Nepodařilo se vytvořit zálohu. Zkuste restartovat systém a vytvořit zálohu znovu.", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
 
                 Else
-                    MsgBox("Záloha byla úspěšně provedena", 64, "www.vocabulary-trainer.example")
+                    MsgBox("Záloha byla úspěšně provedena", MsgBoxStyle.Information, "www.vocabulary-trainer.example")
 
                 End If
 
@@ -603,7 +603,7 @@ Partial Public Class FormMenu
                     If (volnyProstor < 2 * velikostSlozky) Then
 
                         odkaz = ""
-                        MsgBox("Import nelze provést. Na disku" + diskName + "  chybí " + CStr(2 * velikostSlozky - volnyProstor + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", 64)
+                        MsgBox("Import nelze provést. Na disku" + diskName + "  chybí " + CStr(2 * velikostSlozky - volnyProstor + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", MsgBoxStyle.Information)
                         zobrazit.Abort()
 
                         Exit Sub
@@ -634,7 +634,7 @@ Partial Public Class FormMenu
                 MsgBox(unZip1.LastErrorText)
                 zobrazit.Abort()
 
-                MsgBox("Soubor je poškozen, nebo není určen pro obnovu", 16, "www.vocabulary-trainer.example")
+                MsgBox("Soubor je poškozen, nebo není určen pro obnovu", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
 
                 Me.Enabled = True
 
@@ -645,12 +645,12 @@ Partial Public Class FormMenu
 
                 zobrazit.Abort()
 
-                MsgBox("Slovník je úspěšně obnoven", 64, "www.vocabulary-trainer.example")
+                MsgBox("Slovník je úspěšně obnoven", MsgBoxStyle.Information, "www.vocabulary-trainer.example")
 
             Else
                 zobrazit.Abort()
 
-                MsgBox("Soubor je poškozen, nebo není určen pro obnovu", 16, "www.vocabulary-trainer.example")
+                MsgBox("Soubor je poškozen, nebo není určen pro obnovu", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
 
             End If
 
