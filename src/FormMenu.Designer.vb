@@ -154,8 +154,6 @@ Partial Public Class FormMenu
         ' winhlp32 opens euroword.hlp at that page.
         Dim prikazovy_radek As String = " -i  " & stranka & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
 
-        Dim proces As System.Diagnostics.Process = New System.Diagnostics.Process
-
         'Spouštění Winhelp32.exe, mezi parametry stránka musí být mezera
         'Jinak lze také použít celou cestu WinDir\Winhelp32.exe
 

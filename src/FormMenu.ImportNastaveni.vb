@@ -76,7 +76,7 @@ Partial Public Class FormMenu
                 Exit Sub
             End If
 
-            Dim dirExists As Boolean = zip.OpenZip(path)
+            zip.OpenZip(path)
 
             ' Clears the previous extraction so old lesson folders are not picked up again by the
             ' directory scan.
@@ -149,8 +149,7 @@ Partial Public Class FormMenu
             Return (False)
         End Try
         Try
-            Dim radkuSlovicek As Integer = myDSetLekce.Tables("lekce").Rows.Count
-            If radkuSlovicek = 0 Then
+            If myDSetLekce.Tables("lekce").Rows.Count = 0 Then
                 Return (False)
             End If
             ' The package's lekce table must have exactly three columns, with cislekce at index 1.
@@ -239,7 +238,6 @@ Partial Public Class FormMenu
 
                 If slovoSeUzNachazi = False Then
                     row = DSLekce.Tables("lekce").NewRow()
-                    Dim name As String = myDSetLekce.Tables("lekce").Rows(i).Item("cislekce").ToString
                     row.Item("cislekce") = myDSetLekce.Tables("lekce").Rows(i).Item("cislekce")
                     row.Item("nazevlekce") = myDSetLekce.Tables("lekce").Rows(i).Item("nazevlekce")
                     row.Item("datum") = tdate.Date
@@ -373,7 +371,6 @@ Partial Public Class FormMenu
 
         Dim path As String = " -i  " & CStr(topic) & " """ & appPath & "\euroword.hlp"""
 
-        Dim ow As New Process
         System.Diagnostics.Process.Start("winhlp32.exe", path)
     End Sub
 

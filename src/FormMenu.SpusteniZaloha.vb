@@ -137,7 +137,6 @@ Partial Public Class FormMenu
             Me.Enabled = False
             Dim unZip1 As New ChilkatZip2Class
             Dim colPath_sloz As New Collection
-            Dim nalezeno As Boolean
             Dim vP_zip As Boolean
 
             Me.Refresh()
@@ -174,7 +173,7 @@ Partial Public Class FormMenu
                 Me.Enabled = True
 
             Else
-                nalezeno = (unZip1.OpenZip(path))
+                unZip1.OpenZip(path)
 
                 ' Any staging folder left from an earlier run is removed first, so its files
                 ' cannot be imported together with this archive.
@@ -560,7 +559,6 @@ Partial Public Class FormMenu
         Me.Enabled = True
         Dim unZip1 As New ChilkatZip2Class()
         Dim odkaz As String = Me.OpenFileDialog.FileName
-        Dim path_sloz As New Collection
 
         Me.OpenFileDialog.Filter = "zip (*.zip)|*.zip|All files (*.*)|*.*"
 
@@ -586,7 +584,7 @@ Partial Public Class FormMenu
             End If
 
             'otevře .zip
-            Dim nalezeno As Boolean = (unZip1.OpenZip(odkaz))
+            unZip1.OpenZip(odkaz)
 
             'kontrola místa
             Dim odkazNaDisk As New ManagementClass("Win32_LogicalDisk")
