@@ -369,9 +369,9 @@ Partial Public Class FormMenu
     Private Sub ButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         Dim topic As Integer = 10
 
-        Dim path As String = " -i  " & CStr(topic) & " """ & appPath & "\euroword.hlp"""
+        Dim prikazovy_radek As String = " -i  " & topic & " """ & appPath & "\euroword.hlp"""
 
-        System.Diagnostics.Process.Start("winhlp32.exe", path)
+        System.Diagnostics.Process.Start("winhlp32.exe", prikazovy_radek)
     End Sub
 
     ''' <summary>
