@@ -211,32 +211,32 @@ Partial Public Class FormMenu
         End Try
 
         'nahrani slovicek
-        Dim slovoSeUzNachazi As Boolean = False
+        Dim lekceSeUzNachazi As Boolean = False
         Dim row As DataRow
         Try
 
             For i As Integer = 0 To myDSetLekce.Tables("lekce").Rows.Count - 1
-                slovoSeUzNachazi = False
+                lekceSeUzNachazi = False
                 'Kontrola, zda v databázi dané lekce existuje
                 Dim cislo As String = myDSetLekce.Tables("lekce").Rows(i).Item("cislekce")
                 For n As Integer = 0 To DSLekce.Tables("lekce").Rows.Count - 1
                     If DSLekce.Tables("lekce").Rows(n).Item("cislekce") = cislo Then
-                        slovoSeUzNachazi = True
+                        lekceSeUzNachazi = True
                     End If
                 Next
                 ' The flag ends as False only when the lesson is absent locally and its number
                 ' matches a folder name from moveFileImport. Without a folder, the lesson is
                 ' skipped.
-                If slovoSeUzNachazi = False Then
-                    slovoSeUzNachazi = True
+                If lekceSeUzNachazi = False Then
+                    lekceSeUzNachazi = True
                     For Z As Integer = 1 To adresareLekci.Count
                         If cislo = adresareLekci(Z) Then
-                            slovoSeUzNachazi = False
+                            lekceSeUzNachazi = False
                         End If
                     Next
                 End If
 
-                If slovoSeUzNachazi = False Then
+                If lekceSeUzNachazi = False Then
                     row = DSLekce.Tables("lekce").NewRow()
                     row.Item("cislekce") = myDSetLekce.Tables("lekce").Rows(i).Item("cislekce")
                     row.Item("nazevlekce") = myDSetLekce.Tables("lekce").Rows(i).Item("nazevlekce")
@@ -250,7 +250,7 @@ Partial Public Class FormMenu
                 view = New DataView(myDSetSlovicka.Tables("slovicka"))
                 ' The lesson number goes into the filter unquoted, so it is compared as a number.
                 view.RowFilter = "cislekce=" & myDSetLekce.Tables("lekce").Rows(i).Item("cislekce")
-                If slovoSeUzNachazi = False Then
+                If lekceSeUzNachazi = False Then
                     ' Imported words start with no progress. Error counters and repeat frequency
                     ' are zero, comments are empty, and each word is marked for testing.
                     For Z As Integer = 0 To view.Count - 1
