@@ -310,41 +310,41 @@ Partial Public Class FormMenu
             adresareLekci.Remove(1)
         Next
 
-        Dim fsoFileList As String
+        Dim polozka As String
         Dim currentImportFolder As String = zipPath
 
-        fsoFileList = Dir(currentImportFolder, FileAttribute.Directory)
+        polozka = Dir(currentImportFolder, FileAttribute.Directory)
 
-        Do Until fsoFileList = ""
+        Do Until polozka = ""
 
             ' Dir with the Directory attribute also returns plain files, so each entry is tested.
-            If (GetAttr(currentImportFolder & fsoFileList) And FileAttribute.Directory) = FileAttribute.Directory Then
-                adresareLekci.Add(fsoFileList)
-                If Not Directory.Exists(appPath & "lekce\" & fsoFileList) Then
-                    Directory.CreateDirectory(appPath & "lekce\" & fsoFileList)
+            If (GetAttr(currentImportFolder & polozka) And FileAttribute.Directory) = FileAttribute.Directory Then
+                adresareLekci.Add(polozka)
+                If Not Directory.Exists(appPath & "lekce\" & polozka) Then
+                    Directory.CreateDirectory(appPath & "lekce\" & polozka)
                 End If
             End If
 
-            fsoFileList = Dir()
+            polozka = Dir()
         Loop
 
         For i As Integer = 1 To adresareLekci.Count
-            fsoFileList = Dir(currentImportFolder & adresareLekci.Item(i) _
+            polozka = Dir(currentImportFolder & adresareLekci.Item(i) _
                  & "\", FileAttribute.Normal)
-            Do Until fsoFileList = ""
+            Do Until polozka = ""
                 If (GetAttr(currentImportFolder & adresareLekci.Item(i) _
-                & "\" & fsoFileList) And FileAttribute.Normal) = 0 Then
+                & "\" & polozka) And FileAttribute.Normal) = 0 Then
 
-                    Debug.WriteLine(fsoFileList)
+                    Debug.WriteLine(polozka)
                     ' Existing sound files are never overwritten. Their names are collected
                     ' instead.
-                    If File.Exists(appPath & "lekce\" & adresareLekci.Item(i) & "\" & fsoFileList) Then
-                        zvukyExistujiTmp.Add(fsoFileList)
+                    If File.Exists(appPath & "lekce\" & adresareLekci.Item(i) & "\" & polozka) Then
+                        zvukyExistujiTmp.Add(polozka)
                     Else
-                        File.Copy(currentImportFolder & adresareLekci.Item(i) & "\" & fsoFileList, appPath & "lekce\" & adresareLekci.Item(i) & "\" & fsoFileList, True)
+                        File.Copy(currentImportFolder & adresareLekci.Item(i) & "\" & polozka, appPath & "lekce\" & adresareLekci.Item(i) & "\" & polozka, True)
                     End If
                 End If
-                fsoFileList = Dir()
+                polozka = Dir()
             Loop
 
         Next
