@@ -479,7 +479,7 @@ Partial Public Class FormMenu
     Private Sub ButtonObnovit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonObnovit.Click
         Dim odkaz As String = Me.SaveFileDialog.FileName
         Me.Enabled = False
-        Dim zObjednat As Boolean
+        Dim uspech As Boolean
 
         Me.SaveFileDialog.Filter = "zip (*.zip)|*.zip|All files (*.*)|*.*"
 
@@ -501,9 +501,9 @@ Partial Public Class FormMenu
             zip.AppendFromDir = lekcePath
 
             ' -1 is True, so files in subfolders of the lesson folder are included.
-            zObjednat = (zip.AppendFiles("*", -1))
+            uspech = (zip.AppendFiles("*", -1))
 
-            If Not (zObjednat) Then
+            If Not (uspech) Then
 
                 zobrazit.Abort()
 
@@ -513,11 +513,11 @@ Partial Public Class FormMenu
 
                 ' The lessons are written first and slovnik.mdb is added afterwards, so the result
                 ' of WriteZipAndClose decides the message.
-                zObjednat = (zip.WriteZip())
+                uspech = (zip.WriteZip())
                 zip.AppendFromDir = appPath
-                zObjednat = (zip.AppendFiles("\slovnik.mdb", -1))
+                uspech = (zip.AppendFiles("\slovnik.mdb", -1))
 
-                If Not (zObjednat) Then
+                If Not (uspech) Then
 
                     zobrazit.Abort()
 
@@ -529,13 +529,13 @@ Partial Public Class FormMenu
 
                 Else
 
-                    zObjednat = (zip.WriteZipAndClose())
+                    uspech = (zip.WriteZipAndClose())
 
                 End If
 
                 zobrazit.Abort()
 
-                If Not (zObjednat) Then
+                If Not (uspech) Then
 
                     MsgBox("Nepodařilo se vytvořit zálohu. Zkuste restartovat systém a vytvořit zálohu znovu.", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
 
