@@ -39,8 +39,8 @@ Partial Public Class FormMenu
 
     Private Sub ButtonCD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCD.Click
         Me.ToolTip1.Dispose()
-        Dim edit As New FormCD
-        edit.Show()
+        Dim cd As New FormCD
+        cd.Show()
         Me.Hide()
 
     End Sub
