@@ -39,8 +39,8 @@ Partial Public Class FormMenu
 
     Private Sub ButtonCD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonCD.Click
         Me.ToolTip1.Dispose()
-        Dim edit As New FormCD
-        edit.Show()
+        Dim cd As New FormCD
+        cd.Show()
         Me.Hide()
 
     End Sub
@@ -63,7 +63,7 @@ Partial Public Class FormMenu
 
             If Not (nacteniSlovicek(myDSetLekce, myDSetSlovicka, path)) Then
 
-                MsgBox("Import nelze provést. Importovaný soubor je poškozen, nebo není určen pro import", 16, "www.vocabulary-trainer.example")
+                MsgBox("Import nelze provést. Importovaný soubor je poškozen, nebo není určen pro import", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
                 System.IO.Directory.Delete(path + "\tree", True)
                 zobrazit.Abort()
                 Me.Enabled = True
@@ -76,7 +76,7 @@ Partial Public Class FormMenu
             If (naplneniSlovicky()) Then
                 System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
                 zobrazit.Abort()
-                MsgBox("Import dat proběhl v pořádku", 64, "www.vocabulary-trainer.example")
+                MsgBox("Import dat proběhl v pořádku", MsgBoxStyle.Information, "www.vocabulary-trainer.example")
             Else
 
                 System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
@@ -137,7 +137,6 @@ Partial Public Class FormMenu
             Me.Enabled = False
             Dim unZip1 As New ChilkatZip2Class
             Dim colPath_sloz As New Collection
-            Dim nalezeno As Boolean
             Dim vP_zip As Boolean
 
             Me.Refresh()
@@ -154,7 +153,7 @@ Partial Public Class FormMenu
                     Dim freeSpace As Double = (Math.Round(CType(disk("FreeSpace"), Double) / 1024.0 / 1024.0, 2))
                     If (freeSpace < 2 * freeSpceEstimate) Then
                         path = ""
-                        MsgBox("Import nelze provést. Na disku C chybí " + CStr(2 * freeSpceEstimate - freeSpace + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", 64)
+                        MsgBox("Import nelze provést. Na disku C chybí " + CStr(2 * freeSpceEstimate - freeSpace + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", MsgBoxStyle.Information)
                         Me.Enabled = True
                         Exit Sub
 
@@ -174,7 +173,7 @@ Partial Public Class FormMenu
                 Me.Enabled = True
 
             Else
-                nalezeno = (unZip1.OpenZip(path))
+                unZip1.OpenZip(path)
 
                 ' Any staging folder left from an earlier run is removed first, so its files
                 ' cannot be imported together with this archive.
@@ -216,7 +215,7 @@ Partial Public Class FormMenu
                 ' lessons and database are left as they were.
                 If Not (nacteniSlovicek(myDSetLekce, myDSetSlovicka, path)) Then
 
-                    MsgBox("Import nelze provést. Importovaný soubor je poškozen, nebo není určen pro import", 16, "www.vocabulary-trainer.example")
+                    MsgBox("Import nelze provést. Importovaný soubor je poškozen, nebo není určen pro import", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
                     System.IO.Directory.Delete(path + "\tree", True)
                     Me.Enabled = True
                     Exit Sub
@@ -230,7 +229,7 @@ Partial Public Class FormMenu
                 If (naplneniSlovicky()) Then
 
                     System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
-                    MsgBox("Import dat proběhl v pořádku", 64, "www.vocabulary-trainer.example")
+                    MsgBox("Import dat proběhl v pořádku", MsgBoxStyle.Information, "www.vocabulary-trainer.example")
                 Else
 
                     System.IO.Directory.Delete(diskName + "\" + "smaztree", True)
@@ -456,8 +455,8 @@ Partial Public Class FormMenu
             Connection.Close()
 
         Catch ex As Exception
-            MsgBox(ex.Message, 64)
-            MsgBox("Program bude ukončen, doporučujeme uzavřít všechny aplikace následně restartovat počítač", 16, "www.vocabulary-trainer.example")
+            MsgBox(ex.Message, MsgBoxStyle.Information)
+            MsgBox("Program bude ukončen, doporučujeme uzavřít všechny aplikace následně restartovat počítač", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
             Application.Exit()
         End Try
 
@@ -480,7 +479,7 @@ Partial Public Class FormMenu
     Private Sub ButtonObnovit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonObnovit.Click
         Dim odkaz As String = Me.SaveFileDialog.FileName
         Me.Enabled = False
-        Dim zObjednat As Boolean
+        Dim uspech As Boolean
 
         Me.SaveFileDialog.Filter = "zip (*.zip)|*.zip|All files (*.*)|*.*"
 
@@ -502,9 +501,9 @@ Partial Public Class FormMenu
             zip.AppendFromDir = lekcePath
 
             ' -1 is True, so files in subfolders of the lesson folder are included.
-            zObjednat = (zip.AppendFiles("*", -1))
+            uspech = (zip.AppendFiles("*", -1))
 
-            If Not (zObjednat) Then
+            If Not (uspech) Then
 
                 zobrazit.Abort()
 
@@ -514,11 +513,11 @@ Partial Public Class FormMenu
 
                 ' The lessons are written first and slovnik.mdb is added afterwards, so the result
                 ' of WriteZipAndClose decides the message.
-                zObjednat = (zip.WriteZip())
+                uspech = (zip.WriteZip())
                 zip.AppendFromDir = appPath
-                zObjednat = (zip.AppendFiles("\slovnik.mdb", -1))
+                uspech = (zip.AppendFiles("\slovnik.mdb", -1))
 
-                If Not (zObjednat) Then
+                If Not (uspech) Then
 
                     zobrazit.Abort()
 
@@ -530,18 +529,18 @@ Partial Public Class FormMenu
 
                 Else
 
-                    zObjednat = (zip.WriteZipAndClose())
+                    uspech = (zip.WriteZipAndClose())
 
                 End If
 
                 zobrazit.Abort()
 
-                If Not (zObjednat) Then
+                If Not (uspech) Then
 
-                    MsgBox("Nepodařilo se vytvořit zálohu. Zkuste restartovat systém a vytvořit zálohu znovu.", 16, "www.vocabulary-trainer.example")
+                    MsgBox("Nepodařilo se vytvořit zálohu. Zkuste restartovat systém a vytvořit zálohu znovu.", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
 
                 Else
-                    MsgBox("Záloha byla úspěšně provedena", 64, "www.vocabulary-trainer.example")
+                    MsgBox("Záloha byla úspěšně provedena", MsgBoxStyle.Information, "www.vocabulary-trainer.example")
 
                 End If
 
@@ -560,7 +559,6 @@ Partial Public Class FormMenu
         Me.Enabled = True
         Dim unZip1 As New ChilkatZip2Class()
         Dim odkaz As String = Me.OpenFileDialog.FileName
-        Dim path_sloz As New Collection
 
         Me.OpenFileDialog.Filter = "zip (*.zip)|*.zip|All files (*.*)|*.*"
 
@@ -586,7 +584,7 @@ Partial Public Class FormMenu
             End If
 
             'otevře .zip
-            Dim nalezeno As Boolean = (unZip1.OpenZip(odkaz))
+            unZip1.OpenZip(odkaz)
 
             'kontrola místa
             Dim odkazNaDisk As New ManagementClass("Win32_LogicalDisk")
@@ -603,7 +601,7 @@ Partial Public Class FormMenu
                     If (volnyProstor < 2 * velikostSlozky) Then
 
                         odkaz = ""
-                        MsgBox("Import nelze provést. Na disku" + diskName + "  chybí " + CStr(2 * velikostSlozky - volnyProstor + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", 64)
+                        MsgBox("Import nelze provést. Na disku" + diskName + "  chybí " + CStr(2 * velikostSlozky - volnyProstor + 10) + " MB volného místa. Uvolněte místo na disku C a zkuste provést import znovu.", MsgBoxStyle.Information)
                         zobrazit.Abort()
 
                         Exit Sub
@@ -634,7 +632,7 @@ Partial Public Class FormMenu
                 MsgBox(unZip1.LastErrorText)
                 zobrazit.Abort()
 
-                MsgBox("Soubor je poškozen, nebo není určen pro obnovu", 16, "www.vocabulary-trainer.example")
+                MsgBox("Soubor je poškozen, nebo není určen pro obnovu", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
 
                 Me.Enabled = True
 
@@ -645,12 +643,12 @@ Partial Public Class FormMenu
 
                 zobrazit.Abort()
 
-                MsgBox("Slovník je úspěšně obnoven", 64, "www.vocabulary-trainer.example")
+                MsgBox("Slovník je úspěšně obnoven", MsgBoxStyle.Information, "www.vocabulary-trainer.example")
 
             Else
                 zobrazit.Abort()
 
-                MsgBox("Soubor je poškozen, nebo není určen pro obnovu", 16, "www.vocabulary-trainer.example")
+                MsgBox("Soubor je poškozen, nebo není určen pro obnovu", MsgBoxStyle.Critical, "www.vocabulary-trainer.example")
 
             End If
 

@@ -76,7 +76,7 @@ Partial Public Class FormMenu
                 Exit Sub
             End If
 
-            Dim dirExists As Boolean = zip.OpenZip(path)
+            zip.OpenZip(path)
 
             ' Clears the previous extraction so old lesson folders are not picked up again by the
             ' directory scan.
@@ -149,8 +149,7 @@ Partial Public Class FormMenu
             Return (False)
         End Try
         Try
-            Dim radkuSlovicek As Integer = myDSetLekce.Tables("lekce").Rows.Count
-            If radkuSlovicek = 0 Then
+            If myDSetLekce.Tables("lekce").Rows.Count = 0 Then
                 Return (False)
             End If
             ' The package's lekce table must have exactly three columns, with cislekce at index 1.
@@ -212,34 +211,33 @@ Partial Public Class FormMenu
         End Try
 
         'nahrani slovicek
-        Dim slovoSeUzNachazi As Boolean = False
+        Dim lekceSeUzNachazi As Boolean = False
         Dim row As DataRow
         Try
 
             For i As Integer = 0 To myDSetLekce.Tables("lekce").Rows.Count - 1
-                slovoSeUzNachazi = False
+                lekceSeUzNachazi = False
                 'Kontrola, zda v databázi dané lekce existuje
                 Dim cislo As String = myDSetLekce.Tables("lekce").Rows(i).Item("cislekce")
                 For n As Integer = 0 To DSLekce.Tables("lekce").Rows.Count - 1
                     If DSLekce.Tables("lekce").Rows(n).Item("cislekce") = cislo Then
-                        slovoSeUzNachazi = True
+                        lekceSeUzNachazi = True
                     End If
                 Next
                 ' The flag ends as False only when the lesson is absent locally and its number
                 ' matches a folder name from moveFileImport. Without a folder, the lesson is
                 ' skipped.
-                If slovoSeUzNachazi = False Then
-                    slovoSeUzNachazi = True
+                If lekceSeUzNachazi = False Then
+                    lekceSeUzNachazi = True
                     For Z As Integer = 1 To adresareLekci.Count
                         If cislo = adresareLekci(Z) Then
-                            slovoSeUzNachazi = False
+                            lekceSeUzNachazi = False
                         End If
                     Next
                 End If
 
-                If slovoSeUzNachazi = False Then
+                If lekceSeUzNachazi = False Then
                     row = DSLekce.Tables("lekce").NewRow()
-                    Dim name As String = myDSetLekce.Tables("lekce").Rows(i).Item("cislekce").ToString
                     row.Item("cislekce") = myDSetLekce.Tables("lekce").Rows(i).Item("cislekce")
                     row.Item("nazevlekce") = myDSetLekce.Tables("lekce").Rows(i).Item("nazevlekce")
                     row.Item("datum") = tdate.Date
@@ -252,7 +250,7 @@ Partial Public Class FormMenu
                 view = New DataView(myDSetSlovicka.Tables("slovicka"))
                 ' The lesson number goes into the filter unquoted, so it is compared as a number.
                 view.RowFilter = "cislekce=" & myDSetLekce.Tables("lekce").Rows(i).Item("cislekce")
-                If slovoSeUzNachazi = False Then
+                If lekceSeUzNachazi = False Then
                     ' Imported words start with no progress. Error counters and repeat frequency
                     ' are zero, comments are empty, and each word is marked for testing.
                     For Z As Integer = 0 To view.Count - 1
@@ -312,41 +310,41 @@ Partial Public Class FormMenu
             adresareLekci.Remove(1)
         Next
 
-        Dim fsoFileList As String
+        Dim polozka As String
         Dim currentImportFolder As String = zipPath
 
-        fsoFileList = Dir(currentImportFolder, FileAttribute.Directory)
+        polozka = Dir(currentImportFolder, FileAttribute.Directory)
 
-        Do Until fsoFileList = ""
+        Do Until polozka = ""
 
             ' Dir with the Directory attribute also returns plain files, so each entry is tested.
-            If (GetAttr(currentImportFolder & fsoFileList) And FileAttribute.Directory) = FileAttribute.Directory Then
-                adresareLekci.Add(fsoFileList)
-                If Not Directory.Exists(appPath & "lekce\" & fsoFileList) Then
-                    Directory.CreateDirectory(appPath & "lekce\" & fsoFileList)
+            If (GetAttr(currentImportFolder & polozka) And FileAttribute.Directory) = FileAttribute.Directory Then
+                adresareLekci.Add(polozka)
+                If Not Directory.Exists(appPath & "lekce\" & polozka) Then
+                    Directory.CreateDirectory(appPath & "lekce\" & polozka)
                 End If
             End If
 
-            fsoFileList = Dir()
+            polozka = Dir()
         Loop
 
         For i As Integer = 1 To adresareLekci.Count
-            fsoFileList = Dir(currentImportFolder & adresareLekci.Item(i) _
+            polozka = Dir(currentImportFolder & adresareLekci.Item(i) _
                  & "\", FileAttribute.Normal)
-            Do Until fsoFileList = ""
+            Do Until polozka = ""
                 If (GetAttr(currentImportFolder & adresareLekci.Item(i) _
-                & "\" & fsoFileList) And FileAttribute.Normal) = 0 Then
+                & "\" & polozka) And FileAttribute.Normal) = 0 Then
 
-                    Debug.WriteLine(fsoFileList)
+                    Debug.WriteLine(polozka)
                     ' Existing sound files are never overwritten. Their names are collected
                     ' instead.
-                    If File.Exists(appPath & "lekce\" & adresareLekci.Item(i) & "\" & fsoFileList) Then
-                        zvukyExistujiTmp.Add(fsoFileList)
+                    If File.Exists(appPath & "lekce\" & adresareLekci.Item(i) & "\" & polozka) Then
+                        zvukyExistujiTmp.Add(polozka)
                     Else
-                        File.Copy(currentImportFolder & adresareLekci.Item(i) & "\" & fsoFileList, appPath & "lekce\" & adresareLekci.Item(i) & "\" & fsoFileList, True)
+                        File.Copy(currentImportFolder & adresareLekci.Item(i) & "\" & polozka, appPath & "lekce\" & adresareLekci.Item(i) & "\" & polozka, True)
                     End If
                 End If
-                fsoFileList = Dir()
+                polozka = Dir()
             Loop
 
         Next
@@ -371,10 +369,9 @@ Partial Public Class FormMenu
     Private Sub ButtonHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PictureBox1.Click
         Dim topic As Integer = 10
 
-        Dim path As String = " -i  " & CStr(topic) & " """ & appPath & "\euroword.hlp"""
+        Dim prikazovy_radek As String = " -i  " & topic & " """ & appPath & "\euroword.hlp"""
 
-        Dim ow As New Process
-        System.Diagnostics.Process.Start("winhlp32.exe", path)
+        System.Diagnostics.Process.Start("winhlp32.exe", prikazovy_radek)
     End Sub
 
     ''' <summary>
