@@ -893,7 +893,7 @@ Partial Public Class FormSkouseniStres
     End Sub
 
     Private Sub FormSkouseniStres_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed
-        If Connection.State = 1 Then Connection.Close()
+        If Connection.State = ConnectionState.Open Then Connection.Close()
     End Sub
 
 #End Region

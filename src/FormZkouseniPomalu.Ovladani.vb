@@ -156,8 +156,7 @@ Partial Public Class FormZkouseniPomalu
     Private Sub zavreni()
         Dim FormMenuNastavit As New FormNastavZkouseniStres
 
-        ' A State of 1 is ConnectionState.Open.
-        If Connection.State = 1 Then Connection.Close()
+        If Connection.State = ConnectionState.Open Then Connection.Close()
         Timer.Stop()
 
         Try
@@ -218,7 +217,7 @@ Partial Public Class FormZkouseniPomalu
     ''' </summary>
     Private Sub ButtonKonec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonKonec.Click
         Try
-            If Me.Connection.State = 1 Then Me.Connection.Close()
+            If Me.Connection.State = ConnectionState.Open Then Me.Connection.Close()
             StopMP()
             Me.TimerNahrano.Stop()
         Catch ex As Exception
@@ -738,7 +737,7 @@ Partial Public Class FormZkouseniPomalu
 #End Region
 
     Private Sub FormZkouseniPomalu_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed
-        If Connection.State = 1 Then Connection.Close()
+        If Connection.State = ConnectionState.Open Then Connection.Close()
     End Sub
 
 End Class
