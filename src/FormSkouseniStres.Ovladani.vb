@@ -882,13 +882,13 @@ Partial Public Class FormSkouseniStres
     End Sub
 
     Private Sub ButtonHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHelp.Click
-        Dim t As Integer
+        Dim idkontext As Integer
         If ZkouseniPomalu.zkousetNeznal Then
-            t = 130
+            idkontext = 130
         Else
-            t = 90
+            idkontext = 90
         End If
-        Dim param As String = " -i  " & t & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
+        Dim param As String = " -i  " & idkontext & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
         Process.Start("winhlp32.exe", param)
     End Sub
 

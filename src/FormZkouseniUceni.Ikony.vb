@@ -279,14 +279,12 @@ Partial Public Class FormZkouseniUceni
             Dim idkontext As Integer = 110
             ' The arguments are the -i switch, the context number and the quoted help path, for example "
             ' -i  110 " followed by appPath and "\euroword.hlp".
-            Dim Parameters As String = " -i  " & CStr(idkontext) & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
-            Dim MyProcess As New Process()
+            Dim Parameters As String = " -i  " & idkontext & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
             Process.Start("winhlp32.exe", Parameters)
         Else
             'ZkouseniVybermy
             Dim idkontext As Integer = 70
-            Dim Parameters As String = " -i  " & CStr(idkontext) & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
-            Dim MyProcess As New Process()
+            Dim Parameters As String = " -i  " & idkontext & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
             Process.Start("winhlp32.exe", Parameters)
         End If
     End Sub
