@@ -323,7 +323,7 @@ Partial Public Class FormSkouseniStres
                 For aktualni = Me.aktualniZaznam To Me.pocetZaznamu
                     ' A word queued again in the repeat mode is stored once: a resumed drill loads
                     ' each word once, and a second row would fail the next save's deletes.
-                    If dsulozeniSelect.Tables(tabulka).Select("id = " & CStr(Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id"))).Length > 0 Then Continue For
+                    If dsulozeniSelect.Tables(tabulka).Select("id = " & Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")).Length > 0 Then Continue For
                     deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
                     deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
                     dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)
@@ -354,7 +354,7 @@ Partial Public Class FormSkouseniStres
                 End If
 
                 For aktualni = Me.aktualniZaznam To Me.pocetZaznamu
-                    If dsulozeniSelect.Tables(tabulka).Select("id = " & CStr(Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id"))).Length > 0 Then Continue For
+                    If dsulozeniSelect.Tables(tabulka).Select("id = " & Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")).Length > 0 Then Continue For
                     deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
                     deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
                     dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)
@@ -495,8 +495,6 @@ Partial Public Class FormSkouseniStres
     Private Sub LabelText_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelText.MouseClick
 
         Dim font As Font
-        Dim velikostPismena As Integer
-        Dim velikostPismena2 As Integer
 
         If e.Button = MouseButtons.Left Then
             CL1 = 1 + CL1
@@ -587,8 +585,6 @@ Partial Public Class FormSkouseniStres
     Private Sub LabelCes_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelCes.MouseClick
 
         Dim font As Font
-        Dim velikostPismena As Integer
-        Dim velikostPismena2 As Integer
 
         If e.Button = MouseButtons.Left Then
             CL2 = 1 + CL2

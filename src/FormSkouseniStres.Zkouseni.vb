@@ -119,7 +119,7 @@ Partial Public Class FormSkouseniStres
             ' Interval in milliseconds: 3 s.
             Timer.Interval = 3000
 
-            LabelPocet.Text = "0 / " & CStr(pocetZaznamu)
+            LabelPocet.Text = "0 / " & pocetZaznamu
         Else
             ' Nothing matched: the controls are disabled and only ButtonMenu (a new choice of
             ' lessons) and ButtonKonec stay usable.
@@ -188,7 +188,7 @@ Partial Public Class FormSkouseniStres
             Timer.Enabled = True
             Timer.Interval = 3000
 
-            LabelPocet.Text = "0 / " & CStr(pocetZaznamu)
+            LabelPocet.Text = "0 / " & pocetZaznamu
         Else
             MsgBox("Nevybrali jste žádné slovíčka. Vyberte je znovu.", MsgBoxStyle.Information, "www.rennelor.cz")
             ZkouseniPomalu.JenNavratAKonec(Me, ButtonMenu, ButtonKonec)
@@ -209,13 +209,13 @@ Partial Public Class FormSkouseniStres
         ' The trackbar counts half-seconds: 1.5 s gives 3. Value must stay within 1..10, so the
         ' delay must be 0.5 to 5 s or setting Value throws.
         TrackBarMeziSlovicky.Value = CInt(meziSlovicky * 2)
-        LabelMeziSlovicky.Text = CStr(meziSlovicky) & " s"
+        LabelMeziSlovicky.Text = meziSlovicky & " s"
 
         'trackbar meziDvojici
         TrackBarMeziDvojici.Minimum = 1
         TrackBarMeziDvojici.Maximum = 10
         TrackBarMeziDvojici.Value = CInt(meziDvojici * 2)
-        LabelMeziDvojici.Text = CStr(meziDvojici) & " s"
+        LabelMeziDvojici.Text = meziDvojici & " s"
 
         'ukryti tlacitka na predchozi neznal
         ButtonPredchoziNeznal.Enabled = False

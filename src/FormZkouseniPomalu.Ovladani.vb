@@ -101,7 +101,7 @@ Partial Public Class FormZkouseniPomalu
                 For k = aktualniZaznam To pocetZaznamu
                     ' A word queued again in the repeat mode is stored once: a resumed test loads
                     ' each word once, and a second row would fail the next save's deletes.
-                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & CStr(SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id"))).Length > 0 Then Continue For
+                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id")).Length > 0 Then Continue For
                     Rs = MojeSimpleGrid.Tables(tabulka).NewRow() 'Nový datový řádek bude mít strukturu našich dat
                     ' nahodnaRadaZaznamu holds 1-based row numbers into the slovicka table, hence
                     ' the -1.
@@ -136,7 +136,7 @@ Partial Public Class FormZkouseniPomalu
                 End If
                 Dim k As Integer
                 For k = aktualniZaznam To pocetZaznamu
-                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & CStr(SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id"))).Length > 0 Then Continue For
+                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id")).Length > 0 Then Continue For
                     Rs = MojeSimpleGrid.Tables(tabulka).NewRow() 'Nový datový řádek bude mít strukturu našich dat
                     Rs.Item("id") = SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id")
                     MojeSimpleGrid.Tables(tabulka).Rows.Add(Rs) 'A přidáme ho do datové gridu

@@ -72,8 +72,7 @@ Partial Public Class FormZkouseniPomalu
             ' vybralLekce is read from index 1. Each "?" gets one parameter in the same order,
             ' because OleDb binds markers by position and not by name.
             For i As Integer = 1 To ZkouseniPomalu.vybralLekce.Count Step 1
-                Dim strLekce As Object = ZkouseniPomalu.vybralLekce.Item(i)
-                parametryLekci.Add(CStr(strLekce))
+                parametryLekci.Add(CStr(ZkouseniPomalu.vybralLekce.Item(i)))
                 If i = 1 Then
                     indexstring = indexstring + " cislekce=?"
                 Else
@@ -108,7 +107,7 @@ Partial Public Class FormZkouseniPomalu
             MsgBox(ex.Message)
         End Try
 
-        pocetZaznamu = CInt(SetZkouseni.Tables("slovicka").Rows.Count)
+        pocetZaznamu = SetZkouseni.Tables("slovicka").Rows.Count
         If ZkouseniPomalu.zkousetPostupne = True Then
             For i As Integer = 1 To pocetZaznamu Step 1
                 ' In the ordered mode the row numbers 1..pocetZaznamu follow the ORDER BY of the
@@ -141,8 +140,7 @@ Partial Public Class FormZkouseniPomalu
 
             indexstring = "SELECT  * from slovicka where smazat='0' and spatne=1 and ("
             For i As Integer = 1 To ZkouseniPomalu.vybralLekce.Count Step 1
-                Dim strLekce As Object = ZkouseniPomalu.vybralLekce.Item(i)
-                parametryLekci.Add(CStr(strLekce))
+                parametryLekci.Add(CStr(ZkouseniPomalu.vybralLekce.Item(i)))
                 If i = 1 Then
                     indexstring = indexstring + " cislekce=?"
                 Else
@@ -177,7 +175,7 @@ Partial Public Class FormZkouseniPomalu
             MsgBox(ex.Message)
         End Try
 
-        pocetZaznamu = CInt(SetZkouseni.Tables("slovicka").Rows.Count)
+        pocetZaznamu = SetZkouseni.Tables("slovicka").Rows.Count
         If ZkouseniPomalu.zkousetPostupne = True Then
             For i As Integer = 1 To pocetZaznamu Step 1
                 nahodnaRadaZaznamu.Add(i)

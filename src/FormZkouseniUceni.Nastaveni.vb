@@ -115,8 +115,7 @@ Partial Public Class FormZkouseniUceni
             ' vybralLekce is indexed from 1. One positional "?" is added for each selected lesson,
             ' in the same order the lessons go into lekce.
             For i = 1 To ZkouseniPomalu.vybralLekce.Count
-                Dim data = ZkouseniPomalu.vybralLekce(i)
-                lekce.Add(data)
+                lekce.Add(ZkouseniPomalu.vybralLekce(i))
                 If i = 1 Then
                     cmdText = cmdText & " cislekce=?"
                 Else
@@ -175,8 +174,7 @@ Partial Public Class FormZkouseniUceni
                 cmdText = cmdText.Substring(0, cmdText.Length - 1) + "nahranoang='Nahráno' and ("
             End If
             For i = 1 To ZkouseniPomalu.vybralLekce.Count
-                Dim data = ZkouseniPomalu.vybralLekce(i)
-                lekce.Add(data)
+                lekce.Add(ZkouseniPomalu.vybralLekce(i))
                 If i = 1 Then
                     cmdText = cmdText & " cislekce=?"
                 Else
