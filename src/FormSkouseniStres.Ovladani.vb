@@ -378,7 +378,7 @@ Partial Public Class FormSkouseniStres
     ''' This handles Click, not CheckedChanged. Checked is already toggled when Click fires, but
     ''' setting Checked in code does not change visibility.
     ''' </summary>
-    Private Sub CheckBoxZkrytTextAng_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextAng.Click
+    Private Sub CheckBoxZkrytTextAng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextAng.Click
 
         If Me.CheckBoxZkrytTextAng.Checked = True Then
             Me.LabelText.Visible = False
@@ -388,7 +388,7 @@ Partial Public Class FormSkouseniStres
 
     End Sub
 
-    Private Sub CheckBoxZkrytTextCes_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextCes.Click
+    Private Sub CheckBoxZkrytTextCes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextCes.Click
 
         If Me.CheckBoxZkrytTextCes.Checked = True Then
             Me.LabelCes.Visible = False
@@ -400,7 +400,7 @@ Partial Public Class FormSkouseniStres
     ''' <summary>
     ''' Hiding comments also hides Label3 and Label7 together with LabelKomen.
     ''' </summary>
-    Private Sub CheckBoxZkrytKomAng_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytKomAng.Click
+    Private Sub CheckBoxZkrytKomAng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytKomAng.Click
 
         If Me.CheckBoxZkrytKomAng.Checked = True Then
             Me.LabelKomen.Visible = False
@@ -708,21 +708,21 @@ Partial Public Class FormSkouseniStres
 
     End Sub
 
-    Private Sub ButtonMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter
+    Private Sub ButtonHlavniMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter
 
         Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(1)
 
     End Sub
 
-    Private Sub ButtonMenu_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
+    Private Sub ButtonHlavniMenu_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
 
         Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(2)
 
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
+    Private Sub ButtonHlavniMenu_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
 
         ' The image is set only when the list has images, so an empty list does not throw on
         ' leave.
@@ -777,21 +777,21 @@ Partial Public Class FormSkouseniStres
 
     End Sub
 
-    Private Sub ButtonMenu_MouseEnter1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
+    Private Sub ButtonMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
 
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(1)
 
     End Sub
 
-    Private Sub ButtonMenu_MouseDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
+    Private Sub ButtonMenu_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
 
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(2)
 
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
+    Private Sub ButtonMenu_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
 
         If Me.ImageListPredchoziMenu.Images.Count <> 0 Then
             Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage

@@ -29,7 +29,7 @@ Partial Public Class FormZkouseniPomalu
         End If
     End Sub
 
-    Private Sub CheckBoxZkrytTextAng_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextAng.Click 'pokud je zakliknuto policko, pak je italsky text skryt
+    Private Sub CheckBoxZkrytTextAng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextAng.Click 'pokud je zakliknuto policko, pak je italsky text skryt
         If Me.CheckBoxZkrytTextAng.Checked = True Then
             Me.LabelText.Visible = False
         Else
@@ -184,7 +184,7 @@ Partial Public Class FormZkouseniPomalu
         LabelMeziDvojici.Text = ZkouseniPomalu.meziDvojici & " s"
     End Sub
 
-    Private Sub CheckBoxZkrytTextCes_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextCes.Click
+    Private Sub CheckBoxZkrytTextCes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextCes.Click
         If Me.CheckBoxZkrytTextCes.Checked = True Then
             Me.LabelCes.Visible = False
         Else
@@ -192,7 +192,7 @@ Partial Public Class FormZkouseniPomalu
         End If
     End Sub
 
-    Private Sub CheckBoxZkrytKomAng_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytKomAng.Click
+    Private Sub CheckBoxZkrytKomAng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytKomAng.Click
         If Me.CheckBoxZkrytKomAng.Checked = True Then
             Me.LabelKomen.Visible = False
             Me.LabelCesKom.Visible = False
@@ -470,17 +470,17 @@ Partial Public Class FormZkouseniPomalu
     ''' Image lists for these buttons use index 0 for normal, 1 for hover and 2 for pressed. These
     ''' three handlers serve ButtonHlavniMenu.
     ''' </summary>
-    Private Sub ButtonMenu_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter 'graficke prevedeni polozek menu, prepinani tlacitek
+    Private Sub ButtonHlavniMenu_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter 'graficke prevedeni polozek menu, prepinani tlacitek
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images.Item(1)
     End Sub
 
-    Private Sub ButtonMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
+    Private Sub ButtonHlavniMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images.Item(2)
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
+    Private Sub ButtonHlavniMenu_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
         ' The count check skips the update when the list is empty, where Item(0) would throw.
         If Me.ImageListMenu.Images.Count <> 0 Then
             Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
@@ -520,17 +520,17 @@ Partial Public Class FormZkouseniPomalu
         Me.ButtonHelp.Image = Me.ImageListHelp.Images.Item(0)
     End Sub
 
-    Private Sub ButtonMenu_MouseEnter1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
+    Private Sub ButtonMenu_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images.Item(1)
     End Sub
 
-    Private Sub ButtonMenu_MouseDown1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
+    Private Sub ButtonMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images.Item(2)
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
+    Private Sub ButtonMenu_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
         If Me.ImageListPredchoziMenu.Images.Count <> 0 Then
             Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
             Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images.Item(0)

@@ -15,7 +15,7 @@ Partial Public Class FormZkouseniPomalu
         System.Windows.Forms.Application.Exit()
     End Sub
 
-    Private Sub ForZkouseniPomalu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormZkouseniPomalu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The answer buttons are disabled here before the words load, so nothing can be answered
         ' until the first timer tick shows a word.
@@ -438,7 +438,7 @@ Partial Public Class FormZkouseniPomalu
 
     End Sub
 
-    Private Sub ButtonPredhcoziNeznal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPredchoziNeznal.Click
+    Private Sub ButtonPredchoziNeznal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPredchoziNeznal.Click
         Try
             If ZkouseniPomalu.zkousetDokola = True Then
                 nahodnaRadaZaznamu.Add(nahodnaRadaZaznamu(indexKolekce - 2))

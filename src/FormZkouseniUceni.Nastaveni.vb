@@ -381,7 +381,7 @@ Partial Public Class FormZkouseniUceni
         End If
     End Sub
 
-    Private Sub CheckBoxOdpovedText_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOdpovedText.Click
+    Private Sub CheckBoxOdpovedText_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxOdpovedText.Click
         If zobrazTextOdpoved = True Then 'aktivni
             LabelOdpoved.Visible = False
             zobrazTextOdpoved = False
@@ -503,7 +503,7 @@ Partial Public Class FormZkouseniUceni
     ''' Works like LabelOtazka_Click but uses its own counter l and flag p. Left clicks here always
     ''' set italic.
     ''' </summary>
-    Private Sub labelodpoved_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelOdpoved.MouseClick
+    Private Sub LabelOdpoved_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelOdpoved.MouseClick
 
         Dim font2 As Font
         If e.Button = Windows.Forms.MouseButtons.Left Then

@@ -249,17 +249,17 @@ Partial Public Class FormZkouseniUceni
     ''' <summary>
     ''' Buttons on this form use image index 0 for normal, 1 for hover and 2 for pressed.
     ''' </summary>
-    Private Sub ButtonMenu_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter
+    Private Sub ButtonHlavniMenu_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter
         ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         ButtonHlavniMenu.Image = Me.ImageListMenu.Images(1)
     End Sub
 
-    Private Sub ButtonMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
+    Private Sub ButtonHlavniMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
         ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         ButtonHlavniMenu.Image = Me.ImageListMenu.Images(2)
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
+    Private Sub ButtonHlavniMenu_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
         If ImageListMenu.Images.Count <> 0 Then 'podminka je tu proto, ze se pri zmene velikosti ocitne, ze funkci forma_resize() je prohledavan nulovy sznam objektu, protoze ruzne mohu zmenit velikost dibu, na  kterym prave nic neni  pri otevreni prvniho okna
             ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
             ButtonHlavniMenu.Image = Me.ImageListMenu.Images(0)
@@ -300,17 +300,17 @@ Partial Public Class FormZkouseniUceni
         ButtonHelp.Image = Me.ImageListHelp.Images(0)
     End Sub
 
-    Private Sub ButtonMenu_MouseEnter1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
+    Private Sub ButtonMenu_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
         ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(1)
     End Sub
 
-    Private Sub ButtonMenu_MouseDown1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
+    Private Sub ButtonMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
         ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(2)
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
+    Private Sub ButtonMenu_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
         If ImageListPredchoziMenu.Images.Count <> 0 Then 'podminka je tu proto, ze se pri zmene velikosti ocitne, ze funkci forma_resize() je prohledavan nulovy sznam objektu, protoze ruzne mohu zmenit velikost dibu, na  kterym prave nic neni  pri otevreni prvniho okna
             ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
             ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(0)

@@ -156,7 +156,7 @@ Partial Public Class FormZkouseniUceni
     ''' <summary>
     ''' Same cycle as ComboBoxOtazka_Click, applied to the answer repeat count.
     ''' </summary>
-    Private Sub ComboBoxOdpoved_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxOdpoved.Click
+    Private Sub ComboBoxOdpoved_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ComboBoxOdpoved.Click
         Select Case kolikOdpoved
             Case 1
                 kolikOdpoved = kolikOdpoved + 1
