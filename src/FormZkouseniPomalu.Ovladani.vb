@@ -260,170 +260,170 @@ Partial Public Class FormZkouseniPomalu
         StopMP()
     End Sub
 
-    'kolikate kliknuti na LabelText (g) a LabelCes (h) a kurziva po kliknuti pravym tlacitkem
-    Private g, h As Integer
+    'kolikate kliknuti na LabelText (kliknutiLabelText) a LabelCes (kliknutiLabelCes) a kurziva po kliknuti pravym tlacitkem
+    Private kliknutiLabelText, kliknutiLabelCes As Integer
     Private kurzivaLabelText, kurzivaLabelCes As Boolean
 
 #Region "Semslichatukliky"
     ''' <summary>
-    ''' A left click moves g on by one, and g Mod 4 picks the size: 14, 16, 20 or 26 pt, bold
-    ''' italic. For example, g = 5 gives 5 Mod 4 = 1, which is 16 pt. Both labels always get the
-    ''' same font. LabelCes counts with its own h, so clicking the other label can jump to a
+    ''' A left click moves kliknutiLabelText on by one, and kliknutiLabelText Mod 4 picks the size: 14, 16, 20 or 26 pt, bold
+    ''' italic. For example, kliknutiLabelText = 5 gives 5 Mod 4 = 1, which is 16 pt. Both labels always get the
+    ''' same font. LabelCes counts with its own kliknutiLabelCes, so clicking the other label can jump to a
     ''' different size.
     ''' </summary>
     Private Sub LabelText_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelText.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Me.g = 1 + Me.g
-            Select Case Me.g Mod 4
+            Me.kliknutiLabelText = 1 + Me.kliknutiLabelText
+            Select Case Me.kliknutiLabelText Mod 4
                 Case 0
-                    Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik 'na kazdou kombinaci se nastavi dany font
+                    Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo 'na kazdou kombinaci se nastavi dany font
                 Case 1
-                    Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
                 Case 2
-                    Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
                 Case 3
-                    Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
             End Select
         End If
-        ' A right click keeps the size chosen by g and switches between two styles, flipping
+        ' A right click keeps the size chosen by kliknutiLabelText and switches between two styles, flipping
         ' kurzivaLabelText. A left click does not reset this flag.
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Select Case Me.g Mod 4
+            Select Case Me.kliknutiLabelText Mod 4
                 Case 0
                     If Me.kurzivaLabelText = False Then
-                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
+                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 1
                     If Me.kurzivaLabelText = False Then
-                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 2
                     If Me.kurzivaLabelText = False Then
-                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold)
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 3
                     If Me.kurzivaLabelText = False Then
-                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold)
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
             End Select
         End If
     End Sub
 
     ''' <summary>
-    ''' Mirror of LabelText_Click, but it uses h and kurzivaLabelCes. The font still goes to both
+    ''' Mirror of LabelText_Click, but it uses kliknutiLabelCes and kurzivaLabelCes. The font still goes to both
     ''' labels.
     ''' </summary>
     Private Sub LabelCes_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelCes.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Me.h = 1 + Me.h
-            Select Case Me.h Mod 4
+            Me.kliknutiLabelCes = 1 + Me.kliknutiLabelCes
+            Select Case Me.kliknutiLabelCes Mod 4
                 Case 0
-                    Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik 'na kazdou kombinaci se nastavi dany font
+                    Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo 'na kazdou kombinaci se nastavi dany font
                 Case 1
-                    Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
                 Case 2
-                    Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
                 Case 3
-                    Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
             End Select
         End If
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Select Case Me.h Mod 4
+            Select Case Me.kliknutiLabelCes Mod 4
                 Case 0
                     If Me.kurzivaLabelCes = False Then
-                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
+                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 1
                     If Me.kurzivaLabelCes = False Then
-                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 2
                     If Me.kurzivaLabelCes = False Then
-                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 3
                     If Me.kurzivaLabelCes = False Then
-                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
             End Select
         End If
