@@ -3,14 +3,14 @@ Partial Public Class FormZkouseniUceni
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' k counts left clicks on LabelOtazka and l counts left clicks on LabelOdpoved. Each value Mod
+    ''' kliknutiLabelOtazka counts left clicks on LabelOtazka and kliknutiLabelOdpoved counts left clicks on LabelOdpoved. Each value Mod
     ''' 3 selects the font size.
     ''' </summary>
-    Private k, l As Integer 'slouzi pro ulozeni kolikate kliknuti bylo proklikano na labelotazka
+    Private kliknutiLabelOtazka, kliknutiLabelOdpoved As Integer 'slouzi pro ulozeni kolikate kliknuti bylo proklikano na labelotazka
     ''' <summary>
-    ''' m and p hold the italic state that a right click flips for LabelOtazka and LabelOdpoved.
+    ''' kurzivaLabelOtazka and kurzivaLabelOdpoved hold the italic state that a right click flips for LabelOtazka and LabelOdpoved.
     ''' </summary>
-    Private p, m As Boolean
+    Private kurzivaLabelOdpoved, kurzivaLabelOtazka As Boolean
 
 #Region "Kliknuti na tlacitko zenikliku -> ukonceni formulare, tlacitko konec, Load"
     ''' <summary>
@@ -433,7 +433,7 @@ Partial Public Class FormZkouseniUceni
 #Region "Kliknuti na LabelOtazka - modifikace textu. Zmena velikost textu, zmena pisma a kurzivy. Zmena pouze pri kliknuti na LabelOtazka"
 
     ''' <summary>
-    ''' Left clicks cycle the size for both labels: k Mod 3 = 1 gives 18 pt, 2 gives 24 pt and 0
+    ''' Left clicks cycle the size for both labels: kliknutiLabelOtazka Mod 3 = 1 gives 18 pt, 2 gives 24 pt and 0
     ''' gives 12 pt. The first click after start gives 18 pt.
     ''' </summary>
     Private Sub LabelOtazka_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelOtazka.MouseClick
@@ -441,8 +441,8 @@ Partial Public Class FormZkouseniUceni
         ''''Proklikávání stavu labelotazka.
         Dim font1 As Font
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            k = 1 + k
-            Select Case k Mod 3
+            kliknutiLabelOtazka = 1 + kliknutiLabelOtazka
+            Select Case kliknutiLabelOtazka Mod 3
                 Case 0
                     font1 = New Font("Times New Roman", 12, FontStyle.Bold)
                     LabelOdpoved.Font = font1
@@ -461,35 +461,35 @@ Partial Public Class FormZkouseniUceni
         End If
         '''Kliknuti prave tlacitka zmena oboje
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            ' A right click keeps the size chosen by k and toggles italic through m.
-            Select Case k Mod 3
+            ' A right click keeps the size chosen by kliknutiLabelOtazka and toggles italic through kurzivaLabelOtazka.
+            Select Case kliknutiLabelOtazka Mod 3
                 Case 0
-                    If m = False Then
+                    If kurzivaLabelOtazka = False Then
                         font1 = New Font("Times New Roman", 12, FontStyle.Bold Or FontStyle.Italic)
-                        m = True
+                        kurzivaLabelOtazka = True
                     Else
                         font1 = New Font("Times New Roman", 12, FontStyle.Bold)
-                        m = False
+                        kurzivaLabelOtazka = False
                     End If
                     LabelOtazka.Font = font1
                     LabelOdpoved.Font = font1
                 Case 1
-                    If m = False Then
+                    If kurzivaLabelOtazka = False Then
                         font1 = New Font("Times New Roman", 18, FontStyle.Bold Or FontStyle.Italic)
-                        m = True
+                        kurzivaLabelOtazka = True
                     Else
                         font1 = New Font("Times New Roman", 18, FontStyle.Bold)
-                        m = False
+                        kurzivaLabelOtazka = False
                     End If
                     LabelOtazka.Font = font1
                     LabelOdpoved.Font = font1
                 Case 2
-                    If m = False Then
+                    If kurzivaLabelOtazka = False Then
                         font1 = New Font("Times New Roman", 24, FontStyle.Bold Or FontStyle.Italic)
-                        m = True
+                        kurzivaLabelOtazka = True
                     Else
                         font1 = New Font("Times New Roman", 24, FontStyle.Bold)
-                        m = False
+                        kurzivaLabelOtazka = False
                     End If
                     LabelOtazka.Font = font1
                     LabelOdpoved.Font = font1
@@ -500,15 +500,15 @@ Partial Public Class FormZkouseniUceni
 #Region "Kliknuti na LabelOdpoved - modifikace textu. Zmena velikost textu, zmena pisma a kurzivy. Zmena pouze pri kliknuti na LabelOdpoved"
 
     ''' <summary>
-    ''' Works like LabelOtazka_Click but uses its own counter l and flag p. Left clicks here always
+    ''' Works like LabelOtazka_Click but uses its own counter kliknutiLabelOdpoved and flag kurzivaLabelOdpoved. Left clicks here always
     ''' set italic.
     ''' </summary>
     Private Sub LabelOdpoved_Click(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelOdpoved.MouseClick
 
         Dim font2 As Font
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            l = 1 + l
-            Select Case l Mod 3
+            kliknutiLabelOdpoved = 1 + kliknutiLabelOdpoved
+            Select Case kliknutiLabelOdpoved Mod 3
                 Case 0
                     font2 = New Font("Times New Roman", 12, FontStyle.Bold Or FontStyle.Italic)
                     LabelOdpoved.Font = font2
@@ -527,34 +527,34 @@ Partial Public Class FormZkouseniUceni
         End If
         'Kliknuti prave tlacitka zmena oboje
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Select Case l Mod 3
+            Select Case kliknutiLabelOdpoved Mod 3
                 Case 0
-                    If p = False Then
+                    If kurzivaLabelOdpoved = False Then
                         font2 = New Font("Times New Roman", 12, FontStyle.Bold Or FontStyle.Italic)
-                        p = True
+                        kurzivaLabelOdpoved = True
                     Else
                         font2 = New Font("Times New Roman", 12, FontStyle.Bold)
-                        p = False
+                        kurzivaLabelOdpoved = False
                     End If
                     LabelOtazka.Font = font2
                     LabelOdpoved.Font = font2
                 Case 1
-                    If p = False Then
+                    If kurzivaLabelOdpoved = False Then
                         font2 = New Font("Times New Roman", 18, FontStyle.Bold Or FontStyle.Italic)
-                        p = True
+                        kurzivaLabelOdpoved = True
                     Else
                         font2 = New Font("Times New Roman", 18, FontStyle.Bold)
-                        p = False
+                        kurzivaLabelOdpoved = False
                     End If
                     LabelOtazka.Font = font2
                     LabelOdpoved.Font = font2
                 Case 2
-                    If p = False Then
+                    If kurzivaLabelOdpoved = False Then
                         font2 = New Font("Times New Roman", 24, FontStyle.Bold Or FontStyle.Italic)
-                        p = True
+                        kurzivaLabelOdpoved = True
                     Else
                         font2 = New Font("Times New Roman", 24, FontStyle.Bold)
-                        p = False
+                        kurzivaLabelOdpoved = False
                     End If
                     LabelOtazka.Font = font2
                     LabelOdpoved.Font = font2
