@@ -292,7 +292,7 @@ Partial Public Class FormSkouseniStres
     Private Sub ulozeniSave(ByVal tabulka As String)
         Dim dsulozeniSelect As New DataSet
         Dim commandULOZ As New OleDbCommand("SELECT * FROM " & tabulka, Me.Connection)
-        Dim deleteULOZ As DataRow
+        Dim novyRadek As DataRow
         Dim deleteITEM As Integer
 
         dsulozeniSelect.Clear()
@@ -324,9 +324,9 @@ Partial Public Class FormSkouseniStres
                     ' A word queued again in the repeat mode is stored once: a resumed drill loads
                     ' each word once, and a second row would fail the next save's deletes.
                     If dsulozeniSelect.Tables(tabulka).Select("id = " & Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")).Length > 0 Then Continue For
-                    deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
-                    deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
-                    dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)
+                    novyRadek = dsulozeniSelect.Tables(tabulka).NewRow()
+                    novyRadek("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
+                    dsulozeniSelect.Tables(tabulka).Rows.Add(novyRadek)
                 Next
 
                 Me.AdapterSaveStres.Update(dsulozeniSelect)
@@ -355,9 +355,9 @@ Partial Public Class FormSkouseniStres
 
                 For aktualni = Me.aktualniZaznam To Me.pocetZaznamu
                     If dsulozeniSelect.Tables(tabulka).Select("id = " & Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")).Length > 0 Then Continue For
-                    deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
-                    deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
-                    dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)
+                    novyRadek = dsulozeniSelect.Tables(tabulka).NewRow()
+                    novyRadek("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
+                    dsulozeniSelect.Tables(tabulka).Rows.Add(novyRadek)
                 Next
 
                 Me.AdapterSaveStresNeznal.Update(dsulozeniSelect)
