@@ -481,12 +481,12 @@ Partial Public Class FormSkouseniStres
 #End Region
 
     ' zmena velikosti textove a komentarove labely pri kliknuti na label
-    Private CL1 As Integer
+    Private kliknutiLabelText As Integer
     ''' <summary>
-    ''' CL1 and CL2 count left clicks on LabelText and LabelCes separately. VelOtaz and VelOdp hold
+    ''' kliknutiLabelText and kliknutiLabelCes count left clicks on LabelText and LabelCes separately. VelOtaz and VelOdp hold
     ''' the italic toggle used by right clicks.
     ''' </summary>
-    Private CL2 As Integer
+    Private kliknutiLabelCes As Integer
     Private VelOtaz As Boolean
     Private VelOdp As Boolean
 
@@ -497,11 +497,11 @@ Partial Public Class FormSkouseniStres
         Dim font As Font
 
         If e.Button = MouseButtons.Left Then
-            CL1 = 1 + CL1
+            kliknutiLabelText = 1 + kliknutiLabelText
 
             ' Left clicks cycle 14, 16, 20, 26 points. The first click lands on 16. Both labels
             ' always share one font.
-            Select Case CL1 Mod 4
+            Select Case kliknutiLabelText Mod 4
 
                 Case 0
                     font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
@@ -528,9 +528,9 @@ Partial Public Class FormSkouseniStres
         End If
 
         ' A right click keeps the current size and flips italic using VelOtaz. It does not advance
-        ' CL1.
+        ' kliknutiLabelText.
         If e.Button = MouseButtons.Right Then
-            Select Case CL1 Mod 4
+            Select Case kliknutiLabelText Mod 4
 
                 Case 0
                     If VelOtaz = False Then
@@ -587,9 +587,9 @@ Partial Public Class FormSkouseniStres
         Dim font As Font
 
         If e.Button = MouseButtons.Left Then
-            CL2 = 1 + CL2
+            kliknutiLabelCes = 1 + kliknutiLabelCes
 
-            Select Case CL2 Mod 4
+            Select Case kliknutiLabelCes Mod 4
 
                 Case 0
                     font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
@@ -616,7 +616,7 @@ Partial Public Class FormSkouseniStres
         End If
 
         If e.Button = MouseButtons.Right Then
-            Select Case CL2 Mod 4
+            Select Case kliknutiLabelCes Mod 4
 
                 Case 0
 
