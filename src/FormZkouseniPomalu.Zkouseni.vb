@@ -57,41 +57,41 @@ Partial Public Class FormZkouseniPomalu
     End Sub
 
     Private Sub zkouseniZnal()
-        Dim indexstring As String
+        Dim sqlPrikaz As String
         Dim parametryLekci As New List(Of String)
         Connection.ConnectionString = ZkouseniPomalu.conStr
         If ZkouseniPomalu.nacistPosledniPozici = False Then
 
-            indexstring = "SELECT  * from slovicka where smazat='0' and ("
+            sqlPrikaz = "SELECT  * from slovicka where smazat='0' and ("
             If ZkouseniPomalu.zkousetOzvucene = True Then
                 ' The trailing "(" is cut and put back after the extra condition. For example,
                 ' "...smazat='0' and (" becomes "...smazat='0' and nahranoang='Nahráno' and (".
-                indexstring = indexstring.Substring(0, indexstring.Length() - 1)
-                indexstring = indexstring + "nahranoang='Nahráno' and ("
+                sqlPrikaz = sqlPrikaz.Substring(0, sqlPrikaz.Length() - 1)
+                sqlPrikaz = sqlPrikaz + "nahranoang='Nahráno' and ("
             End If
             ' vybralLekce is read from index 1. Each "?" gets one parameter in the same order,
             ' because OleDb binds markers by position and not by name.
             For i As Integer = 1 To ZkouseniPomalu.vybralLekce.Count Step 1
                 parametryLekci.Add(CStr(ZkouseniPomalu.vybralLekce.Item(i)))
                 If i = 1 Then
-                    indexstring = indexstring + " cislekce=?"
+                    sqlPrikaz = sqlPrikaz + " cislekce=?"
                 Else
-                    indexstring = indexstring + " or cislekce=?"
+                    sqlPrikaz = sqlPrikaz + " or cislekce=?"
                 End If
 
             Next
 
-            indexstring = indexstring + ") ORDER BY cislekce, id"
+            sqlPrikaz = sqlPrikaz + ") ORDER BY cislekce, id"
 
         End If
 
         If ZkouseniPomalu.nacistPosledniPozici = True Then
             ' A resumed test takes exactly the rows listed in the save table. There is no lesson
             ' filter and no parameters, so the order is whatever the join returns.
-            indexstring = "SELECT slovicka.* FROM (slovicka INNER JOIN save ON slovicka.id = save.id)"
+            sqlPrikaz = "SELECT slovicka.* FROM (slovicka INNER JOIN save ON slovicka.id = save.id)"
         End If
 
-        Dim SelectCommand1 As OleDbCommand = New OleDbCommand(indexstring, Connection)
+        Dim SelectCommand1 As OleDbCommand = New OleDbCommand(sqlPrikaz, Connection)
         If ZkouseniPomalu.nacistPosledniPozici = False Then
             For Each hodnotaLekce As String In parametryLekci
                 SelectCommand1.Parameters.AddWithValue("?", If(hodnotaLekce, ""))
@@ -132,24 +132,24 @@ Partial Public Class FormZkouseniPomalu
     End Sub
 
     Private Sub zkouseniNeznal()
-        Dim indexstring As String
+        Dim sqlPrikaz As String
         Dim parametryLekci As New List(Of String)
         Connection.ConnectionString = ZkouseniPomalu.conStr
 
         If ZkouseniPomalu.nacistPosledniPozici = False Then
 
-            indexstring = "SELECT  * from slovicka where smazat='0' and spatne=1 and ("
+            sqlPrikaz = "SELECT  * from slovicka where smazat='0' and spatne=1 and ("
             For i As Integer = 1 To ZkouseniPomalu.vybralLekce.Count Step 1
                 parametryLekci.Add(CStr(ZkouseniPomalu.vybralLekce.Item(i)))
                 If i = 1 Then
-                    indexstring = indexstring + " cislekce=?"
+                    sqlPrikaz = sqlPrikaz + " cislekce=?"
                 Else
-                    indexstring = indexstring + " or cislekce=?"
+                    sqlPrikaz = sqlPrikaz + " or cislekce=?"
                 End If
 
             Next
 
-            indexstring = indexstring + ") order by id"
+            sqlPrikaz = sqlPrikaz + ") order by id"
 
 
         End If
@@ -157,10 +157,10 @@ Partial Public Class FormZkouseniPomalu
         If ZkouseniPomalu.nacistPosledniPozici = True Then
             ' A resumed test takes the rows listed in saveneznal, with no lesson filter and no
             ' parameters.
-            indexstring = "SELECT slovicka.* FROM (slovicka INNER JOIN saveneznal ON slovicka.id = saveneznal.id)"
+            sqlPrikaz = "SELECT slovicka.* FROM (slovicka INNER JOIN saveneznal ON slovicka.id = saveneznal.id)"
         End If
 
-        Dim SelectCommand1 As OleDbCommand = New OleDbCommand(indexstring, Connection)
+        Dim SelectCommand1 As OleDbCommand = New OleDbCommand(sqlPrikaz, Connection)
         If ZkouseniPomalu.nacistPosledniPozici = False Then
             For Each hodnotaLekce As String In parametryLekci
                 SelectCommand1.Parameters.AddWithValue("?", If(hodnotaLekce, ""))
@@ -464,8 +464,8 @@ Partial Public Class FormZkouseniPomalu
     Private Sub Ukaz(ByVal ang As String, ByVal ces As String, ByVal ac As Integer, ByVal otazka As Boolean, ByVal idAngZvuku As String, ByVal idCesZvuku As String, ByVal adresar As String, ByVal angkom As String, ByVal ceskom As String)
 
         'Zobrazí dvojici slovíček
-        Dim pom1 As Integer
-        Dim ra As New Random
+        Dim koho As Integer
+        Dim nahod As New Random
         LabelCes.Text = ""
         LabelCesKom.Text = ""
         If otazka = True Then
@@ -479,8 +479,8 @@ Partial Public Class FormZkouseniPomalu
 
                 ' Next(0, 3) returns 0, 1 or 2, so the Czech side is asked with a one-in-three
                 ' chance and the English side otherwise.
-                pom1 = ra.Next(0, 3)
-                If pom1 = 1 Then
+                koho = nahod.Next(0, 3)
+                If koho = 1 Then
                     LabelText.Text = ces
                     LabelKomen.Text = ceskom
                     PlaySlovicko(idCesZvuku, adresar)
