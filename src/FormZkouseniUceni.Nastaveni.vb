@@ -419,9 +419,9 @@ Partial Public Class FormZkouseniUceni
     End Sub
 
     Private Sub ukonceni()
-        Dim Form7 As New FormNastavZkouseniStres
+        Dim FormNastavZkouseni As New FormNastavZkouseniStres
         Me.Hide()
-        Form7.Show()
+        FormNastavZkouseni.Show()
         Connection.Close()
         For i = 1 To ZkouseniPomalu.vybralLekce.Count() 'Vyprazdneni pole vybranych lekci
 
