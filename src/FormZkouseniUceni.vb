@@ -2,7 +2,7 @@ Imports System.Runtime.InteropServices
 Imports System.Management
 Imports System.ComponentModel
 Imports System.Threading
-Imports ChilkatZip
+Imports ChilkatZip2Lib
 Imports System.Security.AccessControl
 
 Partial Public Class FormZkouseniUceni
