@@ -32,7 +32,7 @@ Partial Public Class FormSkouseniStres
 
     Private typ As System.Type
 
-     Private komDBNullAng As String
+    Private komDBNullAng As String
 
     ''' <summary>
     ''' The path is converted to the ANSI code page on each call, so characters outside that code
