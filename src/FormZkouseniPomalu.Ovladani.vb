@@ -264,7 +264,7 @@ Partial Public Class FormZkouseniPomalu
     Private kliknutiLabelText, kliknutiLabelCes As Integer
     Private kurzivaLabelText, kurzivaLabelCes As Boolean
 
-#Region "Semslichatukliky"
+#Region "Zmena velikosti textove labely pri kliknuti"
     ''' <summary>
     ''' A left click moves kliknutiLabelText on by one, and kliknutiLabelText Mod 4 picks the size: 14, 16, 20 or 26 pt, bold
     ''' italic. For example, kliknutiLabelText = 5 gives 5 Mod 4 = 1, which is 16 pt. Both labels always get the
@@ -465,7 +465,7 @@ Partial Public Class FormZkouseniPomalu
         Me.Dispose()
     End Sub
 
-#Region "ikonykolikakolikrat"
+#Region "Ikony tlacitek a nahravani"
     ''' <summary>
     ''' Image lists for these buttons use index 0 for normal, 1 for hover and 2 for pressed. These
     ''' three handlers serve ButtonHlavniMenu.
