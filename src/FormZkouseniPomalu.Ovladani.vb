@@ -29,7 +29,7 @@ Partial Public Class FormZkouseniPomalu
         End If
     End Sub
 
-    Private Sub CheckBoxZkrytTextAng_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextAng.Click 'pokud je zakliknuto policko, pak je italsky text skryt
+    Private Sub CheckBoxZkrytTextAng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextAng.Click 'pokud je zakliknuto policko, pak je italsky text skryt
         If Me.CheckBoxZkrytTextAng.Checked = True Then
             Me.LabelText.Visible = False
         Else
@@ -101,7 +101,7 @@ Partial Public Class FormZkouseniPomalu
                 For k = aktualniZaznam To pocetZaznamu
                     ' A word queued again in the repeat mode is stored once: a resumed test loads
                     ' each word once, and a second row would fail the next save's deletes.
-                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & CStr(SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id"))).Length > 0 Then Continue For
+                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id")).Length > 0 Then Continue For
                     Rs = MojeSimpleGrid.Tables(tabulka).NewRow() 'Nový datový řádek bude mít strukturu našich dat
                     ' nahodnaRadaZaznamu holds 1-based row numbers into the slovicka table, hence
                     ' the -1.
@@ -136,7 +136,7 @@ Partial Public Class FormZkouseniPomalu
                 End If
                 Dim k As Integer
                 For k = aktualniZaznam To pocetZaznamu
-                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & CStr(SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id"))).Length > 0 Then Continue For
+                    If MojeSimpleGrid.Tables(tabulka).Select("id = " & SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id")).Length > 0 Then Continue For
                     Rs = MojeSimpleGrid.Tables(tabulka).NewRow() 'Nový datový řádek bude mít strukturu našich dat
                     Rs.Item("id") = SetZkouseni.Tables("slovicka").Rows(nahodnaRadaZaznamu(k) - 1).Item("id")
                     MojeSimpleGrid.Tables(tabulka).Rows.Add(Rs) 'A přidáme ho do datové gridu
@@ -156,8 +156,7 @@ Partial Public Class FormZkouseniPomalu
     Private Sub zavreni()
         Dim FormMenuNastavit As New FormNastavZkouseniStres
 
-        ' A State of 1 is ConnectionState.Open.
-        If Connection.State = 1 Then Connection.Close()
+        If Connection.State = ConnectionState.Open Then Connection.Close()
         Timer.Stop()
 
         Try
@@ -185,7 +184,7 @@ Partial Public Class FormZkouseniPomalu
         LabelMeziDvojici.Text = ZkouseniPomalu.meziDvojici & " s"
     End Sub
 
-    Private Sub CheckBoxZkrytTextCes_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextCes.Click
+    Private Sub CheckBoxZkrytTextCes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextCes.Click
         If Me.CheckBoxZkrytTextCes.Checked = True Then
             Me.LabelCes.Visible = False
         Else
@@ -193,7 +192,7 @@ Partial Public Class FormZkouseniPomalu
         End If
     End Sub
 
-    Private Sub CheckBoxZkrytKomAng_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytKomAng.Click
+    Private Sub CheckBoxZkrytKomAng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytKomAng.Click
         If Me.CheckBoxZkrytKomAng.Checked = True Then
             Me.LabelKomen.Visible = False
             Me.LabelCesKom.Visible = False
@@ -218,7 +217,7 @@ Partial Public Class FormZkouseniPomalu
     ''' </summary>
     Private Sub ButtonKonec_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonKonec.Click
         Try
-            If Me.Connection.State = 1 Then Me.Connection.Close()
+            If Me.Connection.State = ConnectionState.Open Then Me.Connection.Close()
             StopMP()
             Me.TimerNahrano.Stop()
         Catch ex As Exception
@@ -261,170 +260,170 @@ Partial Public Class FormZkouseniPomalu
         StopMP()
     End Sub
 
-    'kolikate kliknuti na LabelText (g) a LabelCes (h) a kurziva po kliknuti pravym tlacitkem
-    Private g, h As Integer
+    'kolikate kliknuti na LabelText (kliknutiLabelText) a LabelCes (kliknutiLabelCes) a kurziva po kliknuti pravym tlacitkem
+    Private kliknutiLabelText, kliknutiLabelCes As Integer
     Private kurzivaLabelText, kurzivaLabelCes As Boolean
 
-#Region "Semslichatukliky"
+#Region "Zmena velikosti textove labely pri kliknuti"
     ''' <summary>
-    ''' A left click moves g on by one, and g Mod 4 picks the size: 14, 16, 20 or 26 pt, bold
-    ''' italic. For example, g = 5 gives 5 Mod 4 = 1, which is 16 pt. Both labels always get the
-    ''' same font. LabelCes counts with its own h, so clicking the other label can jump to a
+    ''' A left click moves kliknutiLabelText on by one, and kliknutiLabelText Mod 4 picks the size: 14, 16, 20 or 26 pt, bold
+    ''' italic. For example, kliknutiLabelText = 5 gives 5 Mod 4 = 1, which is 16 pt. Both labels always get the
+    ''' same font. LabelCes counts with its own kliknutiLabelCes, so clicking the other label can jump to a
     ''' different size.
     ''' </summary>
     Private Sub LabelText_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelText.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Me.g = 1 + Me.g
-            Select Case Me.g Mod 4
+            Me.kliknutiLabelText = 1 + Me.kliknutiLabelText
+            Select Case Me.kliknutiLabelText Mod 4
                 Case 0
-                    Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik 'na kazdou kombinaci se nastavi dany font
+                    Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo 'na kazdou kombinaci se nastavi dany font
                 Case 1
-                    Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
                 Case 2
-                    Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
                 Case 3
-                    Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
             End Select
         End If
-        ' A right click keeps the size chosen by g and switches between two styles, flipping
+        ' A right click keeps the size chosen by kliknutiLabelText and switches between two styles, flipping
         ' kurzivaLabelText. A left click does not reset this flag.
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Select Case Me.g Mod 4
+            Select Case Me.kliknutiLabelText Mod 4
                 Case 0
                     If Me.kurzivaLabelText = False Then
-                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
+                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 1
                     If Me.kurzivaLabelText = False Then
-                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 2
                     If Me.kurzivaLabelText = False Then
-                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold)
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 3
                     If Me.kurzivaLabelText = False Then
-                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold)
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
             End Select
         End If
     End Sub
 
     ''' <summary>
-    ''' Mirror of LabelText_Click, but it uses h and kurzivaLabelCes. The font still goes to both
+    ''' Mirror of LabelText_Click, but it uses kliknutiLabelCes and kurzivaLabelCes. The font still goes to both
     ''' labels.
     ''' </summary>
     Private Sub LabelCes_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelCes.MouseClick
         If e.Button = Windows.Forms.MouseButtons.Left Then
-            Me.h = 1 + Me.h
-            Select Case Me.h Mod 4
+            Me.kliknutiLabelCes = 1 + Me.kliknutiLabelCes
+            Select Case Me.kliknutiLabelCes Mod 4
                 Case 0
-                    Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik 'na kazdou kombinaci se nastavi dany font
+                    Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo 'na kazdou kombinaci se nastavi dany font
                 Case 1
-                    Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
                 Case 2
-                    Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
                 Case 3
-                    Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = Marsik
-                    Me.LabelText.Font = Marsik
+                    Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = pismo
+                    Me.LabelText.Font = pismo
             End Select
         End If
         If e.Button = Windows.Forms.MouseButtons.Right Then
-            Select Case Me.h Mod 4
+            Select Case Me.kliknutiLabelCes Mod 4
                 Case 0
                     If Me.kurzivaLabelCes = False Then
-                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
+                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 1
                     If Me.kurzivaLabelCes = False Then
-                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 2
                     If Me.kurzivaLabelCes = False Then
-                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
                 Case 3
                     If Me.kurzivaLabelCes = False Then
-                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     Else
-                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold)
+                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = Marsik
-                        Me.LabelCes.Font = Marsik
+                        Me.LabelText.Font = pismo
+                        Me.LabelCes.Font = pismo
                     End If
             End Select
         End If
@@ -466,22 +465,22 @@ Partial Public Class FormZkouseniPomalu
         Me.Dispose()
     End Sub
 
-#Region "ikonykolikakolikrat"
+#Region "Ikony tlacitek a nahravani"
     ''' <summary>
     ''' Image lists for these buttons use index 0 for normal, 1 for hover and 2 for pressed. These
     ''' three handlers serve ButtonHlavniMenu.
     ''' </summary>
-    Private Sub ButtonMenu_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter 'graficke prevedeni polozek menu, prepinani tlacitek
+    Private Sub ButtonHlavniMenu_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter 'graficke prevedeni polozek menu, prepinani tlacitek
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images.Item(1)
     End Sub
 
-    Private Sub ButtonMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
+    Private Sub ButtonHlavniMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images.Item(2)
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
+    Private Sub ButtonHlavniMenu_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
         ' The count check skips the update when the list is empty, where Item(0) would throw.
         If Me.ImageListMenu.Images.Count <> 0 Then
             Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
@@ -521,17 +520,17 @@ Partial Public Class FormZkouseniPomalu
         Me.ButtonHelp.Image = Me.ImageListHelp.Images.Item(0)
     End Sub
 
-    Private Sub ButtonMenu_MouseEnter1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
+    Private Sub ButtonMenu_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images.Item(1)
     End Sub
 
-    Private Sub ButtonMenu_MouseDown1(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
+    Private Sub ButtonMenu_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images.Item(2)
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
+    Private Sub ButtonMenu_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
         If Me.ImageListPredchoziMenu.Images.Count <> 0 Then
             Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
             Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images.Item(0)
@@ -738,7 +737,7 @@ Partial Public Class FormZkouseniPomalu
 #End Region
 
     Private Sub FormZkouseniPomalu_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed
-        If Connection.State = 1 Then Connection.Close()
+        If Connection.State = ConnectionState.Open Then Connection.Close()
     End Sub
 
 End Class

@@ -292,7 +292,7 @@ Partial Public Class FormSkouseniStres
     Private Sub ulozeniSave(ByVal tabulka As String)
         Dim dsulozeniSelect As New DataSet
         Dim commandULOZ As New OleDbCommand("SELECT * FROM " & tabulka, Me.Connection)
-        Dim deleteULOZ As DataRow
+        Dim novyRadek As DataRow
         Dim deleteITEM As Integer
 
         dsulozeniSelect.Clear()
@@ -323,10 +323,10 @@ Partial Public Class FormSkouseniStres
                 For aktualni = Me.aktualniZaznam To Me.pocetZaznamu
                     ' A word queued again in the repeat mode is stored once: a resumed drill loads
                     ' each word once, and a second row would fail the next save's deletes.
-                    If dsulozeniSelect.Tables(tabulka).Select("id = " & CStr(Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id"))).Length > 0 Then Continue For
-                    deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
-                    deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
-                    dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)
+                    If dsulozeniSelect.Tables(tabulka).Select("id = " & Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")).Length > 0 Then Continue For
+                    novyRadek = dsulozeniSelect.Tables(tabulka).NewRow()
+                    novyRadek("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
+                    dsulozeniSelect.Tables(tabulka).Rows.Add(novyRadek)
                 Next
 
                 Me.AdapterSaveStres.Update(dsulozeniSelect)
@@ -354,10 +354,10 @@ Partial Public Class FormSkouseniStres
                 End If
 
                 For aktualni = Me.aktualniZaznam To Me.pocetZaznamu
-                    If dsulozeniSelect.Tables(tabulka).Select("id = " & CStr(Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id"))).Length > 0 Then Continue For
-                    deleteULOZ = dsulozeniSelect.Tables(tabulka).NewRow()
-                    deleteULOZ("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
-                    dsulozeniSelect.Tables(tabulka).Rows.Add(deleteULOZ)
+                    If dsulozeniSelect.Tables(tabulka).Select("id = " & Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")).Length > 0 Then Continue For
+                    novyRadek = dsulozeniSelect.Tables(tabulka).NewRow()
+                    novyRadek("id") = Me.SetZkouseni.Tables("slovicka").Rows(Me.nahodnaRadaZaznamu(aktualni) - 1)("id")
+                    dsulozeniSelect.Tables(tabulka).Rows.Add(novyRadek)
                 Next
 
                 Me.AdapterSaveStresNeznal.Update(dsulozeniSelect)
@@ -378,7 +378,7 @@ Partial Public Class FormSkouseniStres
     ''' This handles Click, not CheckedChanged. Checked is already toggled when Click fires, but
     ''' setting Checked in code does not change visibility.
     ''' </summary>
-    Private Sub CheckBoxZkrytTextAng_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextAng.Click
+    Private Sub CheckBoxZkrytTextAng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextAng.Click
 
         If Me.CheckBoxZkrytTextAng.Checked = True Then
             Me.LabelText.Visible = False
@@ -388,7 +388,7 @@ Partial Public Class FormSkouseniStres
 
     End Sub
 
-    Private Sub CheckBoxZkrytTextCes_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextCes.Click
+    Private Sub CheckBoxZkrytTextCes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytTextCes.Click
 
         If Me.CheckBoxZkrytTextCes.Checked = True Then
             Me.LabelCes.Visible = False
@@ -400,7 +400,7 @@ Partial Public Class FormSkouseniStres
     ''' <summary>
     ''' Hiding comments also hides Label3 and Label7 together with LabelKomen.
     ''' </summary>
-    Private Sub CheckBoxZkrytKomAng_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytKomAng.Click
+    Private Sub CheckBoxZkrytKomAng_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxZkrytKomAng.Click
 
         If Me.CheckBoxZkrytKomAng.Checked = True Then
             Me.LabelKomen.Visible = False
@@ -481,12 +481,12 @@ Partial Public Class FormSkouseniStres
 #End Region
 
     ' zmena velikosti textove a komentarove labely pri kliknuti na label
-    Private CL1 As Integer
+    Private kliknutiLabelText As Integer
     ''' <summary>
-    ''' CL1 and CL2 count left clicks on LabelText and LabelCes separately. VelOtaz and VelOdp hold
+    ''' kliknutiLabelText and kliknutiLabelCes count left clicks on LabelText and LabelCes separately. VelOtaz and VelOdp hold
     ''' the italic toggle used by right clicks.
     ''' </summary>
-    Private CL2 As Integer
+    Private kliknutiLabelCes As Integer
     Private VelOtaz As Boolean
     Private VelOdp As Boolean
 
@@ -495,15 +495,13 @@ Partial Public Class FormSkouseniStres
     Private Sub LabelText_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelText.MouseClick
 
         Dim font As Font
-        Dim velikostPismena As Integer
-        Dim velikostPismena2 As Integer
 
         If e.Button = MouseButtons.Left Then
-            CL1 = 1 + CL1
+            kliknutiLabelText = 1 + kliknutiLabelText
 
             ' Left clicks cycle 14, 16, 20, 26 points. The first click lands on 16. Both labels
             ' always share one font.
-            Select Case CL1 Mod 4
+            Select Case kliknutiLabelText Mod 4
 
                 Case 0
                     font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
@@ -530,9 +528,9 @@ Partial Public Class FormSkouseniStres
         End If
 
         ' A right click keeps the current size and flips italic using VelOtaz. It does not advance
-        ' CL1.
+        ' kliknutiLabelText.
         If e.Button = MouseButtons.Right Then
-            Select Case CL1 Mod 4
+            Select Case kliknutiLabelText Mod 4
 
                 Case 0
                     If VelOtaz = False Then
@@ -587,13 +585,11 @@ Partial Public Class FormSkouseniStres
     Private Sub LabelCes_Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LabelCes.MouseClick
 
         Dim font As Font
-        Dim velikostPismena As Integer
-        Dim velikostPismena2 As Integer
 
         If e.Button = MouseButtons.Left Then
-            CL2 = 1 + CL2
+            kliknutiLabelCes = 1 + kliknutiLabelCes
 
-            Select Case CL2 Mod 4
+            Select Case kliknutiLabelCes Mod 4
 
                 Case 0
                     font = (New Font("Times New Roman", 14, FontStyle.Italic Or FontStyle.Bold))
@@ -620,7 +616,7 @@ Partial Public Class FormSkouseniStres
         End If
 
         If e.Button = MouseButtons.Right Then
-            Select Case CL2 Mod 4
+            Select Case kliknutiLabelCes Mod 4
 
                 Case 0
 
@@ -712,21 +708,21 @@ Partial Public Class FormSkouseniStres
 
     End Sub
 
-    Private Sub ButtonMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter
+    Private Sub ButtonHlavniMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseEnter
 
         Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(1)
 
     End Sub
 
-    Private Sub ButtonMenu_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
+    Private Sub ButtonHlavniMenu_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonHlavniMenu.MouseDown
 
         Me.ButtonHlavniMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonHlavniMenu.Image = Me.ImageListMenu.Images(2)
 
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
+    Private Sub ButtonHlavniMenu_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHlavniMenu.MouseLeave
 
         ' The image is set only when the list has images, so an empty list does not throw on
         ' leave.
@@ -781,21 +777,21 @@ Partial Public Class FormSkouseniStres
 
     End Sub
 
-    Private Sub ButtonMenu_MouseEnter1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
+    Private Sub ButtonMenu_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseEnter
 
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(1)
 
     End Sub
 
-    Private Sub ButtonMenu_MouseDown1(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
+    Private Sub ButtonMenu_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ButtonMenu.MouseDown
 
         Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
         Me.ButtonMenu.Image = Me.ImageListPredchoziMenu.Images(2)
 
     End Sub
 
-    Private Sub ButtonMenu_MouseLeave1(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
+    Private Sub ButtonMenu_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonMenu.MouseLeave
 
         If Me.ImageListPredchoziMenu.Images.Count <> 0 Then
             Me.ButtonMenu.SizeMode = PictureBoxSizeMode.StretchImage
@@ -882,18 +878,18 @@ Partial Public Class FormSkouseniStres
     End Sub
 
     Private Sub ButtonHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButtonHelp.Click
-        Dim t As Integer
+        Dim idkontext As Integer
         If ZkouseniPomalu.zkousetNeznal Then
-            t = 130
+            idkontext = 130
         Else
-            t = 90
+            idkontext = 90
         End If
-        Dim param As String = " -i  " & t & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
+        Dim param As String = " -i  " & idkontext & " """ & ZkouseniPomalu.appPath & "\euroword.hlp"""
         Process.Start("winhlp32.exe", param)
     End Sub
 
     Private Sub FormSkouseniStres_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed
-        If Connection.State = 1 Then Connection.Close()
+        If Connection.State = ConnectionState.Open Then Connection.Close()
     End Sub
 
 #End Region

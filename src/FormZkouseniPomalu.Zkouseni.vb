@@ -15,7 +15,7 @@ Partial Public Class FormZkouseniPomalu
         System.Windows.Forms.Application.Exit()
     End Sub
 
-    Private Sub ForZkouseniPomalu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub FormZkouseniPomalu_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         ' The answer buttons are disabled here before the words load, so nothing can be answered
         ' until the first timer tick shows a word.
@@ -57,42 +57,41 @@ Partial Public Class FormZkouseniPomalu
     End Sub
 
     Private Sub zkouseniZnal()
-        Dim indexstring As String
+        Dim sqlPrikaz As String
         Dim parametryLekci As New List(Of String)
         Connection.ConnectionString = ZkouseniPomalu.conStr
         If ZkouseniPomalu.nacistPosledniPozici = False Then
 
-            indexstring = "SELECT  * from slovicka where smazat='0' and ("
+            sqlPrikaz = "SELECT  * from slovicka where smazat='0' and ("
             If ZkouseniPomalu.zkousetOzvucene = True Then
                 ' The trailing "(" is cut and put back after the extra condition. For example,
                 ' "...smazat='0' and (" becomes "...smazat='0' and nahranoang='Nahráno' and (".
-                indexstring = indexstring.Substring(0, indexstring.Length() - 1)
-                indexstring = indexstring + "nahranoang='Nahráno' and ("
+                sqlPrikaz = sqlPrikaz.Substring(0, sqlPrikaz.Length() - 1)
+                sqlPrikaz = sqlPrikaz + "nahranoang='Nahráno' and ("
             End If
             ' vybralLekce is read from index 1. Each "?" gets one parameter in the same order,
             ' because OleDb binds markers by position and not by name.
             For i As Integer = 1 To ZkouseniPomalu.vybralLekce.Count Step 1
-                Dim strLekce As Object = ZkouseniPomalu.vybralLekce.Item(i)
-                parametryLekci.Add(CStr(strLekce))
+                parametryLekci.Add(CStr(ZkouseniPomalu.vybralLekce.Item(i)))
                 If i = 1 Then
-                    indexstring = indexstring + " cislekce=?"
+                    sqlPrikaz = sqlPrikaz + " cislekce=?"
                 Else
-                    indexstring = indexstring + " or cislekce=?"
+                    sqlPrikaz = sqlPrikaz + " or cislekce=?"
                 End If
 
             Next
 
-            indexstring = indexstring + ") ORDER BY cislekce, id"
+            sqlPrikaz = sqlPrikaz + ") ORDER BY cislekce, id"
 
         End If
 
         If ZkouseniPomalu.nacistPosledniPozici = True Then
             ' A resumed test takes exactly the rows listed in the save table. There is no lesson
             ' filter and no parameters, so the order is whatever the join returns.
-            indexstring = "SELECT slovicka.* FROM (slovicka INNER JOIN save ON slovicka.id = save.id)"
+            sqlPrikaz = "SELECT slovicka.* FROM (slovicka INNER JOIN save ON slovicka.id = save.id)"
         End If
 
-        Dim SelectCommand1 As OleDbCommand = New OleDbCommand(indexstring, Connection)
+        Dim SelectCommand1 As OleDbCommand = New OleDbCommand(sqlPrikaz, Connection)
         If ZkouseniPomalu.nacistPosledniPozici = False Then
             For Each hodnotaLekce As String In parametryLekci
                 SelectCommand1.Parameters.AddWithValue("?", If(hodnotaLekce, ""))
@@ -108,7 +107,7 @@ Partial Public Class FormZkouseniPomalu
             MsgBox(ex.Message)
         End Try
 
-        pocetZaznamu = CInt(SetZkouseni.Tables("slovicka").Rows.Count)
+        pocetZaznamu = SetZkouseni.Tables("slovicka").Rows.Count
         If ZkouseniPomalu.zkousetPostupne = True Then
             For i As Integer = 1 To pocetZaznamu Step 1
                 ' In the ordered mode the row numbers 1..pocetZaznamu follow the ORDER BY of the
@@ -133,25 +132,24 @@ Partial Public Class FormZkouseniPomalu
     End Sub
 
     Private Sub zkouseniNeznal()
-        Dim indexstring As String
+        Dim sqlPrikaz As String
         Dim parametryLekci As New List(Of String)
         Connection.ConnectionString = ZkouseniPomalu.conStr
 
         If ZkouseniPomalu.nacistPosledniPozici = False Then
 
-            indexstring = "SELECT  * from slovicka where smazat='0' and spatne=1 and ("
+            sqlPrikaz = "SELECT  * from slovicka where smazat='0' and spatne=1 and ("
             For i As Integer = 1 To ZkouseniPomalu.vybralLekce.Count Step 1
-                Dim strLekce As Object = ZkouseniPomalu.vybralLekce.Item(i)
-                parametryLekci.Add(CStr(strLekce))
+                parametryLekci.Add(CStr(ZkouseniPomalu.vybralLekce.Item(i)))
                 If i = 1 Then
-                    indexstring = indexstring + " cislekce=?"
+                    sqlPrikaz = sqlPrikaz + " cislekce=?"
                 Else
-                    indexstring = indexstring + " or cislekce=?"
+                    sqlPrikaz = sqlPrikaz + " or cislekce=?"
                 End If
 
             Next
 
-            indexstring = indexstring + ") order by id"
+            sqlPrikaz = sqlPrikaz + ") order by id"
 
 
         End If
@@ -159,10 +157,10 @@ Partial Public Class FormZkouseniPomalu
         If ZkouseniPomalu.nacistPosledniPozici = True Then
             ' A resumed test takes the rows listed in saveneznal, with no lesson filter and no
             ' parameters.
-            indexstring = "SELECT slovicka.* FROM (slovicka INNER JOIN saveneznal ON slovicka.id = saveneznal.id)"
+            sqlPrikaz = "SELECT slovicka.* FROM (slovicka INNER JOIN saveneznal ON slovicka.id = saveneznal.id)"
         End If
 
-        Dim SelectCommand1 As OleDbCommand = New OleDbCommand(indexstring, Connection)
+        Dim SelectCommand1 As OleDbCommand = New OleDbCommand(sqlPrikaz, Connection)
         If ZkouseniPomalu.nacistPosledniPozici = False Then
             For Each hodnotaLekce As String In parametryLekci
                 SelectCommand1.Parameters.AddWithValue("?", If(hodnotaLekce, ""))
@@ -177,7 +175,7 @@ Partial Public Class FormZkouseniPomalu
             MsgBox(ex.Message)
         End Try
 
-        pocetZaznamu = CInt(SetZkouseni.Tables("slovicka").Rows.Count)
+        pocetZaznamu = SetZkouseni.Tables("slovicka").Rows.Count
         If ZkouseniPomalu.zkousetPostupne = True Then
             For i As Integer = 1 To pocetZaznamu Step 1
                 nahodnaRadaZaznamu.Add(i)
@@ -440,7 +438,7 @@ Partial Public Class FormZkouseniPomalu
 
     End Sub
 
-    Private Sub ButtonPredhcoziNeznal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPredchoziNeznal.Click
+    Private Sub ButtonPredchoziNeznal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonPredchoziNeznal.Click
         Try
             If ZkouseniPomalu.zkousetDokola = True Then
                 nahodnaRadaZaznamu.Add(nahodnaRadaZaznamu(indexKolekce - 2))
@@ -466,8 +464,8 @@ Partial Public Class FormZkouseniPomalu
     Private Sub Ukaz(ByVal ang As String, ByVal ces As String, ByVal ac As Integer, ByVal otazka As Boolean, ByVal idAngZvuku As String, ByVal idCesZvuku As String, ByVal adresar As String, ByVal angkom As String, ByVal ceskom As String)
 
         'Zobrazí dvojici slovíček
-        Dim pom1 As Integer
-        Dim ra As New Random
+        Dim koho As Integer
+        Dim nahod As New Random
         LabelCes.Text = ""
         LabelCesKom.Text = ""
         If otazka = True Then
@@ -481,8 +479,8 @@ Partial Public Class FormZkouseniPomalu
 
                 ' Next(0, 3) returns 0, 1 or 2, so the Czech side is asked with a one-in-three
                 ' chance and the English side otherwise.
-                pom1 = ra.Next(0, 3)
-                If pom1 = 1 Then
+                koho = nahod.Next(0, 3)
+                If koho = 1 Then
                     LabelText.Text = ces
                     LabelKomen.Text = ceskom
                     PlaySlovicko(idCesZvuku, adresar)
