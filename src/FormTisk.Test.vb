@@ -19,7 +19,7 @@ Partial Public Class FormTisk
             Me.Refresh()
             nazev = SaveFileDialog.FileName
             Dim i As Integer
-            For i = 0 To dt.Rows.Count - 1 Step +1
+            For i = 0 To dt.Rows.Count - 1
                 ' Only lessons ticked in "Výbrat" are collected, as their lesson numbers.
                 If dt.Rows(i).Item("Výbrat") = True Then
                     pole.Add(dt.Rows(i).Item("Číslo lekce"))
@@ -67,7 +67,7 @@ Partial Public Class FormTisk
                 Else
                     sel = "SELECT  * from slovicka where smazat='0' and spatne=1 and ("
                 End If
-                For j = 0 To pole.Count - 1 Step +1
+                For j = 0 To pole.Count - 1
                     sel = sel & "cislekce=? or "
                 Next
                 ' Cuts the trailing "or " left by the loop. At least one lesson must be selected,
@@ -75,7 +75,7 @@ Partial Public Class FormTisk
                 sel = sel.Substring(0, sel.Length - 3)
                 sel = sel & ")"
                 Dim adapterson As New System.Data.OleDb.OleDbCommand(sel, Connection)
-                For j = 0 To pole.Count - 1 Step +1
+                For j = 0 To pole.Count - 1
                     ' The Collection is 1-based, hence j + 1. OleDb binds ? parameters by
                     ' position, so they are added in the same order as the placeholders.
                     adapterson.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
@@ -100,7 +100,7 @@ Partial Public Class FormTisk
                 ' The bound is read once from TBPocet. In two-column mode, the kk = kk + 1 inside
                 ' the body plus Next advance by two. With 5 words, kk runs 0, 2, 4, and the last
                 ' row holds one pair.
-                For kk = 0 To CInt(TBPocet.Text) - 1 Step +1
+                For kk = 0 To CInt(TBPocet.Text) - 1
 
                     ' RadioButtonAc shows the "ang" word and leaves "ces" blank; otherwise the
                     ' reverse. The answer sheet always shows both.
@@ -227,7 +227,7 @@ Partial Public Class FormTisk
             nazev = SaveFileDialog.FileName
             Dim i As Integer
 
-            For i = 0 To dt.Rows.Count - 1 Step +1
+            For i = 0 To dt.Rows.Count - 1
                 If dt.Rows(i).Item("Výbrat") = True Then
                     pole.Add(dt.Rows(i).Item("Číslo lekce"))
                 End If
@@ -259,7 +259,7 @@ Partial Public Class FormTisk
                 'zahlavi
 
                 Dim j As Integer
-                For j = 0 To pole.Count - 1 Step +1
+                For j = 0 To pole.Count - 1
 
                     ' Looks up the lesson title in DSLekce. Item(0) throws if the lesson number
                     ' has no row, and the Catch shows the message.
@@ -289,7 +289,7 @@ Partial Public Class FormTisk
                         zamichat(DSSlovicka)
                     End If
                     Dim k As Integer
-                    For k = 0 To DSSlovicka.Tables("slovicka").Rows.Count - 1 Step +1
+                    For k = 0 To DSSlovicka.Tables("slovicka").Rows.Count - 1
                         'zápis do souboru
                         sw.WriteLine("<tr><td width=50% valign=top>  <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 8pt;'>" & DSSlovicka.Tables("slovicka").Rows(k).Item("ces") & "</p>")
                         sw.WriteLine("<p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & rozlozitVetu(DSSlovicka.Tables("slovicka").Rows(k).Item("ang")) & "</p></li>")
