@@ -823,20 +823,20 @@ Partial Public Class FormTisk
                 oInfoFile.Close()
 
                 Dim adresar As String
-                Dim hledat As String
-                Dim priponaP As String
+                Dim posledniTecka As Integer
+                Dim jmeno As String
 
-                ' adresar is the folder without its last separator (\ or /), and priponaP keeps that
+                ' adresar is the folder without its last separator (\ or /), and jmeno keeps that
                 ' separator, so joining them rebuilds the path.
                 adresar = fName.Substring(0, fName.LastIndexOfAny("\/"))
-                hledat = fName.LastIndexOf(".")
-                ' Example: fName "C:\a\list.rtf" gives adresar "C:\a" and hledat 9, so priponaP is
+                posledniTecka = fName.LastIndexOf(".")
+                ' Example: fName "C:\a\list.rtf" gives adresar "C:\a" and posledniTecka 9, so jmeno is
                 ' Substring(4, 5) = "\list" and the copy goes to "C:\a\list.html".
-                priponaP = fName.Substring(adresar.Length, hledat - adresar.Length)
+                jmeno = fName.Substring(adresar.Length, posledniTecka - adresar.Length)
 
                 ' An existing .html file of the same name is overwritten, and the .rtf file is
                 ' kept as well.
-                File.Copy(fName, adresar & priponaP & ".html", True)
+                File.Copy(fName, adresar & jmeno & ".html", True)
 
             Catch ex As Exception
                 If oInfoFile IsNot Nothing Then oInfoFile.Close()

@@ -190,15 +190,15 @@ Partial Public Class FormTisk
                 fic2.Close()
 
 
-                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
-                Dim ko As String = nazev.LastIndexOf(".")
-                ' pripona keeps the leading separator (\ or /) because the substring starts at that
-                ' separator. For "C:\t\test.rtf", fic3 is "C:\t", ko is 9 and pripona is "\test",
+                Dim adresar As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
+                Dim posledniTecka As Integer = nazev.LastIndexOf(".")
+                ' jmeno keeps the leading separator (\ or /) because the substring starts at that
+                ' separator. For "C:\t\test.rtf", adresar is "C:\t", posledniTecka is 9 and jmeno is "\test",
                 ' so the copy goes to "C:\t\test.html" and overwrites any existing file.
-                Dim pripona As String = nazev.Substring(fic3.Length, ko - fic3.Length)
-                System.IO.File.Copy(nazev, fic3 & pripona & ".html", True)
+                Dim jmeno As String = nazev.Substring(adresar.Length, posledniTecka - adresar.Length)
+                System.IO.File.Copy(nazev, adresar & jmeno & ".html", True)
                 Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOfAny("\/"))
-                Dim tecka As String = nazev2.LastIndexOf(".")
+                Dim tecka As Integer = nazev2.LastIndexOf(".")
                 Dim zacatekJm As String = nazev2.Substring(cesta.Length, tecka - cesta.Length)
                 System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
 
@@ -316,12 +316,12 @@ Partial Public Class FormTisk
                 sw2.Flush()
                 sw2.Close()
 
-                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
-                Dim ko As String = nazev.LastIndexOf(".")
-                Dim pripona As String = nazev.Substring(fic3.Length, ko - fic3.Length)
-                System.IO.File.Copy(nazev, fic3 & pripona & ".html", True)
+                Dim adresar As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
+                Dim posledniTecka As Integer = nazev.LastIndexOf(".")
+                Dim jmeno As String = nazev.Substring(adresar.Length, posledniTecka - adresar.Length)
+                System.IO.File.Copy(nazev, adresar & jmeno & ".html", True)
                 Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOfAny("\/"))
-                Dim tecka As String = nazev2.LastIndexOf(".")
+                Dim tecka As Integer = nazev2.LastIndexOf(".")
                 Dim zacatekJm As String = nazev2.Substring(cesta.Length, tecka - cesta.Length)
                 System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
 
