@@ -74,15 +74,15 @@ Partial Public Class FormTisk
                 ' so the cut removes only that separator.
                 sel = sel.Substring(0, sel.Length - 3)
                 sel = sel & ")"
-                Dim adapterson As New System.Data.OleDb.OleDbCommand(sel, Connection)
+                Dim cmd As New System.Data.OleDb.OleDbCommand(sel, Connection)
                 For j = 0 To pole.Count - 1
                     ' The Collection is 1-based, hence j + 1. OleDb binds ? parameters by
                     ' position, so they are added in the same order as the placeholders.
-                    adapterson.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
+                    cmd.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
                 Next
                 ' Cleared before Fill so rows from a previous print do not accumulate.
                 DSSlovicka.Clear()
-                AdapterSlovicka.SelectCommand = adapterson
+                AdapterSlovicka.SelectCommand = cmd
                 AdapterSlovicka.Fill(DSSlovicka)
                 ' Reordering happens only when RadioNahodne is set and, here, before the count is
                 ' taken.
@@ -279,11 +279,11 @@ Partial Public Class FormTisk
                     Else
                         sel = "SELECT  * from slovicka where smazat='0' and spatne=1 and cislekce=? order by id"
                     End If
-                    Dim adapterSon As New System.Data.OleDb.OleDbCommand(sel, Connection)
-                    adapterSon.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
+                    Dim cmd As New System.Data.OleDb.OleDbCommand(sel, Connection)
+                    cmd.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
                     ' Cleared per lesson so each table holds only that lesson's words.
                     DSSlovicka.Clear()
-                    AdapterSlovicka.SelectCommand = adapterSon
+                    AdapterSlovicka.SelectCommand = cmd
                     AdapterSlovicka.Fill(DSSlovicka)
                     If RadioNahodne = True Then
                         zamichat(DSSlovicka)
