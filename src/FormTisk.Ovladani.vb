@@ -420,10 +420,10 @@ Partial Public Class FormTisk
 
         If vysledek = MsgBoxResult.Yes Then
 
-            RadioNahodne = True
+            nahodne = True
 
         Else
-            RadioNahodne = False
+            nahodne = False
         End If
 
         Dim vybrano As Boolean
@@ -738,7 +738,7 @@ Partial Public Class FormTisk
 
                     End If
 
-                    If RadioNahodne Then
+                    If nahodne Then
                         zamichat(DSSlovicka)
                     End If
 
@@ -901,7 +901,7 @@ Partial Public Class FormTisk
                     AdapterSlovicka.SelectCommand = cmd2
                     AdapterSlovicka.Fill(DSSlovicka)
 
-                    If RadioNahodne Then
+                    If nahodne Then
                         zamichat(DSSlovicka)
                     End If
 

@@ -84,9 +84,9 @@ Partial Public Class FormTisk
                 DSSlovicka.Clear()
                 AdapterSlovicka.SelectCommand = cmd
                 AdapterSlovicka.Fill(DSSlovicka)
-                ' Reordering happens only when RadioNahodne is set and, here, before the count is
+                ' Reordering happens only when nahodne is set and, here, before the count is
                 ' taken.
-                If RadioNahodne = True Then
+                If nahodne = True Then
                     zamichat(DSSlovicka)
                 End If
 
@@ -274,7 +274,7 @@ Partial Public Class FormTisk
 
                     If RadioVse.Checked = True Then
                         ' order by id fixes the base order. It is changed afterwards only when
-                        ' RadioNahodne is set.
+                        ' nahodne is set.
                         sel = "SELECT  * from slovicka where smazat='0' and zkouset=true and cislekce=? order by id"
                     Else
                         sel = "SELECT  * from slovicka where smazat='0' and spatne=1 and cislekce=? order by id"
@@ -285,7 +285,7 @@ Partial Public Class FormTisk
                     DSSlovicka.Clear()
                     AdapterSlovicka.SelectCommand = cmd
                     AdapterSlovicka.Fill(DSSlovicka)
-                    If RadioNahodne = True Then
+                    If nahodne = True Then
                         zamichat(DSSlovicka)
                     End If
                     Dim k As Integer

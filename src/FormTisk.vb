@@ -34,7 +34,7 @@ Partial Public Class FormTisk
     ''' This is a Boolean flag, not a control, even though it sits among the RadioButton fields. It
     ''' starts False, so the test is not random by default.
     ''' </summary>
-    Dim RadioNahodne As Boolean = False ' promenna pro zvolení testu v náhodném pořadí
+    Dim nahodne As Boolean = False ' promenna pro zvolení testu v náhodném pořadí
 #Region " Windows Form Designer generated code "
     Public Sub New()
         MyBase.New()
