@@ -601,26 +601,26 @@ Partial Public Class FormTisk
     End Sub
 
     ''' <summary>
-    ''' Same switch for the test layout (testOpak 1 → 2 → 1), with ImageListOpakovat.
+    ''' Same switch for the test layout (pocetSloupcuTestu 1 → 2 → 1), with ImageListOpakovat.
     ''' </summary>
     Private Sub CBZkPoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBZkPoc.Click
-        If testOpak = 1 Then
-            testOpak = 2
+        If pocetSloupcuTestu = 1 Then
+            pocetSloupcuTestu = 2
         Else
-            testOpak = 1
+            pocetSloupcuTestu = 1
         End If
         CBZkPoc.SizeMode = PictureBoxSizeMode.StretchImage
-        CBZkPoc.Image = ImageListOpakovat.Images((testOpak - 1) * 2)
+        CBZkPoc.Image = ImageListOpakovat.Images((pocetSloupcuTestu - 1) * 2)
     End Sub
 
     Private Sub CBZkPoc_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBZkPoc.MouseEnter
         CBZkPoc.SizeMode = PictureBoxSizeMode.StretchImage
-        CBZkPoc.Image = ImageListOpakovat.Images((testOpak - 1) * 2 + 1)
+        CBZkPoc.Image = ImageListOpakovat.Images((pocetSloupcuTestu - 1) * 2 + 1)
     End Sub
 
     Private Sub CBZkPoc_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBZkPoc.MouseLeave
         CBZkPoc.SizeMode = PictureBoxSizeMode.StretchImage
-        CBZkPoc.Image = ImageListOpakovat.Images((testOpak - 1) * 2)
+        CBZkPoc.Image = ImageListOpakovat.Images((pocetSloupcuTestu - 1) * 2)
     End Sub
 
     'volby, které čte jen zvolený druh tisku

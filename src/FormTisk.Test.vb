@@ -105,9 +105,9 @@ Partial Public Class FormTisk
                     ' RadioButtonAc shows the "ang" word and leaves "ces" blank; otherwise the
                     ' reverse. The answer sheet always shows both.
                     If RadioButtonAc.Checked = True Then
-                        ' testOpak = 1 gives one pair per table row at 50% widths. Any other value
+                        ' pocetSloupcuTestu = 1 gives one pair per table row at 50% widths. Any other value
                         ' gives two pairs per row at 25% widths.
-                        If testOpak = 1 Then
+                        If pocetSloupcuTestu = 1 Then
                             sw.WriteLine("<tr> <td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ang") & "</p></li>")
                             sw.WriteLine("</dt>")
                             sw.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>.................................................................</p>")
@@ -140,7 +140,7 @@ Partial Public Class FormTisk
                             kk = kk + 1
                         End If
                     Else
-                        If testOpak = 1 Then
+                        If pocetSloupcuTestu = 1 Then
                             sw.WriteLine("<tr> <td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ces") & "</p></li>")
                             sw.WriteLine("</dt>")
                             sw.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>.................................................................</p>")

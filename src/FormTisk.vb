@@ -25,7 +25,7 @@ Partial Public Class FormTisk
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
-    Dim testOpak As Integer = 1
+    Dim pocetSloupcuTestu As Integer = 1
     Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents ImageListHelp As System.Windows.Forms.ImageList
     Friend WithEvents ImageListKonec As System.Windows.Forms.ImageList
