@@ -194,10 +194,7 @@ Partial Public Class FormTisk
 
         AdapterLekce.Fill(DSLekce)
 
-        Dim i As Integer = DSLekce.Tables("lekce").Rows.Count
-        Dim v As Integer = 0
-
-        For j As Integer = v To i - 1
+        For j As Integer = 0 To DSLekce.Tables("lekce").Rows.Count - 1
             Dim row As DataRow
             row = dt.NewRow
 
@@ -240,9 +237,6 @@ Partial Public Class FormTisk
 
     Private Sub getDataGridStyl()
 
-        ' tsVse2 refers to the same object as tsVse, so the settings below also reach the style
-        ' added to the grid at the end.
-        Dim tsVse2 As DataGridTableStyle = tsVse
         Dim colNazevLekece As DataGridTextBoxColumn
         Dim colCisloLekce As DataGridTextBoxColumn
         Dim colVybrat As DataGridBoolColumn
@@ -251,7 +245,7 @@ Partial Public Class FormTisk
 
 
         'datagrid
-        With tsVse2
+        With tsVse
             'Specify which dataset to display.
             .MappingName = dt.TableName
             'Defaults to white.
@@ -426,10 +420,7 @@ Partial Public Class FormTisk
             nahodne = False
         End If
 
-        Dim vybrano As Boolean
-        vybrano = vybralLekci()
-
-        If vybrano Then
+        If vybralLekci() Then
 
             If RadioTiskA.Checked Then
                 tiskSoubor()
@@ -656,7 +647,6 @@ Partial Public Class FormTisk
 #Region "File - print or save menu"
 
     Private Sub tiskSoubor()
-        Dim fileName As String = ""
         Dim fName As String
         fName = SaveFileDialog.FileName
 
@@ -689,10 +679,9 @@ Partial Public Class FormTisk
                     File.Delete(fName)
                 End If
 
-                Dim oPitureStream As FileStream = New FileStream(fName, FileMode.CreateNew, FileAccess.Write)
                 ' Encoding.Unicode writes UTF-16 with a byte order mark. The meta tag below
                 ' declares a matching charset.
-                oInfoFile = New StreamWriter(oPitureStream, System.Text.Encoding.Unicode)
+                oInfoFile = New StreamWriter(New FileStream(fName, FileMode.CreateNew, FileAccess.Write), System.Text.Encoding.Unicode)
 
                 'tisk nadpisu lekce
                 oInfoFile.WriteLine("<html>")
@@ -709,9 +698,7 @@ Partial Public Class FormTisk
                     ' from it.
                     dv.RowFilter = "cislekce ='" & cislalekci(i + 1) & "'"
 
-                    Dim dvRow1 As DataRowView = dv(0)
-
-                    oInfoFile.WriteLine("<h4>" & dvRow1.Item("nazevlekce") & "</h4>")
+                    oInfoFile.WriteLine("<h4>" & dv(0).Item("nazevlekce") & "</h4>")
                     oInfoFile.WriteLine("<table width=100% cellpadding=5 border=0>")
 
                     If RadioVse.Checked Then
