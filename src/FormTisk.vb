@@ -25,7 +25,7 @@ Partial Public Class FormTisk
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel2 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel3 As System.Windows.Forms.TableLayoutPanel
-    Dim testOpak As Integer = 1
+    Dim pocetSloupcuTestu As Integer = 1
     Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents ImageListHelp As System.Windows.Forms.ImageList
     Friend WithEvents ImageListKonec As System.Windows.Forms.ImageList
@@ -34,7 +34,7 @@ Partial Public Class FormTisk
     ''' This is a Boolean flag, not a control, even though it sits among the RadioButton fields. It
     ''' starts False, so the test is not random by default.
     ''' </summary>
-    Dim RadioNahodne As Boolean = False ' promenna pro zvolení testu v náhodném pořadí
+    Dim nahodne As Boolean = False ' promenna pro zvolení testu v náhodném pořadí
 #Region " Windows Form Designer generated code "
     Public Sub New()
         MyBase.New()

@@ -194,10 +194,7 @@ Partial Public Class FormTisk
 
         AdapterLekce.Fill(DSLekce)
 
-        Dim i As Integer = DSLekce.Tables("lekce").Rows.Count
-        Dim v As Integer = 0
-
-        For j As Integer = v To i - 1
+        For j As Integer = 0 To DSLekce.Tables("lekce").Rows.Count - 1
             Dim row As DataRow
             row = dt.NewRow
 
@@ -240,9 +237,6 @@ Partial Public Class FormTisk
 
     Private Sub getDataGridStyl()
 
-        ' tsVse2 refers to the same object as tsVse, so the settings below also reach the style
-        ' added to the grid at the end.
-        Dim tsVse2 As DataGridTableStyle = tsVse
         Dim colNazevLekece As DataGridTextBoxColumn
         Dim colCisloLekce As DataGridTextBoxColumn
         Dim colVybrat As DataGridBoolColumn
@@ -251,7 +245,7 @@ Partial Public Class FormTisk
 
 
         'datagrid
-        With tsVse2
+        With tsVse
             'Specify which dataset to display.
             .MappingName = dt.TableName
             'Defaults to white.
@@ -420,16 +414,13 @@ Partial Public Class FormTisk
 
         If vysledek = MsgBoxResult.Yes Then
 
-            RadioNahodne = True
+            nahodne = True
 
         Else
-            RadioNahodne = False
+            nahodne = False
         End If
 
-        Dim vybrano As Boolean
-        vybrano = vybralLekci()
-
-        If vybrano Then
+        If vybralLekci() Then
 
             If RadioTiskA.Checked Then
                 tiskSoubor()
@@ -601,26 +592,26 @@ Partial Public Class FormTisk
     End Sub
 
     ''' <summary>
-    ''' Same switch for the test layout (testOpak 1 → 2 → 1), with ImageListOpakovat.
+    ''' Same switch for the test layout (pocetSloupcuTestu 1 → 2 → 1), with ImageListOpakovat.
     ''' </summary>
     Private Sub CBZkPoc_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBZkPoc.Click
-        If testOpak = 1 Then
-            testOpak = 2
+        If pocetSloupcuTestu = 1 Then
+            pocetSloupcuTestu = 2
         Else
-            testOpak = 1
+            pocetSloupcuTestu = 1
         End If
         CBZkPoc.SizeMode = PictureBoxSizeMode.StretchImage
-        CBZkPoc.Image = ImageListOpakovat.Images((testOpak - 1) * 2)
+        CBZkPoc.Image = ImageListOpakovat.Images((pocetSloupcuTestu - 1) * 2)
     End Sub
 
     Private Sub CBZkPoc_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBZkPoc.MouseEnter
         CBZkPoc.SizeMode = PictureBoxSizeMode.StretchImage
-        CBZkPoc.Image = ImageListOpakovat.Images((testOpak - 1) * 2 + 1)
+        CBZkPoc.Image = ImageListOpakovat.Images((pocetSloupcuTestu - 1) * 2 + 1)
     End Sub
 
     Private Sub CBZkPoc_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBZkPoc.MouseLeave
         CBZkPoc.SizeMode = PictureBoxSizeMode.StretchImage
-        CBZkPoc.Image = ImageListOpakovat.Images((testOpak - 1) * 2)
+        CBZkPoc.Image = ImageListOpakovat.Images((pocetSloupcuTestu - 1) * 2)
     End Sub
 
     'volby, které čte jen zvolený druh tisku
@@ -656,7 +647,6 @@ Partial Public Class FormTisk
 #Region "File - print or save menu"
 
     Private Sub tiskSoubor()
-        Dim fileName As String = ""
         Dim fName As String
         fName = SaveFileDialog.FileName
 
@@ -689,10 +679,9 @@ Partial Public Class FormTisk
                     File.Delete(fName)
                 End If
 
-                Dim oPitureStream As FileStream = New FileStream(fName, FileMode.CreateNew, FileAccess.Write)
                 ' Encoding.Unicode writes UTF-16 with a byte order mark. The meta tag below
                 ' declares a matching charset.
-                oInfoFile = New StreamWriter(oPitureStream, System.Text.Encoding.Unicode)
+                oInfoFile = New StreamWriter(New FileStream(fName, FileMode.CreateNew, FileAccess.Write), System.Text.Encoding.Unicode)
 
                 'tisk nadpisu lekce
                 oInfoFile.WriteLine("<html>")
@@ -709,9 +698,7 @@ Partial Public Class FormTisk
                     ' from it.
                     dv.RowFilter = "cislekce ='" & cislalekci(i + 1) & "'"
 
-                    Dim dvRow1 As DataRowView = dv(0)
-
-                    oInfoFile.WriteLine("<h4>" & dvRow1.Item("nazevlekce") & "</h4>")
+                    oInfoFile.WriteLine("<h4>" & dv(0).Item("nazevlekce") & "</h4>")
                     oInfoFile.WriteLine("<table width=100% cellpadding=5 border=0>")
 
                     If RadioVse.Checked Then
@@ -738,7 +725,7 @@ Partial Public Class FormTisk
 
                     End If
 
-                    If RadioNahodne Then
+                    If nahodne Then
                         zamichat(DSSlovicka)
                     End If
 
@@ -823,20 +810,20 @@ Partial Public Class FormTisk
                 oInfoFile.Close()
 
                 Dim adresar As String
-                Dim hledat As String
-                Dim priponaP As String
+                Dim posledniTecka As Integer
+                Dim jmeno As String
 
-                ' adresar is the folder without its last separator (\ or /), and priponaP keeps that
+                ' adresar is the folder without its last separator (\ or /), and jmeno keeps that
                 ' separator, so joining them rebuilds the path.
                 adresar = fName.Substring(0, fName.LastIndexOfAny("\/"))
-                hledat = fName.LastIndexOf(".")
-                ' Example: fName "C:\a\list.rtf" gives adresar "C:\a" and hledat 9, so priponaP is
+                posledniTecka = fName.LastIndexOf(".")
+                ' Example: fName "C:\a\list.rtf" gives adresar "C:\a" and posledniTecka 9, so jmeno is
                 ' Substring(4, 5) = "\list" and the copy goes to "C:\a\list.html".
-                priponaP = fName.Substring(adresar.Length, hledat - adresar.Length)
+                jmeno = fName.Substring(adresar.Length, posledniTecka - adresar.Length)
 
                 ' An existing .html file of the same name is overwritten, and the .rtf file is
                 ' kept as well.
-                File.Copy(fName, adresar & priponaP & ".html", True)
+                File.Copy(fName, adresar & jmeno & ".html", True)
 
             Catch ex As Exception
                 If oInfoFile IsNot Nothing Then oInfoFile.Close()
@@ -901,7 +888,7 @@ Partial Public Class FormTisk
                     AdapterSlovicka.SelectCommand = cmd2
                     AdapterSlovicka.Fill(DSSlovicka)
 
-                    If RadioNahodne Then
+                    If nahodne Then
                         zamichat(DSSlovicka)
                     End If
 

@@ -19,7 +19,7 @@ Partial Public Class FormTisk
             Me.Refresh()
             nazev = SaveFileDialog.FileName
             Dim i As Integer
-            For i = 0 To dt.Rows.Count - 1 Step +1
+            For i = 0 To dt.Rows.Count - 1
                 ' Only lessons ticked in "Výbrat" are collected, as their lesson numbers.
                 If dt.Rows(i).Item("Výbrat") = True Then
                     pole.Add(dt.Rows(i).Item("Číslo lekce"))
@@ -67,26 +67,26 @@ Partial Public Class FormTisk
                 Else
                     sel = "SELECT  * from slovicka where smazat='0' and spatne=1 and ("
                 End If
-                For j = 0 To pole.Count - 1 Step +1
+                For j = 0 To pole.Count - 1
                     sel = sel & "cislekce=? or "
                 Next
                 ' Cuts the trailing "or " left by the loop. At least one lesson must be selected,
                 ' so the cut removes only that separator.
                 sel = sel.Substring(0, sel.Length - 3)
                 sel = sel & ")"
-                Dim adapterson As New System.Data.OleDb.OleDbCommand(sel, Connection)
-                For j = 0 To pole.Count - 1 Step +1
+                Dim cmd As New System.Data.OleDb.OleDbCommand(sel, Connection)
+                For j = 0 To pole.Count - 1
                     ' The Collection is 1-based, hence j + 1. OleDb binds ? parameters by
                     ' position, so they are added in the same order as the placeholders.
-                    adapterson.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
+                    cmd.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
                 Next
                 ' Cleared before Fill so rows from a previous print do not accumulate.
                 DSSlovicka.Clear()
-                AdapterSlovicka.SelectCommand = adapterson
+                AdapterSlovicka.SelectCommand = cmd
                 AdapterSlovicka.Fill(DSSlovicka)
-                ' Reordering happens only when RadioNahodne is set and, here, before the count is
+                ' Reordering happens only when nahodne is set and, here, before the count is
                 ' taken.
-                If RadioNahodne = True Then
+                If nahodne = True Then
                     zamichat(DSSlovicka)
                 End If
 
@@ -100,14 +100,14 @@ Partial Public Class FormTisk
                 ' The bound is read once from TBPocet. In two-column mode, the kk = kk + 1 inside
                 ' the body plus Next advance by two. With 5 words, kk runs 0, 2, 4, and the last
                 ' row holds one pair.
-                For kk = 0 To CInt(TBPocet.Text) - 1 Step +1
+                For kk = 0 To CInt(TBPocet.Text) - 1
 
                     ' RadioButtonAc shows the "ang" word and leaves "ces" blank; otherwise the
                     ' reverse. The answer sheet always shows both.
                     If RadioButtonAc.Checked = True Then
-                        ' testOpak = 1 gives one pair per table row at 50% widths. Any other value
+                        ' pocetSloupcuTestu = 1 gives one pair per table row at 50% widths. Any other value
                         ' gives two pairs per row at 25% widths.
-                        If testOpak = 1 Then
+                        If pocetSloupcuTestu = 1 Then
                             sw.WriteLine("<tr> <td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ang") & "</p></li>")
                             sw.WriteLine("</dt>")
                             sw.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>.................................................................</p>")
@@ -140,7 +140,7 @@ Partial Public Class FormTisk
                             kk = kk + 1
                         End If
                     Else
-                        If testOpak = 1 Then
+                        If pocetSloupcuTestu = 1 Then
                             sw.WriteLine("<tr> <td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & DSSlovicka.Tables("slovicka").Rows(kk).Item("ces") & "</p></li>")
                             sw.WriteLine("</dt>")
                             sw.WriteLine("<td width=50% valign=top> <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'>.................................................................</p>")
@@ -190,15 +190,15 @@ Partial Public Class FormTisk
                 fic2.Close()
 
 
-                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
-                Dim ko As String = nazev.LastIndexOf(".")
-                ' pripona keeps the leading separator (\ or /) because the substring starts at that
-                ' separator. For "C:\t\test.rtf", fic3 is "C:\t", ko is 9 and pripona is "\test",
+                Dim adresar As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
+                Dim posledniTecka As Integer = nazev.LastIndexOf(".")
+                ' jmeno keeps the leading separator (\ or /) because the substring starts at that
+                ' separator. For "C:\t\test.rtf", adresar is "C:\t", posledniTecka is 9 and jmeno is "\test",
                 ' so the copy goes to "C:\t\test.html" and overwrites any existing file.
-                Dim pripona As String = nazev.Substring(fic3.Length, ko - fic3.Length)
-                System.IO.File.Copy(nazev, fic3 & pripona & ".html", True)
+                Dim jmeno As String = nazev.Substring(adresar.Length, posledniTecka - adresar.Length)
+                System.IO.File.Copy(nazev, adresar & jmeno & ".html", True)
                 Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOfAny("\/"))
-                Dim tecka As String = nazev2.LastIndexOf(".")
+                Dim tecka As Integer = nazev2.LastIndexOf(".")
                 Dim zacatekJm As String = nazev2.Substring(cesta.Length, tecka - cesta.Length)
                 System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
 
@@ -227,7 +227,7 @@ Partial Public Class FormTisk
             nazev = SaveFileDialog.FileName
             Dim i As Integer
 
-            For i = 0 To dt.Rows.Count - 1 Step +1
+            For i = 0 To dt.Rows.Count - 1
                 If dt.Rows(i).Item("Výbrat") = True Then
                     pole.Add(dt.Rows(i).Item("Číslo lekce"))
                 End If
@@ -259,7 +259,7 @@ Partial Public Class FormTisk
                 'zahlavi
 
                 Dim j As Integer
-                For j = 0 To pole.Count - 1 Step +1
+                For j = 0 To pole.Count - 1
 
                     ' Looks up the lesson title in DSLekce. Item(0) throws if the lesson number
                     ' has no row, and the Catch shows the message.
@@ -274,22 +274,22 @@ Partial Public Class FormTisk
 
                     If RadioVse.Checked = True Then
                         ' order by id fixes the base order. It is changed afterwards only when
-                        ' RadioNahodne is set.
+                        ' nahodne is set.
                         sel = "SELECT  * from slovicka where smazat='0' and zkouset=true and cislekce=? order by id"
                     Else
                         sel = "SELECT  * from slovicka where smazat='0' and spatne=1 and cislekce=? order by id"
                     End If
-                    Dim adapterSon As New System.Data.OleDb.OleDbCommand(sel, Connection)
-                    adapterSon.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
+                    Dim cmd As New System.Data.OleDb.OleDbCommand(sel, Connection)
+                    cmd.Parameters.AddWithValue("?", Convert.ToString(pole(j + 1)))
                     ' Cleared per lesson so each table holds only that lesson's words.
                     DSSlovicka.Clear()
-                    AdapterSlovicka.SelectCommand = adapterSon
+                    AdapterSlovicka.SelectCommand = cmd
                     AdapterSlovicka.Fill(DSSlovicka)
-                    If RadioNahodne = True Then
+                    If nahodne = True Then
                         zamichat(DSSlovicka)
                     End If
                     Dim k As Integer
-                    For k = 0 To DSSlovicka.Tables("slovicka").Rows.Count - 1 Step +1
+                    For k = 0 To DSSlovicka.Tables("slovicka").Rows.Count - 1
                         'zápis do souboru
                         sw.WriteLine("<tr><td width=50% valign=top>  <p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 8pt;'>" & DSSlovicka.Tables("slovicka").Rows(k).Item("ces") & "</p>")
                         sw.WriteLine("<p style='FONT-FAMILY: Times New Roman; FONT-SIZE: 12pt;'><li>" & rozlozitVetu(DSSlovicka.Tables("slovicka").Rows(k).Item("ang")) & "</p></li>")
@@ -316,12 +316,12 @@ Partial Public Class FormTisk
                 sw2.Flush()
                 sw2.Close()
 
-                Dim fic3 As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
-                Dim ko As String = nazev.LastIndexOf(".")
-                Dim pripona As String = nazev.Substring(fic3.Length, ko - fic3.Length)
-                System.IO.File.Copy(nazev, fic3 & pripona & ".html", True)
+                Dim adresar As String = nazev.Substring(0, nazev.LastIndexOfAny("\/"))
+                Dim posledniTecka As Integer = nazev.LastIndexOf(".")
+                Dim jmeno As String = nazev.Substring(adresar.Length, posledniTecka - adresar.Length)
+                System.IO.File.Copy(nazev, adresar & jmeno & ".html", True)
                 Dim cesta As String = nazev2.Substring(0, nazev2.LastIndexOfAny("\/"))
-                Dim tecka As String = nazev2.LastIndexOf(".")
+                Dim tecka As Integer = nazev2.LastIndexOf(".")
                 Dim zacatekJm As String = nazev2.Substring(cesta.Length, tecka - cesta.Length)
                 System.IO.File.Copy(nazev2, cesta & zacatekJm & ".html", True)
 
