@@ -84,7 +84,7 @@ Partial Public Class FormCD
                 rows("Celkový počet nahranych") = DSSlovicka.Tables("slovicka").Rows.Count
                 ' This is the lesson's total recorded count; lessons where it is 0 are not added
                 ' to the grid.
-                Dim pocetNenahranych As Integer = DSSlovicka.Tables("slovicka").Rows.Count
+                Dim pocetNahranych As Integer = DSSlovicka.Tables("slovicka").Rows.Count
 
 
                 Dim defView As DataView = DSSlovicka.Tables("slovicka").DefaultView
@@ -92,7 +92,7 @@ Partial Public Class FormCD
                 defView.RowFilter = "spatne=1"
                 rows("Počet sloviček nahranych (neumim)") = defView.Count
 
-                If pocetNenahranych = 0 Then
+                If pocetNahranych = 0 Then
                 Else : dt.Rows.Add(rows)
                 End If
 
@@ -282,7 +282,7 @@ Partial Public Class FormCD
         Sw.WriteLine("</table>")
     End Sub
 
-    Private Sub tiskZahlavi()
+    Private Sub tiskZapati()
         Try
             Sw.WriteLine("</BODY> </HTML>")
             ' The writer is flushed and closed before the stream so buffered text reaches the
