@@ -81,7 +81,6 @@ Partial Public Class FormCD
         End If
 
         Dim zvukang, zvukces As String
-        Dim navratovaHortodnota As Integer
         Dim nazev As String
         'hledej zvuk zacatku
 nahrejZac:    nazev = Dir(ZkouseniPomalu.appPath & "\lekce\000\", vbNormal)
@@ -93,8 +92,8 @@ nahrejZac:    nazev = Dir(ZkouseniPomalu.appPath & "\lekce\000\", vbNormal)
                 ' file name shorter than three characters makes Substring throw.
                 If nazev.Substring(0, 3) = DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") Then
                     'v anglictine
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\lekce\000\" + nazev, cesta + ":\smazfdsl\" + CStr(1) + ".wav")
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\lekce\000\zacatek.wav", cesta + ":\smazfdsl\" + CStr(1) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\lekce\000\" + nazev, cesta + ":\smazfdsl\" + CStr(1) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\lekce\000\zacatek.wav", cesta + ":\smazfdsl\" + CStr(1) + ".wav")
                     Exit Do
                 End If
             End If
@@ -120,9 +119,9 @@ nahrejZac:    nazev = Dir(ZkouseniPomalu.appPath & "\lekce\000\", vbNormal)
             zvukces = DSSlovicka.Tables("slovicka").Rows(nahodnaRadaZaznamu(i + 1) - 1).Item("zvukces")
             ' Each word's MP3 is converted into the lesson subfolder under the same base name. The
             ' repetitions below then append that WAV instead of the MP3.
-            navratovaHortodnota = Convert(ZkouseniPomalu.lekcePath & cislekce & zvukang & ".mp3", cesta + ":\smazfdsl\" & cislekce & zvukang & ".wav")
+            Convert(ZkouseniPomalu.lekcePath & cislekce & zvukang & ".mp3", cesta + ":\smazfdsl\" & cislekce & zvukang & ".wav")
             'ces
-            navratovaHortodnota = Convert(ZkouseniPomalu.lekcePath & cislekce & zvukces & ".mp3", cesta + ":\smazfdsl\" & cislekce & zvukces & ".wav")
+            Convert(ZkouseniPomalu.lekcePath & cislekce & zvukces & ".mp3", cesta + ":\smazfdsl\" & cislekce & zvukces & ".wav")
             'cislo cykluv rate 10 vrati dany cyklus : muze se i delit pokud je numerchar proom a za tecjmao lze zjistit celek
             If (i Mod prumer = 0) Then
                 ' cisNovZac starts at 0, so the first word (i = 0) moves it to 1. The word then
@@ -139,218 +138,218 @@ SkocUmisteniKtedyPokracovat:
                 ' pause, pair pause.
                 For j = 1 To opakovatAnglicky Step 1
                     'spojit anglicke nahravky ang -ang vla c s  ang ces
-                    navratovaHortodnota = Concatenate(cesta + ":\smazfdsl\" & cislekce & zvukang & ".wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(cesta + ":\smazfdsl\" & cislekce & zvukang & ".wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     'pak na tuto char mezeru vloz mezeru mezi anglictinou a cestinou
                     If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
                         ' Pause choice is shared by every block below. 0 to 0.5 gives pauza05, and
                         ' exactly 1, 1.5, ... 5 gives the matching file. Any other value, such as
                         ' a negative number, 0.7 or 6, falls back to pauza2.
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 1 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 1.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 2 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 2.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 3 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 3.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 4 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 4.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     Else
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     End If
                 Next j
                 'pauza mezi dvojici slov
                 If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
                     ' The pair pause uses the same value-to-file rule as the between-words pause.
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 1 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 1.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 2 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 2.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 3 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 3.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 4 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 4.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 Else
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 End If
 
 
                 For k = 1 To opakovatCesky Step 1
-                    navratovaHortodnota = Concatenate(cesta + ":\smazfdsl\" & cislekce & zvukces & ".wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(cesta + ":\smazfdsl\" & cislekce & zvukces & ".wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     'pauza mezi slovickami
                     If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 1 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 1.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 2 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 2.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 3 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 3.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 4 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 4.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     Else
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     End If
                 Next k
                 'mezera medzi dvojicemi
                 If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 1 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 1.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 2 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 2.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 3 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 3.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 4 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 4.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 Else
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 End If
             Else
                 'cesky anglicky
                 For k = 1 To opakovatCesky Step 1
                     ' Czech first: same layout as the English-first branch with the two language
                     ' blocks swapped.
-                    navratovaHortodnota = Concatenate(cesta + ":\smazfdsl\" & cislekce & zvukces & ".wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(cesta + ":\smazfdsl\" & cislekce & zvukces & ".wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     'pak na tuto char mezeru vloz mezeru mezi anglictinou a cestinou
                     If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 1 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 1.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 2 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 2.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 3 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 3.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 4 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 4.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     Else
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     End If
                 Next k
                 If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 1 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 1.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 2 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 2.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 3 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 3.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 4 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 4.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 Else
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 End If
                 'vpsani anglickych slov
                 For j = 1 To opakovatAnglicky Step 1
 
-                    navratovaHortodnota = Concatenate(cesta + ":\smazfdsl\" & cislekce & zvukang & ".wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(cesta + ":\smazfdsl\" & cislekce & zvukang & ".wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     'pak na tuto char mezeru vloz mezeru mezi anglictinou a cestinou
                     If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 1 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 1.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 2 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 2.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 3 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 3.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 4 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 4.5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     ElseIf mezeraMeziSlovicky = 5 Then
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     Else
-                        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                        Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                     End If
                 Next j
                 If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza05.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 1 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza1.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 1.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza15.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 2 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 2.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza25.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 3 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza3.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 3.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza35.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 4 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza4.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 4.5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza45.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 ElseIf mezeraDvojiciSlovicek = 5 Then
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza5.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 Else
-                    navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+                    Concatenate(ZkouseniPomalu.appPath & "\mez\pauza2.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
                 End If
 
             End If
@@ -365,7 +364,7 @@ SkocUmisteniKtedyPokracovat:
 
         ' The closing sound goes at the end of the last part, so it ends up last in the joined
         ' file.
-        navratovaHortodnota = Concatenate(ZkouseniPomalu.appPath & "\lekce\000\konec.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
+        Concatenate(ZkouseniPomalu.appPath & "\lekce\000\konec.wav", cesta + ":\smazfdsl\" + CStr(cisNovZac) + ".wav")
 
 
         'vytvor jmeno souboru
@@ -403,7 +402,7 @@ nahrejZac2:
             ' adrKdeChceUloz is glued directly onto the name, so it must end with a path
             ' separator. With adrKdeChceUloz = "D:\out\", lesson "012" and title "Travel/Food",
             ' the result is D:\out\012_TravelFood.wav.
-            navratovaHortodnota = Concatenate(cesta + ":\smazfdsl\" + CStr(poradekKontoly) & ".wav", stopa)
+            Concatenate(cesta + ":\smazfdsl\" + CStr(poradekKontoly) & ".wav", stopa)
         Next poradekKontoly
         Try
             ' The whole working folder goes, including the converted words and the parts. Errors
