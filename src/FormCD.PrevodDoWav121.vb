@@ -29,7 +29,6 @@ Partial Public Class FormCD
 
         Dim iRow3 As Integer
         Dim iRow As Integer
-        Dim fait As Integer
         Dim iRow2 As Integer
         Dim I As Integer
 
@@ -90,8 +89,8 @@ Partial Public Class FormCD
             If (GetAttr(appPath & "\lekce\000\" & vysledek) And _
             FileAttribute.Normal) = 0 Then
                 If vysledek.Substring(0, 3) = (DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce")) Then
-                    fait = Concatenate(appPath & "\lekce\000\" & vysledek, hlav & ":\smazfdsl\" & 1 & ".wav")
-                    fait = Concatenate(appPath & "\lekce\000\" & "zacatek.wav", hlav & ":\smazfdsl\" & 1 & ".wav")
+                    Concatenate(appPath & "\lekce\000\" & vysledek, hlav & ":\smazfdsl\" & 1 & ".wav")
+                    Concatenate(appPath & "\lekce\000\" & "zacatek.wav", hlav & ":\smazfdsl\" & 1 & ".wav")
                     Exit While
                 End If
 
@@ -125,8 +124,8 @@ Partial Public Class FormCD
             nazevSlov1 = DSSlovicka.Tables("slovicka").Rows(nahodnaRadaZaznamu(iRow + 1) - 1).Item("zvukces")
             ' Each MP3 is converted to a WAV with the same base name in the scratch lesson folder.
             ' The word steps below read those WAV files.
-            fait = Convert(lekcePath & cisLekce & nazevSlov2 & ".mp3", hlav & ":\smazfdsl\" & cisLekce & nazevSlov2 & ".wav")
-            fait = Convert(lekcePath & cisLekce & nazevSlov1 & ".mp3", hlav & ":\smazfdsl\" & cisLekce & nazevSlov1 & ".wav")
+            Convert(lekcePath & cisLekce & nazevSlov2 & ".mp3", hlav & ":\smazfdsl\" & cisLekce & nazevSlov2 & ".wav")
+            Convert(lekcePath & cisLekce & nazevSlov1 & ".mp3", hlav & ":\smazfdsl\" & cisLekce & nazevSlov1 & ".wav")
 
             ' durPoj goes from 0 to 1 at row 0, so the first words continue chunk 1 after the
             ' intro. It only ever grows, so after the loop it holds the number of the last chunk.
@@ -135,43 +134,43 @@ Partial Public Class FormCD
             End If
             For iRow2 = 1 To opakovatAnglicky
                 'vlozeni slovicka v anglictine
-                fait = Concatenate(hlav & ":\smazfdsl\" & cisLekce & nazevSlov2 & ".wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(hlav & ":\smazfdsl\" & cisLekce & nazevSlov2 & ".wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
 
                 ' Gap lookup: anything from 0 to 0.5 uses pauza05. The exact values 1, 1.5 … 5 use
                 ' the file with that number. Everything else, such as a negative value, one above
                 ' 5, or 1.2, falls back to pauza2.
                 If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 1 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 1.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 2 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 2.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 3 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 3.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 4 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 4.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 Else
-                    fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 End If
             Next
 
@@ -179,182 +178,182 @@ Partial Public Class FormCD
             ' but with mezeraDvojiciSlovicek.
             If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             Else
-                fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             End If
 
             For iRow3 = 1 To opakovatCesky
                 'vlozeni slovicka v cestine
-                fait = Concatenate(hlav & ":\smazfdsl\" & cisLekce & nazevSlov1 & ".wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(hlav & ":\smazfdsl\" & cisLekce & nazevSlov1 & ".wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
 
                 If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 1 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 1.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 2 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 2.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 3 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 3.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 4 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 4.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 Else
-                    fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 End If
             Next
             If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             Else
-                fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             End If
 
             ' English is played a second time after the Czech, with the same repeat count.
             For iRow2 = 1 To opakovatAnglicky
                 'vlozeni slovicka v anglictine
-                fait = Concatenate(hlav & ":\smazfdsl\" & cisLekce & nazevSlov2 & ".wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(hlav & ":\smazfdsl\" & cisLekce & nazevSlov2 & ".wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
 
                 If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 1 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 1.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 2 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 2.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 3 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 3.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 4 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 4.5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 ElseIf mezeraMeziSlovicky = 5 Then
                     'vlozeni pauzy
-                    fait = Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 Else
-                    fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
                 End If
             Next
 
             If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4.5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             ElseIf mezeraDvojiciSlovicek = 5 Then
                 'vlozeni pauzy
-                fait = Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             Else
-                fait = Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
             End If
 
             ' Progress labels are updated once per finished pair, counting from 1.
@@ -362,7 +361,7 @@ Partial Public Class FormCD
             okzob.LabelStav.Text = (iRow + 1) & "/" & preklad
         Next
         ' The outro goes into the last chunk, after the final pair.
-        fait = Concatenate(appPath & "\lekce\000\" & "konec.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+        Concatenate(appPath & "\lekce\000\" & "konec.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
 
 
         Dim rowsLek As DataView = DSLekce.Tables("lekce").DefaultView
@@ -390,7 +389,7 @@ Partial Public Class FormCD
         Dim stopa As String = adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevLek & ".wav"
         File.Delete(stopa)
         For I = 1 To durPoj
-            fait = Concatenate(hlav & ":\smazfdsl\" & I & ".wav", stopa)
+            Concatenate(hlav & ":\smazfdsl\" & I & ".wav", stopa)
         Next
 
         'This smaze vsecko
