@@ -25,11 +25,11 @@ Partial Public Class FormCD
 
         End Try
 
-        Dim durPoj As Integer = 0
+        Dim cisNovZac As Integer = 0
 
-        Dim iRow3 As Integer
+        Dim k As Integer
         Dim iRow As Integer
-        Dim iRow2 As Integer
+        Dim j As Integer
         Dim I As Integer
 
         'TADY JE BULA PRI PREDVYROBE DASDU CD
@@ -106,12 +106,12 @@ Partial Public Class FormCD
             tiskObsahu(DSSlovicka, nahodnaRadaZaznamu, "nazevTisku")
         End If
 
-        Dim preklad As Integer
-        Dim nazevSlov1 As String
-        Dim nazevSlov2 As String
+        Dim pocetcyklu As Integer
+        Dim zvukces As String
+        Dim zvukang As String
 
-        preklad = DSSlovicka.Tables("slovicka").Rows.Count
-        okzob.LabelStav.Text = "1/" & preklad
+        pocetcyklu = DSSlovicka.Tables("slovicka").Rows.Count
+        okzob.LabelStav.Text = "1/" & pocetcyklu
 
         ' For each pair: English (opakovatAnglicky times, each with a word gap), a pair gap, Czech
         ' (opakovatCesky times, each with a word gap), a pair gap, English again with word gaps,
@@ -120,57 +120,57 @@ Partial Public Class FormCD
 
             ' The list holds 1-based row numbers and the rows are 0-based, hence +1 to read the
             ' list and -1 to index the rows.
-            nazevSlov2 = DSSlovicka.Tables("slovicka").Rows(nahodnaRadaZaznamu(iRow + 1) - 1).Item("zvukang")
-            nazevSlov1 = DSSlovicka.Tables("slovicka").Rows(nahodnaRadaZaznamu(iRow + 1) - 1).Item("zvukces")
+            zvukang = DSSlovicka.Tables("slovicka").Rows(nahodnaRadaZaznamu(iRow + 1) - 1).Item("zvukang")
+            zvukces = DSSlovicka.Tables("slovicka").Rows(nahodnaRadaZaznamu(iRow + 1) - 1).Item("zvukces")
             ' Each MP3 is converted to a WAV with the same base name in the scratch lesson folder.
             ' The word steps below read those WAV files.
-            Convert(lekcePath & cisLekce & nazevSlov2 & ".mp3", hlav & ":\smazfdsl\" & cisLekce & nazevSlov2 & ".wav")
-            Convert(lekcePath & cisLekce & nazevSlov1 & ".mp3", hlav & ":\smazfdsl\" & cisLekce & nazevSlov1 & ".wav")
+            Convert(lekcePath & cisLekce & zvukang & ".mp3", hlav & ":\smazfdsl\" & cisLekce & zvukang & ".wav")
+            Convert(lekcePath & cisLekce & zvukces & ".mp3", hlav & ":\smazfdsl\" & cisLekce & zvukces & ".wav")
 
-            ' durPoj goes from 0 to 1 at row 0, so the first words continue chunk 1 after the
+            ' cisNovZac goes from 0 to 1 at row 0, so the first words continue chunk 1 after the
             ' intro. It only ever grows, so after the loop it holds the number of the last chunk.
             If iRow Mod deli = 0 Then
-                durPoj = durPoj + 1
+                cisNovZac = cisNovZac + 1
             End If
-            For iRow2 = 1 To opakovatAnglicky
+            For j = 1 To opakovatAnglicky
                 'vlozeni slovicka v anglictine
-                Concatenate(hlav & ":\smazfdsl\" & cisLekce & nazevSlov2 & ".wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(hlav & ":\smazfdsl\" & cisLekce & zvukang & ".wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
 
                 ' Gap lookup: anything from 0 to 0.5 uses pauza05. The exact values 1, 1.5 … 5 use
                 ' the file with that number. Everything else, such as a negative value, one above
                 ' 5, or 1.2, falls back to pauza2.
                 If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 1 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 1.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 2 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 2.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 3 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 3.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 4 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 4.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 Else
-                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 End If
             Next
 
@@ -178,190 +178,190 @@ Partial Public Class FormCD
             ' but with mezeraDvojiciSlovicek.
             If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             Else
-                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             End If
 
-            For iRow3 = 1 To opakovatCesky
+            For k = 1 To opakovatCesky
                 'vlozeni slovicka v cestine
-                Concatenate(hlav & ":\smazfdsl\" & cisLekce & nazevSlov1 & ".wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(hlav & ":\smazfdsl\" & cisLekce & zvukces & ".wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
 
                 If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 1 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 1.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 2 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 2.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 3 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 3.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 4 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 4.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 Else
-                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 End If
             Next
             If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             Else
-                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             End If
 
             ' English is played a second time after the Czech, with the same repeat count.
-            For iRow2 = 1 To opakovatAnglicky
+            For j = 1 To opakovatAnglicky
                 'vlozeni slovicka v anglictine
-                Concatenate(hlav & ":\smazfdsl\" & cisLekce & nazevSlov2 & ".wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(hlav & ":\smazfdsl\" & cisLekce & zvukang & ".wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
 
                 If mezeraMeziSlovicky >= 0 And mezeraMeziSlovicky <= 0.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 1 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 1.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 2 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 2.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 3 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 3.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 4 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 4.5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 ElseIf mezeraMeziSlovicky = 5 Then
                     'vlozeni pauzy
-                    Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 Else
-                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                    Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
                 End If
             Next
 
             If mezeraDvojiciSlovicek >= 0 And mezeraDvojiciSlovicek <= 0.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza05.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza1.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 1.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza15.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 2.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza25.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza3.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 3.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza35.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza4.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 4.5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza45.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             ElseIf mezeraDvojiciSlovicek = 5 Then
                 'vlozeni pauzy
-                Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza5.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             Else
-                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+                Concatenate(appPath & "\mez\pauza2.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
             End If
 
             ' Progress labels are updated once per finished pair, counting from 1.
-            okkon.LabelSlovicka.Text = (iRow + 1) & "/" & preklad
-            okzob.LabelStav.Text = (iRow + 1) & "/" & preklad
+            okkon.LabelSlovicka.Text = (iRow + 1) & "/" & pocetcyklu
+            okzob.LabelStav.Text = (iRow + 1) & "/" & pocetcyklu
         Next
         ' The outro goes into the last chunk, after the final pair.
-        Concatenate(appPath & "\lekce\000\" & "konec.wav", hlav & ":\smazfdsl\" & durPoj & ".wav")
+        Concatenate(appPath & "\lekce\000\" & "konec.wav", hlav & ":\smazfdsl\" & cisNovZac & ".wav")
 
 
         Dim rowsLek As DataView = DSLekce.Tables("lekce").DefaultView
@@ -388,7 +388,7 @@ Partial Public Class FormCD
         ' goes first, as Concatenate appends.
         Dim stopa As String = adrKdeChceUloz & DSSlovicka.Tables("slovicka").Rows(0).Item("cislekce") & "_" & nazevLek & ".wav"
         File.Delete(stopa)
-        For I = 1 To durPoj
+        For I = 1 To cisNovZac
             Concatenate(hlav & ":\smazfdsl\" & I & ".wav", stopa)
         Next
 
