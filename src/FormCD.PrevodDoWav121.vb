@@ -33,13 +33,11 @@ Partial Public Class FormCD
         Dim I As Integer
 
         'TADY JE BULA PRI PREDVYROBE DASDU CD
-        Dim zarazkaOFD As Boolean
         ' Both branches do the same thing: the lesson subfolder is emptied by deleting and
         ' recreating it. CreateDirectory also makes the scratch root when it is missing. An
         ' existing root is deleted first, so chunks left by a run whose clean-up failed go too.
         If Directory.Exists(hlav & ":\smazfdsl\") = False Then
-            zarazkaOFD = Directory.Exists(hlav & ":\smazfdsl\" & cisLekce)
-            If zarazkaOFD = True Then
+            If Directory.Exists(hlav & ":\smazfdsl\" & cisLekce) = True Then
                 Directory.Delete(hlav & ":\smazfdsl\" & cisLekce, True)
                 Directory.CreateDirectory(hlav & ":\smazfdsl\" & cisLekce)
             Else
@@ -47,8 +45,7 @@ Partial Public Class FormCD
             End If
         Else
             Directory.Delete(hlav & ":\smazfdsl\", True)
-            zarazkaOFD = Directory.Exists(hlav & ":\smazfdsl\" & cisLekce)
-            If zarazkaOFD = True Then
+            If Directory.Exists(hlav & ":\smazfdsl\" & cisLekce) = True Then
                 Directory.Delete(hlav & ":\smazfdsl\" & cisLekce, True)
                 Directory.CreateDirectory(hlav & ":\smazfdsl\" & cisLekce)
             Else
