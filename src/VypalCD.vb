@@ -1,7 +1,5 @@
 Imports System.io
 Imports System.Data
-Imports rennelor.DataTyp
-Imports rennelor.TypCviceni
 
 ''' <summary>
 ''' Builds one lesson track from a word table. It converts MP3s to WAV, appends them with pause
