@@ -51,7 +51,7 @@ Partial Public Class FormCD
     ''' code page lacks do not reach the DLL intact. The DLL is bound on first call, not when the
     ''' form loads, so a missing mp3player.dll only shows up as an exception at that call.
     ''' </summary>
-    Private Declare Ansi Function Convert Lib "mp3player.dll" Alias "ConvertMP3ToWAV" (ByVal srt As String, ByVal dsc As String) As Integer
+    Private Declare Ansi Function Convert Lib "mp3player.dll" Alias "ConvertMP3ToWAV" (ByVal src As String, ByVal dsc As String) As Integer
     ''' <summary>
     ''' Same ANSI marshalling and first-call binding apply here as to Convert.
     ''' </summary>

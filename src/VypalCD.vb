@@ -12,7 +12,7 @@ Public Class VypalCD
     ''' <summary>
     ''' Declare without Unicode or Auto passes both paths as ANSI strings.
     ''' </summary>
-    Private Declare Function Convert Lib "mp3player.dll" Alias "ConvertMP3ToWAV" (ByVal srt As String, ByVal dsc As String) As Integer
+    Private Declare Function Convert Lib "mp3player.dll" Alias "ConvertMP3ToWAV" (ByVal src As String, ByVal dsc As String) As Integer
     ''' <summary>
     ''' dsc is the growing file that src is appended to.
     ''' </summary>
