@@ -239,7 +239,7 @@ Partial Class FormEditace
         Me.TextCesKom.Name = "TextCesKom"
         Me.TextCesKom.Size = New System.Drawing.Size(170, 20)
         '
-        'Button images: 0 normal, 1 hovered, 2 pressed
+        'Button images: blank placeholders, 0 normal, 1 hovered, 2 pressed
         '
         For Each seznam As System.Windows.Forms.ImageList In New System.Windows.Forms.ImageList() {Me.ImageListSmaz, Me.ImageListHledej, Me.ImageListNova, Me.ImageListPrejmenuj, Me.ImageListSmazLekci, Me.ImageListNovLek, Me.ImageListVse, Me.ImageListHelp, Me.ImageListMenu, Me.ImageListKonec, Me.ImageListPridej}
             For i As Integer = 0 To 2
