@@ -134,7 +134,7 @@ Partial Class FormZkouseniPomalu
         '
         Me.TimerDialog.Interval = 500
         '
-        'ImageLists: index 0 normal, 1 hover, 2 pressed
+        'ImageLists: blank placeholders, index 0 normal, 1 hover, 2 pressed
         '
         Me.ImageListMenu.Images.AddRange(New System.Drawing.Image() {okno, okno, okno})
         Me.ImageListPredchoziMenu.Images.AddRange(New System.Drawing.Image() {okno, okno, okno})

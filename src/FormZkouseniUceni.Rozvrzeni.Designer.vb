@@ -95,7 +95,7 @@ Partial Class FormZkouseniUceni
         Me.OleDbDeleteCommand2.Connection = Me.Connection
         Me.OleDbDeleteCommand2.Parameters.Add(New System.Data.OleDb.OleDbParameter("Original_id", System.Data.OleDb.OleDbType.Integer, 0, System.Data.ParameterDirection.Input, False, CType(0, Byte), CType(0, Byte), "id", System.Data.DataRowVersion.Original, Nothing))
         '
-        'ImageLists: an image for every index the code reads
+        'ImageLists: blank placeholders for every index the code reads
         '
         Me.ImageListMenu.Images.AddRange(New System.Drawing.Image() {okno, okno, okno})
         Me.ImageListPredchoziMenu.Images.AddRange(New System.Drawing.Image() {okno, okno, okno})
