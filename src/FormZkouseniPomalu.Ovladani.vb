@@ -276,21 +276,21 @@ Partial Public Class FormZkouseniPomalu
             Me.kliknutiLabelText = 1 + Me.kliknutiLabelText
             Select Case Me.kliknutiLabelText Mod 4
                 Case 0
-                    Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = pismo
-                    Me.LabelText.Font = pismo 'na kazdou kombinaci se nastavi dany font
+                    Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = Marsik
+                    Me.LabelText.Font = Marsik 'na kazdou kombinaci se nastavi dany font
                 Case 1
-                    Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = pismo
-                    Me.LabelText.Font = pismo
+                    Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = Marsik
+                    Me.LabelText.Font = Marsik
                 Case 2
-                    Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = pismo
-                    Me.LabelText.Font = pismo
+                    Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = Marsik
+                    Me.LabelText.Font = Marsik
                 Case 3
-                    Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = pismo
-                    Me.LabelText.Font = pismo
+                    Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = Marsik
+                    Me.LabelText.Font = Marsik
             End Select
         End If
         ' A right click keeps the size chosen by kliknutiLabelText and switches between two styles, flipping
@@ -299,51 +299,51 @@ Partial Public Class FormZkouseniPomalu
             Select Case Me.kliknutiLabelText Mod 4
                 Case 0
                     If Me.kurzivaLabelText = False Then
-                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
+                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     Else
-                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold)
+                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     End If
                 Case 1
                     If Me.kurzivaLabelText = False Then
-                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     Else
-                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold)
+                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     End If
                 Case 2
                     If Me.kurzivaLabelText = False Then
-                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold)
+                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold)
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     Else
-                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     End If
                 Case 3
                     If Me.kurzivaLabelText = False Then
-                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold)
+                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold)
                         Me.kurzivaLabelText = True
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     Else
-                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelText = False
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     End If
             End Select
         End If
@@ -358,72 +358,72 @@ Partial Public Class FormZkouseniPomalu
             Me.kliknutiLabelCes = 1 + Me.kliknutiLabelCes
             Select Case Me.kliknutiLabelCes Mod 4
                 Case 0
-                    Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = pismo
-                    Me.LabelText.Font = pismo 'na kazdou kombinaci se nastavi dany font
+                    Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = Marsik
+                    Me.LabelText.Font = Marsik 'na kazdou kombinaci se nastavi dany font
                 Case 1
-                    Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = pismo
-                    Me.LabelText.Font = pismo
+                    Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = Marsik
+                    Me.LabelText.Font = Marsik
                 Case 2
-                    Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = pismo
-                    Me.LabelText.Font = pismo
+                    Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = Marsik
+                    Me.LabelText.Font = Marsik
                 Case 3
-                    Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
-                    Me.LabelCes.Font = pismo
-                    Me.LabelText.Font = pismo
+                    Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                    Me.LabelCes.Font = Marsik
+                    Me.LabelText.Font = Marsik
             End Select
         End If
         If e.Button = Windows.Forms.MouseButtons.Right Then
             Select Case Me.kliknutiLabelCes Mod 4
                 Case 0
                     If Me.kurzivaLabelCes = False Then
-                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
+                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold Or FontStyle.Italic) 'na kazdou kombinaci se nastavi dany font
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     Else
-                        Dim pismo As New Font("Times New Roman", 14, FontStyle.Bold)
+                        Dim Marsik As New Font("Times New Roman", 14, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     End If
                 Case 1
                     If Me.kurzivaLabelCes = False Then
-                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
+                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     Else
-                        Dim pismo As New Font("Times New Roman", 16, FontStyle.Bold)
+                        Dim Marsik As New Font("Times New Roman", 16, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     End If
                 Case 2
                     If Me.kurzivaLabelCes = False Then
-                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
+                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     Else
-                        Dim pismo As New Font("Times New Roman", 20, FontStyle.Bold)
+                        Dim Marsik As New Font("Times New Roman", 20, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     End If
                 Case 3
                     If Me.kurzivaLabelCes = False Then
-                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
+                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold Or FontStyle.Italic)
                         Me.kurzivaLabelCes = True
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     Else
-                        Dim pismo As New Font("Times New Roman", 26, FontStyle.Bold)
+                        Dim Marsik As New Font("Times New Roman", 26, FontStyle.Bold)
                         Me.kurzivaLabelCes = False
-                        Me.LabelText.Font = pismo
-                        Me.LabelCes.Font = pismo
+                        Me.LabelText.Font = Marsik
+                        Me.LabelCes.Font = Marsik
                     End If
             End Select
         End If
