@@ -224,7 +224,9 @@ Partial Public Class FormEditace
             Try
 
                 ' Fill adds to the rows already present, so both datasets are emptied first to
-                ' avoid stale or doubled rows.
+                ' avoid stale or doubled rows. Mono's DataGrid stops following clicks once the table it
+                ' shows is cleared and filled while bound; the combo binds it again below.
+                Me.DataGrid.DataSource = Nothing
                 Me.DataSetSlovicka.Clear()
                 Me.DataSetLekce.Clear()
 

@@ -432,6 +432,8 @@ Partial Public Class FormEditace
         Uloz()
         Dim SQL As String
         Dim pomocny As String = ComboBoxLekce.SelectedItem
+        ' Mono's DataGrid stops following clicks once the table it shows is cleared and filled while bound.
+        DataGrid.DataSource = Nothing
         DataSetSlovicka.Clear()
         ' This reload has no smazat filter, so the duplicate check also finds words deleted from
         ' this lesson, matching the "existuje nebo existovalo" message.

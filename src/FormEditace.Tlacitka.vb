@@ -168,6 +168,9 @@ Partial Public Class FormEditace
             Exit Sub
         End If
 
+        ' Mono's DataGrid stops following clicks once the table it shows is cleared and filled while bound.
+        dv = DataGrid.DataSource
+        DataGrid.DataSource = Nothing
         DataSetSlovicka.Clear()
         ' OleDb binds "?" placeholders by position and ignores the parameter names, so the
         ' AddWithValue calls must stay in this order. The word has no id in the grid, so it is
@@ -198,7 +201,7 @@ Partial Public Class FormEditace
         SelectOLE = New OleDbCommand(SQL, Connection)
         AdapterSlovicka.SelectCommand = SelectOLE
         AdapterSlovicka.Fill(DataSetSlovicka)
-        dv = DataGrid.DataSource()
+        DataGrid.DataSource = dv
         LabelPocet.Text = dv.Count
     End Sub
 
@@ -351,6 +354,9 @@ Partial Public Class FormEditace
             Exit Sub
         End If
         If ComboBoxLekce.SelectedIndex <> 0 Then
+            ' Mono's DataGrid stops following clicks once the table it shows is cleared and filled while bound.
+            dv = DataGrid.DataSource
+            DataGrid.DataSource = Nothing
             DataSetSlovicka.Clear()
             ' These rows are the words that will be marked deleted, and their count decides
             ' whether the user is asked.
@@ -358,11 +364,13 @@ Partial Public Class FormEditace
             SelectOLE = New OleDbCommand(SQL, Connection)
             AdapterSlovicka.SelectCommand = SelectOLE
             AdapterSlovicka.Fill(DataSetSlovicka)
+            DataGrid.DataSource = dv
 
             If DataSetSlovicka.Tables("slovicka").Rows.Count <> 0 Then
                 zvoleno = MsgBox("Lekce obsahuje slovíčka. Skutečně ji chcete smazat?", MsgBoxStyle.YesNo, "www.rennelor.cz")
             End If
             If zvoleno = vbYes Then
+                DataGrid.DataSource = Nothing
                 DataSetLekce.Clear() ' Clear all rows from the dataset.
                 Dim SQL2 As String = "SELECT * from lekce where cislekce= '" & lekce.Substring(0, 3) & "'"
                 Dim SelectOLE2 As New OleDbCommand(SQL2, Connection)

@@ -177,6 +177,10 @@ Public Class FormEditaceTests
         Prostredi.Klik(okno, "ButtonSmazat")
         Assert.Equal({"0"}, Radky("SELECT COUNT(*) FROM slovicka WHERE ang = 'chien'"))
         Assert.Equal("2", okno.LabelPocet.Text)
+        ' After the reload the grid still follows a picked row: the second delete takes "chat".
+        okno.DataGrid.CurrentRowIndex = 1
+        Prostredi.Klik(okno, "ButtonSmazat")
+        Assert.Equal({"ami"}, Radky("SELECT group_concat(ang) FROM slovicka WHERE cislekce = '500'"))
         okno.Dispose()
         ' In the all-words view the lesson is the word's own.
         okno = Editor()
